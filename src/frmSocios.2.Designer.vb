@@ -1,0 +1,67 @@
+Partial Class frmSocios
+    Inherits cablin.tsFormulario
+
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Lineas As cablin.TsTabControl
+    Friend WithEvents OrganosDirectivos As System.Windows.Forms.TabPage
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Estado As System.Windows.Forms.Label
+    Friend WithEvents tsrejOrganosDirectivos As cablin.TSRejilla
+    Friend WithEvents TsDDOrganosDirectivos As cablin.tsDropDown
+    Friend WithEvents Fincas As System.Windows.Forms.TabPage
+    Friend WithEvents Historial As System.Windows.Forms.TabPage
+    Friend WithEvents RecibosPendientes As System.Windows.Forms.TabPage
+    Friend WithEvents tsrejRecibosPendientes As cablin.TSRejilla
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents TextBox15 As System.Windows.Forms.TextBox
+    Friend WithEvents TsRejFincas As cablin.TSRejilla
+    Friend WithEvents TsRejHistorico As cablin.TSRejilla
+    Friend WithEvents LSecano As System.Windows.Forms.Label
+    Friend WithEvents LRegadio As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TsDDHistorial As cablin.tsDropDown
+
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents TextBox19 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox20 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox21 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox22 As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Compuesto_Por As System.Windows.Forms.TabPage
+    Friend WithEvents Miembro_De As System.Windows.Forms.TabPage
+    Friend WithEvents Datos_Financieros As System.Windows.Forms.TabPage
+    Friend WithEvents TiposInformacion As System.Windows.Forms.TabPage
+    Friend WithEvents tsrejTiposInformacion As cablin.TSRejilla
+    Friend WithEvents TsrejCompuestoPor As cablin.TSRejilla
+    Friend WithEvents TsRejMiembroDe As cablin.TSRejilla
+    Friend WithEvents tsddTiposInformacion As cablin.tsDropDown
+    Friend WithEvents tsddCompuestopor As cablin.tsDropDown
+    Friend WithEvents tsddMiembrode As cablin.tsDropDown
+    Friend WithEvents tsddPoblacionOrgano As cablin.tsDropDown
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents TsDropDown4 As cablin.tsDropDown
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Public WithEvents TextBox18 As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents TsDropDown5 As cablin.tsDropDown
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Public WithEvents TextBox25 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TsDropDown2 As cablin.tsDropDown
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents TextBox23 As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents tbTipoSocio As cablin.tsDropDown
+    Friend WithEvents Label2522 As System.Windows.Forms.Label
+    Public WithEvents tbRazonSocial As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents c1DateEdit3 As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents TextBox24 As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Public WithEvents TextBox27 As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+End Class

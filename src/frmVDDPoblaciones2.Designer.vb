@@ -1,0 +1,117 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmVDDPoblaciones2
+    Inherits C1.Win.C1Input.DropDownForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents tbBusqueda As System.Windows.Forms.TextBox
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmVDDPoblaciones2))
+        Me.TDRejilla = New cablin.TSRejilla()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.tbBusqueda = New System.Windows.Forms.TextBox()
+        CType(Me.TDRejilla, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TDRejilla
+        '
+        Me.TDRejilla.AllowUpdate = False
+        Me.TDRejilla.AllowUpdateOnBlur = False
+        Me.TDRejilla.AlternatingRows = True
+        Me.TDRejilla.CadenaOrder = Nothing
+        Me.TDRejilla.CadenaSQL = Nothing
+        Me.TDRejilla.CampoIndiceConstruyeComando = Nothing
+        Me.TDRejilla.CampoOrden = ""
+        Me.TDRejilla.CamposEnMayusculas = Nothing
+        Me.TDRejilla.CamposNoUsuales = Nothing
+        Me.TDRejilla.CamposNumericos = Nothing
+        Me.TDRejilla.CamposObligatorios = Nothing
+        Me.TDRejilla.CamposSinEnter = Nothing
+        Me.TDRejilla.CamposUnicos = Nothing
+        Me.TDRejilla.CancelarTeclaFuncion = False
+        Me.TDRejilla.CaptionHeight = 17
+        Me.TDRejilla.ColoresPredeterminados = True
+        Me.TDRejilla.ComandoActualizar = Nothing
+        Me.TDRejilla.ComandoEliminar = Nothing
+        Me.TDRejilla.ComandoInsertar = Nothing
+        Me.TDRejilla.Conexion = Nothing
+        Me.TDRejilla.DescripcionLinea = Nothing
+        Me.TDRejilla.EliminandoLinea = False
+        Me.TDRejilla.GroupByCaption = "Drag a column header here to group by that column"
+        Me.TDRejilla.Images.Add(CType(resources.GetObject("TDRejilla.Images"), System.Drawing.Image))
+        Me.TDRejilla.Location = New System.Drawing.Point(0, 40)
+        Me.TDRejilla.MarqueePersonalizado = True
+        Me.TDRejilla.MarqueeStyle = C1.Win.C1TrueDBGrid.MarqueeEnum.HighlightRow
+        Me.TDRejilla.Name = "TDRejilla"
+        Me.TDRejilla.OptimizarFiltro = False
+        Me.TDRejilla.PreviewInfo.Location = New System.Drawing.Point(0, 0)
+        Me.TDRejilla.PreviewInfo.Size = New System.Drawing.Size(0, 0)
+        Me.TDRejilla.PreviewInfo.ZoomFactor = 75.0R
+        Me.TDRejilla.PrimeraColumnaUsual = 0
+        Me.TDRejilla.PrintInfo.PageSettings = CType(resources.GetObject("TDRejilla.PrintInfo.PageSettings"), System.Drawing.Printing.PageSettings)
+        Me.TDRejilla.RecordSelectorWidth = 18
+        Me.TDRejilla.RejillaFija = False
+        Me.TDRejilla.RestriccionesAEliminar = Nothing
+        Me.TDRejilla.RowDivider.Color = System.Drawing.Color.DarkGray
+        Me.TDRejilla.RowDivider.Style = C1.Win.C1TrueDBGrid.LineStyleEnum.Single
+        Me.TDRejilla.RowHeight = 18
+        Me.TDRejilla.RowSubDividerColor = System.Drawing.Color.DarkGray
+        Me.TDRejilla.Size = New System.Drawing.Size(797, 239)
+        Me.TDRejilla.SoloLectura = False
+        Me.TDRejilla.TabIndex = 0
+        Me.TDRejilla.Text = "TsRejilla1"
+        Me.TDRejilla.UltimaColumnaUsual = 3
+        Me.TDRejilla.PropBag = resources.GetString("TDRejilla.PropBag")
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(15, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(60, 16)
+        Me.Label1.TabIndex = 50
+        Me.Label1.Text = "Buscar:"
+        '
+        'tbBusqueda
+        '
+        Me.tbBusqueda.BackColor = System.Drawing.SystemColors.Info
+        Me.tbBusqueda.Location = New System.Drawing.Point(82, 12)
+        Me.tbBusqueda.Name = "tbBusqueda"
+        Me.tbBusqueda.Size = New System.Drawing.Size(691, 20)
+        Me.tbBusqueda.TabIndex = 0
+        '
+        'frmVDDPoblaciones2
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.ClientSize = New System.Drawing.Size(797, 279)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.tbBusqueda)
+        Me.Controls.Add(Me.TDRejilla)
+        Me.Name = "frmVDDPoblaciones2"
+        Me.Text = "Seleccione Colegiado"
+        CType(Me.TDRejilla, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents TDRejilla As cablin.TSRejilla
+
+End Class
