@@ -181,7 +181,7 @@ Namespace C1.Win.C1Input
         Inherits TextBox
         Implements ISupportInitialize
 
-        Private WithEvents Boton As New Button With {.Text = "▾", .Dock = DockStyle.Right, .Width = 18, .TabStop = False, .Cursor = Cursors.Default}
+        Private WithEvents Boton As New Button With {.Dock = DockStyle.Right, .Width = 16, .TabStop = False, .Cursor = Cursors.Default}
         Private _botones As DropDownControlButtonFlags = DropDownControlButtonFlags.DropDown
         Private _formulario As DropDownForm
 
@@ -242,6 +242,11 @@ Namespace C1.Win.C1Input
 
         Public Sub CloseDropDown()
             If _formulario IsNot Nothing Then _formulario.CloseDropDown()
+        End Sub
+
+        Private Sub Boton_Paint(sender As Object, e As PaintEventArgs) Handles Boton.Paint
+            Dim x = Boton.Width \ 2, y = Boton.Height \ 2
+            e.Graphics.FillPolygon(If(Enabled, Brushes.Black, Brushes.Gray), {New Point(x - 4, y - 2), New Point(x + 4, y - 2), New Point(x, y + 2)})
         End Sub
 
         Private Sub Boton_Click(sender As Object, e As EventArgs) Handles Boton.Click

@@ -365,6 +365,12 @@ Namespace cablin
             Return True
         End Function
 
+        ''' <summary>Hands on the value of the control being edited.</summary>
+        Private Function ValidaActivo() As Boolean
+            Dim activo = Controles.FirstOrDefault(Function(c) c.ContainsFocus)
+            Return activo Is Nothing OrElse Valida(activo)
+        End Function
+
         ''' <summary>True when there is no unsaved work or the user agrees to lose it.</summary>
         Private Function Descartar() As Boolean
             Return Not Modificado OrElse MsgBox("Hay cambios sin guardar. ¿Desea descartarlos?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Atención") = MsgBoxResult.Yes
@@ -469,8 +475,7 @@ Namespace cablin
         ''' <summary>Saves the header and its lines; True when saved. The record is then loaded again.</summary>
         Public Function Almacena(Simulacion As Boolean, p2 As Boolean) As Boolean
             If Anulado OrElse Not (Estado = "NUEVO" OrElse Estado = "EXISTE") Then Return False
-            Dim activo = Controles.FirstOrDefault(Function(c) c.ContainsFocus)
-            If activo IsNot Nothing AndAlso Not Valida(activo) Then Return False
+            If Not ValidaActivo() Then Return False
             Try
                 For Each g In Rejillas
                     g.UpdateData()
@@ -609,10 +614,11 @@ Namespace cablin
             Select Case Tecla
                 Case "1" : Almacena(False, False)
                 Case "2" : If Not F2ESP Then AbreVentana()
-                Case "6" : If Descartar() Then Limpia()
+                Case "6" : If ValidaActivo() AndAlso Descartar() Then Limpia()
                 Case "7" : Elimina()
                 Case "8"
                     ' With no unsaved work the screen is cleared first, so closing doesn't ask.
+                    If Not ValidaActivo() Then Return
                     If Not Modificado AndAlso Estado <> "S/I" Then Limpia()
                     If Formulario IsNot Nothing Then Formulario.Close()
             End Select
