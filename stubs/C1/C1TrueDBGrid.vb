@@ -210,6 +210,12 @@ Namespace C1.Win.C1TrueDBGrid
         Private _columnas As New C1DataColumnCollection
         Private _vistas As New Dictionary(Of C1DataColumn, C1DisplayColumn)
         Private _propBag As String
+        Private _origen As DataView
+        Private _filaAnterior As DataRow
+        ''' <summary>The row the C1 columns refer to while it is being checked (else the current row).</summary>
+        Friend FilaEnCurso As DataRowView
+        ''' <summary>Rows added by the user and not yet filled in.</summary>
+        Friend Nuevas As New HashSet(Of DataRow)
 
         Public Event ButtonClick(sender As Object, e As ColEventArgs)
         Public Event OnAddNew(sender As Object, e As EventArgs)
@@ -244,7 +250,7 @@ Namespace C1.Win.C1TrueDBGrid
             AllowUserToDeleteRows = False
             AllowUserToResizeRows = False
             RowHeadersWidth = 24
-            SelectionMode = DataGridViewSelectionMode.CellSelect
+            SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
             BackgroundColor = SystemColors.Window
         End Sub
 
@@ -254,23 +260,10 @@ Namespace C1.Win.C1TrueDBGrid
             End Get
         End Property
 
+        ''' <summary>Rows can be added: Down or Enter on the last row, Insert, or a double click below the rows.</summary>
         Public Property AllowAddNew As Boolean
-            Get
-                Return AllowUserToAddRows
-            End Get
-            Set(v As Boolean)
-                AllowUserToAddRows = v
-            End Set
-        End Property
-
+        ''' <summary>Rows can be deleted: Ctrl+Delete, or Delete with the row selected by its header.</summary>
         Public Property AllowDelete As Boolean
-            Get
-                Return AllowUserToDeleteRows
-            End Get
-            Set(v As Boolean)
-                AllowUserToDeleteRows = v
-            End Set
-        End Property
 
         Public Property AllowUpdate As Boolean
             Get
@@ -295,7 +288,7 @@ Namespace C1.Win.C1TrueDBGrid
                 Return RowTemplate.Height
             End Get
             Set(v As Integer)
-                RowTemplate.Height = Math.Max(v, 3)
+                RowTemplate.Height = Math.Max(v, 3) + 5
             End Set
         End Property
 
@@ -312,13 +305,13 @@ Namespace C1.Win.C1TrueDBGrid
 
         Public Sub SetDataBinding(Origen As Object, Miembro As String, MantenerColumnas As Boolean)
             If TypeOf Origen Is DataTable Then Origen = CType(Origen, DataTable).DefaultView
+            _origen = TryCast(Origen, DataView)
             DataSource = Origen
             CreaColumnas()
         End Sub
 
         Private Function Tabla() As DataTable
-            Dim dv = TryCast(DataSource, DataView)
-            Return If(dv Is Nothing, Nothing, dv.Table)
+            Return If(_origen Is Nothing, Nothing, _origen.Table)
         End Function
 
         ''' <summary>Builds the C1 columns and the shown columns from the PropBag and the bound data.</summary>
@@ -363,7 +356,7 @@ Namespace C1.Win.C1TrueDBGrid
                 dgc.Visible = Not c.Oculta
                 dgc.ReadOnly = c.SoloLectura
                 dgc.SortMode = If(AllowSort, DataGridViewColumnSortMode.Automatic, DataGridViewColumnSortMode.NotSortable)
-                If c.Ancho > 0 Then dgc.Width = c.Ancho Else dgc.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCellsExceptHeader
+                dgc.Width = If(c.Ancho > 0, c.Ancho, 100)
                 dgc.Tag = c
                 MyBase.Columns.Add(dgc)
             Next
@@ -384,38 +377,112 @@ Namespace C1.Win.C1TrueDBGrid
             Return MyBase.Columns(Indice).Tag
         End Function
 
-        ''' <summary>The current row's data; with Crear, a new row is started when there is none.</summary>
+        ''' <summary>The current row's data; with Crear, a new row is added when there is none.</summary>
         Friend Function FilaActual(Crear As Boolean) As DataRowView
+            If FilaEnCurso IsNot Nothing Then Return FilaEnCurso
             If CurrentRow IsNot Nothing AndAlso TypeOf CurrentRow.DataBoundItem Is DataRowView Then Return CurrentRow.DataBoundItem
-            Dim dv = TryCast(DataSource, DataView)
-            If Not Crear OrElse dv Is Nothing Then Return Nothing
-            Dim cm = CType(BindingContext(dv), CurrencyManager)
-            cm.AddNew()
-            Return cm.Current
+            If Crear AndAlso _origen IsNot Nothing Then Return AnadeFila()
+            Return Nothing
         End Function
 
-        ''' <summary>Commits the current row to the bound data.</summary>
-        Public Overridable Sub UpdateData()
+        ''' <summary>Adds a row to the bound data, makes it current and raises OnAddNew.</summary>
+        Friend Function AnadeFila() As DataRowView
             If IsCurrentCellInEditMode Then EndEdit()
-            Dim dv = TryCast(DataSource, DataView)
-            If dv IsNot Nothing Then CType(BindingContext(dv), CurrencyManager).EndCurrentEdit()
+            If CurrentRow IsNot Nothing AndAlso Not ValidaFila(CurrentRow.Index) Then Return Nothing
+            Dim fila = _origen.Table.NewRow()
+            _origen.Table.Rows.Add(fila)
+            Nuevas.Add(fila)
+            Dim i = Rows.Cast(Of DataGridViewRow).First(Function(r) CType(r.DataBoundItem, DataRowView).Row Is fila).Index
+            Dim col = MyBase.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso Not c.ReadOnly).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault
+            If col IsNot Nothing Then CurrentCell = Rows(i).Cells(col.Index)
+            RaiseEvent OnAddNew(Me, EventArgs.Empty)
+            Return CurrentRow.DataBoundItem
+        End Function
+
+        ''' <summary>Checks a row being left; False keeps it current.</summary>
+        Protected Overridable Function ValidaFila(Indice As Integer) As Boolean
+            Return True
+        End Function
+
+        ''' <summary>Commits the current cell and row to the bound data.</summary>
+        Public Sub UpdateData()
+            Confirma()
         End Sub
 
+        ''' <summary>Commits the current cell and row and drops added rows left empty; False when the row is refused.</summary>
+        Friend Function Confirma() As Boolean
+            If IsCurrentCellInEditMode Then EndEdit()
+            If CurrentRow IsNot Nothing AndAlso Not ValidaFila(CurrentRow.Index) Then Return False
+            For Each r In Nuevas
+                If r.RowState = DataRowState.Added Then r.Delete()
+            Next
+            Nuevas.Clear()
+            Return True
+        End Function
+
         ''' <summary>Deletes the current row.</summary>
-        Public Sub Delete()
+        Public Overridable Sub Delete()
             Dim fila = FilaActual(False)
             If fila IsNot Nothing Then fila.Delete()
+        End Sub
+
+        ''' <summary>Leaving a row checks it (ValidaFila); a refused row becomes current again.</summary>
+        Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
+            MyBase.OnCurrentCellChanged(e)
+            Dim actual = FilaActual(False)
+            Dim anterior = _filaAnterior
+            _filaAnterior = If(actual Is Nothing, Nothing, actual.Row)
+            If anterior Is Nothing OrElse anterior Is _filaAnterior Then Return
+            Dim r = Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(x) TypeOf x.DataBoundItem Is DataRowView AndAlso CType(x.DataBoundItem, DataRowView).Row Is anterior)
+            If r IsNot Nothing AndAlso Not ValidaFila(r.Index) Then BeginInvoke(New Action(Sub() CurrentCell = r.Cells(CurrentCell.ColumnIndex)))
+        End Sub
+
+        ''' <summary>Enter goes to the next usual column, then to the next row (adding one after the last);
+        ''' Insert or Down on the last row adds a row; Ctrl+Delete (or Delete on a selected row) deletes it.</summary>
+        Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+            Dim fila = FilaActual(False)
+            Dim ultima = CurrentRow Is Nothing OrElse CurrentRow.Index = Rows.Count - 1
+            Dim nueva = fila IsNot Nothing AndAlso Nuevas.Contains(fila.Row)
+            If e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None AndAlso AllowUpdate Then
+                If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return True
+                Dim cols = MyBase.Columns.Cast(Of DataGridViewColumn).Where(AddressOf EsUsual).OrderBy(Function(c) c.DisplayIndex).ToList
+                If CurrentCell Is Nothing OrElse cols.Count = 0 Then
+                    If AllowAddNew AndAlso Rows.Count = 0 Then AnadeFila()
+                    Return True
+                End If
+                Dim sig = cols.FirstOrDefault(Function(c) c.DisplayIndex > CurrentCell.OwningColumn.DisplayIndex)
+                If sig IsNot Nothing Then
+                    CurrentCell = CurrentRow.Cells(sig.Index)
+                ElseIf Not ultima Then
+                    CurrentCell = Rows(CurrentRow.Index + 1).Cells(cols(0).Index)
+                ElseIf AllowAddNew AndAlso Not nueva Then
+                    BeginInvoke(New Action(Sub() AnadeFila()))
+                End If
+            ElseIf AllowAddNew AndAlso AllowUpdate AndAlso Not IsCurrentCellInEditMode AndAlso (e.KeyCode = Keys.Insert OrElse (ultima AndAlso e.KeyCode = Keys.Down)) Then
+                If Not nueva Then BeginInvoke(New Action(Sub() AnadeFila()))
+            ElseIf AllowDelete AndAlso e.KeyCode = Keys.Delete AndAlso Not IsCurrentCellInEditMode AndAlso (e.Control OrElse SelectedRows.Count > 0) Then
+                Delete()
+            Else
+                Return MyBase.ProcessDataGridViewKey(e)
+            End If
+            Return True
+        End Function
+
+        ''' <summary>Whether Enter stops at a column.</summary>
+        Protected Overridable Function EsUsual(c As DataGridViewColumn) As Boolean
+            Return c.Visible AndAlso Not c.ReadOnly
+        End Function
+
+        Protected Overrides Sub OnDoubleClick(e As EventArgs)
+            MyBase.OnDoubleClick(e)
+            Dim p = PointToClient(Cursor.Position)
+            If AllowAddNew AndAlso AllowUpdate AndAlso HitTest(p.X, p.Y).Type = DataGridViewHitTestType.None Then AnadeFila()
         End Sub
 
         Protected Overrides Sub OnCellContentClick(e As DataGridViewCellEventArgs)
             MyBase.OnCellContentClick(e)
             Dim c = ColumnaDe(e.ColumnIndex)
             If e.RowIndex >= 0 AndAlso c IsNot Nothing AndAlso c.Boton Then RaiseEvent ButtonClick(Me, New ColEventArgs(e.ColumnIndex, Vista(c)))
-        End Sub
-
-        Protected Overrides Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
-            MyBase.OnUserAddedRow(e)
-            RaiseEvent OnAddNew(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnDataError(displayErrorDialogIfNoHandler As Boolean, e As DataGridViewDataErrorEventArgs)

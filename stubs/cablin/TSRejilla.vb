@@ -11,7 +11,10 @@ Namespace cablin
         Inherits C1TrueDBGrid
 
         Private _soloLectura As Boolean
+        ''' <summary>The row changed since it was last checked (AntesActualizarFila).</summary>
+        Private _filaTocada As DataRow
         Private _editada As C1DataColumn
+        Private _valorEditado As Object
         ''' <summary>The drop-downs that fill columns of this grid (tsDropDown.Rejilla).</summary>
         Friend Desplegables As New List(Of tsDropDown)
 
@@ -100,6 +103,14 @@ Namespace cablin
 
         ''' <summary>Puts a value into a column of the current row as an edit by the user would.</summary>
         Friend Function AsignaValor(Columna As C1DataColumn, Valor As Object) As Boolean
+            If Not Propone(Columna, Valor) Then Return False
+            Columna.Value = Valor
+            Cambiada(Columna)
+            Return True
+        End Function
+
+        ''' <summary>AntesActualizarColumna for a proposed value, which the handler may change; False when refused.</summary>
+        Private Function Propone(Columna As C1DataColumn, ByRef Valor As Object) As Boolean
             Dim anterior = Columna.Value
             Dim cancelar As Boolean
             Columna.Propuesto = Valor
@@ -109,11 +120,15 @@ Namespace cablin
             Finally
                 Columna.EnPropuesta = False
             End Try
-            If cancelar Then Return False
-            Columna.Value = Columna.Propuesto
-            RaiseEvent DespuesActualizarColumna(Me, Columna)
-            Return True
+            Valor = Columna.Propuesto
+            Return Not cancelar
         End Function
+
+        Private Sub Cambiada(Columna As C1DataColumn)
+            _filaTocada = FilaActual(False).Row
+            Nuevas.Remove(_filaTocada)
+            RaiseEvent DespuesActualizarColumna(Me, Columna)
+        End Sub
 
         Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
             Dim d = DesplegableActual()
@@ -131,10 +146,11 @@ Namespace cablin
 
         Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
             MyBase.OnCellValidating(e)
+            _editada = Nothing
             Dim c = ColumnaDe(e.ColumnIndex)
-            If c Is Nothing OrElse Not IsCurrentCellInEditMode OrElse Not IsCurrentCellDirty Then Return
             Dim fila = FilaActual(False)
-            If fila Is Nothing OrElse c.DataField = "" Then Return
+            If c Is Nothing OrElse fila Is Nothing OrElse c.DataField = "" OrElse Not IsCurrentCellInEditMode OrElse
+               Convert.ToString(e.FormattedValue) = Convert.ToString(CurrentCell.FormattedValue) Then Return
             Dim tipo = fila.Row.Table.Columns(c.DataField).DataType
             Dim nuevo As Object = e.FormattedValue
             Try
@@ -144,19 +160,40 @@ Namespace cablin
                 e.Cancel = True
                 Return
             End Try
-            ' The edit is taken over here: the value goes into the row through AsignaValor.
-            CancelEdit()
-            EndEdit()
-            AsignaValor(c, nuevo)
+            If Not Propone(c, nuevo) Then
+                e.Cancel = True
+                Return
+            End If
+            _editada = c
+            _valorEditado = nuevo
         End Sub
 
-        Protected Overrides Sub OnRowValidating(e As DataGridViewCellCancelEventArgs)
-            MyBase.OnRowValidating(e)
-            If e.RowIndex < 0 OrElse e.RowIndex >= Rows.Count Then Return
-            Dim fila = TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView)
-            If fila Is Nothing OrElse Not (fila.IsNew OrElse fila.IsEdit) Then Return
+        Protected Overrides Sub OnCellEndEdit(e As DataGridViewCellEventArgs)
+            MyBase.OnCellEndEdit(e)
+            Dim c = _editada
+            _editada = Nothing
+            If c Is Nothing OrElse ColumnaDe(e.ColumnIndex) IsNot c Then Return
+            ' The value accepted in OnCellValidating (maybe changed by AntesActualizarColumna) is the one stored.
+            If Not Equals(c.Value, _valorEditado) Then c.Value = _valorEditado
+            Cambiada(c)
+        End Sub
+
+        ''' <summary>Leaving a changed row: AntesActualizarFila and the required columns. An added row left untouched is dropped.</summary>
+        Protected Overrides Function ValidaFila(Indice As Integer) As Boolean
+            If Indice < 0 OrElse Indice >= Rows.Count Then Return True
+            Dim fila = TryCast(Rows(Indice).DataBoundItem, DataRowView)
+            If fila Is Nothing Then Return True
+            If fila.Row IsNot _filaTocada Then
+                If Nuevas.Contains(fila.Row) Then BeginInvoke(New Action(Sub() If Nuevas.Remove(fila.Row) AndAlso fila.Row IsNot _filaTocada Then fila.Delete()))
+                Return True
+            End If
             Dim cancelar As Boolean
-            RaiseEvent AntesActualizarFila(Me, cancelar)
+            FilaEnCurso = fila
+            Try
+                RaiseEvent AntesActualizarFila(Me, cancelar)
+            Finally
+                FilaEnCurso = Nothing
+            End Try
             If Not cancelar Then
                 For Each campo In Lista(CamposObligatorios)
                     If fila.Row.Table.Columns.Contains(campo) AndAlso Convert.ToString(fila(campo)).Trim = "" Then
@@ -166,21 +203,28 @@ Namespace cablin
                     End If
                 Next
             End If
-            e.Cancel = cancelar
-        End Sub
+            If Not cancelar Then
+                _filaTocada = Nothing
+                Nuevas.Remove(fila.Row)
+            End If
+            Return Not cancelar
+        End Function
 
-        Protected Overrides Sub OnUserDeletingRow(e As DataGridViewRowCancelEventArgs)
-            MyBase.OnUserDeletingRow(e)
+        ''' <summary>Deletes the current row: AntesEliminar, then DespuesEliminar.</summary>
+        Public Overrides Sub Delete()
+            If FilaActual(False) Is Nothing Then Return
             Dim cancelar As Boolean
-            CurrentCell = e.Row.Cells.Cast(Of DataGridViewCell).FirstOrDefault(Function(x) x.Visible)
             RaiseEvent AntesEliminar(Me, cancelar)
-            e.Cancel = cancelar
-        End Sub
-
-        Protected Overrides Sub OnUserDeletedRow(e As DataGridViewRowEventArgs)
-            MyBase.OnUserDeletedRow(e)
+            If cancelar Then Return
+            If FilaActual(False).Row Is _filaTocada Then _filaTocada = Nothing
+            MyBase.Delete()
             RaiseEvent DespuesEliminar(Me)
         End Sub
+
+        Protected Overrides Function EsUsual(c As DataGridViewColumn) As Boolean
+            Dim dc As C1DataColumn = c.Tag
+            Return MyBase.EsUsual(c) AndAlso Not Lista(CamposNoUsuales).Any(Function(x) String.Equals(x, dc.DataField, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(x, dc.Caption, StringComparison.OrdinalIgnoreCase))
+        End Function
 
         ''' <summary>Items of a list of columns separated by | or ,.</summary>
         Friend Shared Function Lista(Texto As String) As String()

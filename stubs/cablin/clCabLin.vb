@@ -108,10 +108,13 @@ Namespace cablin
                     Dim t = dsDatos.Tables(lin)
                     For Each dc As DataColumn In t.Columns
                         dc.ReadOnly = False
+                        dc.AllowDBNull = True
                         If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                     Next
+                    Dim crel = Etiqueta(g.Tag, "CREL"), crec = Etiqueta(g.Tag, "CREC")
+                    AddHandler t.TableNewRow, Sub(s, e) If drCabeceraActual IsNot Nothing AndAlso t.Columns.Contains(crel) Then e.Row(crel) = drCabeceraActual(crec)
                     g.LanzaDespuesFillSchema(ad, dsDatos)
-                    g.SetDataBinding(t.DefaultView, "", True)
+                    g.SetDataBinding(New DataView(t), "", True)
                 Next
             End If
             Dim tsf = TryCast(Host, tsFormulario)
@@ -424,13 +427,16 @@ Namespace cablin
         Private Sub CargaLineas(Vacias As Boolean)
             For Each g In Rejillas.Where(Function(x) Etiqueta(x.Tag, "LIN") <> "")
                 Dim t = dsDatos.Tables(Etiqueta(g.Tag, "LIN"))
+                g.DataSource = Nothing
                 t.Clear()
-                If Vacias Then Continue For
-                Dim ad As New MySqlDataAdapter(ConsultaLineas(g), bdConexion)
-                ad.SelectCommand.Parameters.AddWithValue("@crec", drCabeceraActual(Etiqueta(g.Tag, "CREC")))
-                ad.Fill(t)
-                g.LanzaDespuesFill(ad, dsDatos)
-                t.AcceptChanges()
+                If Not Vacias Then
+                    Dim ad As New MySqlDataAdapter(ConsultaLineas(g), bdConexion)
+                    ad.SelectCommand.Parameters.AddWithValue("@crec", drCabeceraActual(Etiqueta(g.Tag, "CREC")))
+                    ad.Fill(t)
+                    g.LanzaDespuesFill(ad, dsDatos)
+                    t.AcceptChanges()
+                End If
+                g.SetDataBinding(New DataView(t), "", True)
             Next
         End Sub
 
@@ -477,9 +483,7 @@ Namespace cablin
             If Anulado OrElse Not (Estado = "NUEVO" OrElse Estado = "EXISTE") Then Return False
             If Not ValidaActivo() Then Return False
             Try
-                For Each g In Rejillas
-                    g.UpdateData()
-                Next
+                If Rejillas.Any(Function(g) Not g.Confirma()) Then Return False
                 For Each c In Controles
                     Dim dc = ColumnaDe(c)
                     If dc IsNot Nothing AndAlso Not EsClave(c) Then
@@ -571,9 +575,7 @@ Namespace cablin
 
         ''' <summary>Empties the controls and lines and sets "S/I".</summary>
         Private Sub Limpia()
-            For Each t As DataTable In dsDatos.Tables
-                t.Clear()
-            Next
+            If dtCabecera IsNot Nothing Then CargaLineas(True)
             If dtCabecera IsNot Nothing Then dtCabecera.Clear()
             drCabeceraActual = Nothing
             For Each c In Controles
