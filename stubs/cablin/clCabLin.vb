@@ -180,6 +180,7 @@ Namespace cablin
                 End Using
                 For Each dc As DataColumn In t.Columns
                     dc.ReadOnly = False
+                    If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                 Next
                 Esquemas(Nombre) = t
             End If
