@@ -5,6 +5,16 @@ Namespace tsl5.Datos
     <Serializable>
     Public Class BBDD
         Inherits norbeno.Datos.BBDD
+
+        ' Files that import both tsl5 and tsl5.Datos and call "bbdd.X" reach these (see stubs/tsl5/bbdd.vb).
+        Public Shared Function GeneraConnectionStringMySQL(Servidor As String, BaseDatos As String, Usuario As String, Password As String,
+                                                           Puerto As Integer, Timeout As Integer) As String
+            Return Global.tsl5.bbdd.GeneraConnectionStringMySQL(Servidor, BaseDatos, Usuario, Password, Puerto, Timeout)
+        End Function
+
+        Public Shared Function FechaMySQL(Fecha As Date) As String
+            Return Global.tsl5.bbdd.FechaMySQL(Fecha)
+        End Function
     End Class
 
     <Serializable>
