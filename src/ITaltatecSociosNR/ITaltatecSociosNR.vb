@@ -2,13 +2,15 @@ Namespace Global.ITaltatecSociosNR
 
     ''' <summary>
     ''' Servicio del servidor de la asociación, al que el cliente llega por .NET Remoting con
-    ''' tsl5.Rutinas.ObtieneObjetoServicioNR. Lo implementa ProcesosServidorTaltatecSocios.
+    ''' tsl5.Rutinas.ObtieneObjetoServicioNR. Es una clase (frmSocios.vb la importa) que implementa
+    ''' ProcesosServidorTaltatecSocios.
     ''' </summary>
-    Public Interface ITaltatecSociosNR
+    Public MustInherit Class ITaltatecSociosNR
+        Inherits MarshalByRefObject
 
         ''' <summary>Devuelve el contenido del fichero guardado en ficheros y su nombre.</summary>
-        Function ObtieneFichero(ByVal idFichero As Integer, ByRef NombreFichero As String) As Byte()
+        Public MustOverride Function ObtieneFichero(ByVal idFichero As Integer, ByRef NombreFichero As String) As Byte()
 
-    End Interface
+    End Class
 
 End Namespace

@@ -7,8 +7,7 @@ Namespace Global.ProcesosServidorTaltatecSocios
     ''' base de datos con la que trabaja; la fija quien lo aloja antes de registrarlo.
     ''' </summary>
     Public Class ProcesosServidorTaltatecSocios
-        Inherits MarshalByRefObject
-        Implements ITaltatecSociosNR.ITaltatecSociosNR
+        Inherits ITaltatecSociosNR.ITaltatecSociosNR
 
         Public Shared BaseDatos As tsl5.Datos.BBDD
 
@@ -22,7 +21,7 @@ Namespace Global.ProcesosServidorTaltatecSocios
             Return Nothing
         End Function
 
-        Public Function ObtieneFichero(ByVal idFichero As Integer, ByRef NombreFichero As String) As Byte() Implements ITaltatecSociosNR.ITaltatecSociosNR.ObtieneFichero
+        Public Overrides Function ObtieneFichero(ByVal idFichero As Integer, ByRef NombreFichero As String) As Byte()
             Using cn As MySqlConnection = Conexion()
                 Dim cmd As New MySqlCommand("select Fichero, NombreFichero from ficheros where idFichero=@id", cn)
                 cmd.Parameters.AddWithValue("@id", idFichero)
