@@ -27,7 +27,7 @@ Public Class frmPasarAlCobro
     ''' </summary>
     ''' <remarks></remarks>
     Dim bdTaltatecSocios As New MySql.Data.MySqlClient.MySqlConnection
-    Private WithEvents tlbBarraGenerica As New ProcesosClienteTaltatecSocios.ucBarraGenerica
+    Private WithEvents tlbBarraGenerica As New Global.ProcesosClienteTaltatecSocios.ucBarraGenerica
     Public WithEvents clCab As cablin.clCabLin
     Public tp As New TabPage("Pasar al cobro recibos devueltos")
     Dim ds As New DataSet

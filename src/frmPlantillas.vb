@@ -90,15 +90,15 @@ Public Class frmPlantillas
     Private Sub clCab_InicializaVentanas(ByVal Campo As String) Handles clCab.InicializaVentanas
         Select Case Campo.ToUpper
             Case "CODIGO"
-                clCab.AnadeVentanas("Codigo", New ProcesosClienteTaltatecSocios.frmVDDPlantillas, bdTaltatecSocios, "*", "Plantillas", "Descripcion", "", "Codigo", False, Nothing)
+                clCab.AnadeVentanas("Codigo", New Global.ProcesosClienteTaltatecSocios.frmVDDPlantillas, bdTaltatecSocios, "*", "Plantillas", "Descripcion", "", "Codigo", False, Nothing)
             Case "N-E:TIPOPLANTILLA"
-                clCab.AnadeVentanas("N-E:TipoPlantilla", New ProcesosClienteTaltatecSocios.frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "Descripcion", "Grupo='TIPPLA'", "Descripcion", False, Nothing)
+                clCab.AnadeVentanas("N-E:TipoPlantilla", New Global.ProcesosClienteTaltatecSocios.frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "Descripcion", "Grupo='TIPPLA'", "Descripcion", False, Nothing)
 
             Case "N-E:GRUPOPLANTILLA"
-                clCab.AnadeVentanas("N-E:GrupoPlantilla", New ProcesosClienteTaltatecSocios.frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "Descripcion", "Grupo='GRUPLA'", "Descripcion", False, Nothing)
+                clCab.AnadeVentanas("N-E:GrupoPlantilla", New Global.ProcesosClienteTaltatecSocios.frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "Descripcion", "Grupo='GRUPLA'", "Descripcion", False, Nothing)
 
             Case "LIN:PARAMETROSPLANTILLAS"
-                clCab.AnadeVentanas("Plantilla", New ProcesosClienteTaltatecSocios.frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "Descripcion", "Grupo='TIPPAR'", "Descripcion", False, tsddTipoParametro)
+                clCab.AnadeVentanas("Plantilla", New Global.ProcesosClienteTaltatecSocios.frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "Descripcion", "Grupo='TIPPAR'", "Descripcion", False, tsddTipoParametro)
 
         End Select
 
