@@ -51,7 +51,8 @@ Public Class Anfitrion
 
         Text = "Socios"
         IsMdiContainer = True
-        WindowState = FormWindowState.Maximized
+        StartPosition = FormStartPosition.Manual
+        Bounds = Screen.PrimaryScreen.WorkingArea
         Dim Menu As New MenuStrip
         Dim mFormularios As New ToolStripMenuItem("Formularios")
         For Each Nombre As String In Formularios

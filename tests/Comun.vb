@@ -1,0 +1,119 @@
+Imports System.IO
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' The test database (asajasocios on 127.0.0.1:3308, loaded fresh by tests/ejecutar.sh) and the
+''' configuration, connection and session data the host hands to the plug-in.
+''' </summary>
+Public Module Sesion
+    Public ReadOnly Raiz As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", ".."))
+    Public dcn As New tsl5.Datos.DatosConexionCliente
+    Public dcfg As New tsl5.Datos.DatosConfiguracionCliente
+    Public dsc As New tsl5.Datos.DatosSesionCliente With {.idUsuario = 1}
+
+    Sub New()
+        dcn.BasesDatos.Add(New tsl5.Datos.BBDD With {.Servidor = "127.0.0.1", .Puerto = 3308, .DataBase = "asajasocios", .Usuario = "socios", .Password = "socios"})
+        dcfg.ConstantesCliente.RutaTmp = Path.GetTempPath
+    End Sub
+
+    ''' <summary>Reloads asajasocios from the shipped schema and the test data.</summary>
+    Public Sub ReiniciaBaseDatos()
+        Using cn As New MySqlConnection("server=127.0.0.1;port=3308;user id=socios;password=socios;SslMode=None;AllowUserVariables=True;CharSet=utf8mb4")
+            cn.Open()
+            Call New MySqlCommand("DROP DATABASE IF EXISTS asajasocios; CREATE DATABASE asajasocios CHARACTER SET utf8mb4; USE asajasocios;", cn).ExecuteNonQuery()
+            For Each Fichero In {"src/BaseDeDatos/asajasocios.sql", "tests/datos/socios.sql"}
+                Call New MySqlScript(cn, File.ReadAllText(Path.Combine(Raiz, Fichero))).Execute()
+            Next
+        End Using
+    End Sub
+
+    Public Function Conexion() As MySqlConnection
+        Dim cn As New MySqlConnection("server=127.0.0.1;port=3308;database=asajasocios;user id=socios;password=socios;SslMode=None;CharSet=utf8mb4")
+        cn.Open()
+        Return cn
+    End Function
+
+    Public Function Valor(ByVal Sql As String) As Object
+        Using cn = Conexion()
+            Return New MySqlCommand(Sql, cn).ExecuteScalar
+        End Using
+    End Function
+
+    Public Sub Ejecuta(ByVal Sql As String)
+        Using cn = Conexion()
+            Call New MySqlCommand(Sql, cn).ExecuteNonQuery()
+        End Using
+    End Sub
+End Module
+
+''' <summary>
+''' Answers the modal windows (message boxes, dialogs) that open while an action runs: each handler
+''' in turn gets the next window that opens, with its text, and closes or works it.
+''' </summary>
+Public Class Dialogos
+    Public ReadOnly Vistos As New List(Of String)
+    Private ReadOnly Pendientes As New Queue(Of Action(Of Form))
+    Private ReadOnly Conocidos As New HashSet(Of Form)
+
+    Public Function Luego(ByVal Manejador As Action(Of Form)) As Dialogos
+        Pendientes.Enqueue(Manejador)
+        Return Me
+    End Function
+
+    ''' <summary>Runs the action; every window that opens meanwhile goes to the next handler, or is closed.</summary>
+    Public Sub Ejecuta(ByVal Accion As Action)
+        For Each f As Form In Application.OpenForms
+            Conocidos.Add(f)
+        Next
+        Dim Reloj As New Timer With {.Interval = 150}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                       If Conocidos.Add(f) AndAlso f.Modal Then
+                                           Vistos.Add(Texto(f))
+                                           If Pendientes.Count > 0 Then Pendientes.Dequeue()(f) Else f.Close()
+                                       End If
+                                   Next
+                               End Sub
+        Reloj.Start()
+        Try
+            Accion()
+        Finally
+            Reloj.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>The window's title and every text it shows (also the text a message box keeps in its fields).</summary>
+    Public Shared Function Texto(ByVal f As Control) As String
+        Dim t As String = f.Text
+        For Each c As Control In f.Controls
+            t &= vbLf & Texto(c)
+        Next
+        If TypeOf f Is Form Then
+            For Each Campo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+                If Campo.FieldType Is GetType(String) Then t &= vbLf & CStr(Campo.GetValue(f))
+            Next
+        End If
+        Return t
+    End Function
+
+    ''' <summary>Presses the button whose text holds Texto (e.g. "Sí", "No", "OK").</summary>
+    Public Shared Sub Pulsa(ByVal f As Form, ByVal Texto As String)
+        For Each b In Botones(f)
+            If b.Text.Replace("&", "").Contains(Texto) Then
+                b.PerformClick()
+                Return
+            End If
+        Next
+        f.Close()
+    End Sub
+
+    Private Shared Function Botones(ByVal c As Control) As IEnumerable(Of Button)
+        Dim l As New List(Of Button)
+        For Each h As Control In c.Controls
+            If TypeOf h Is Button Then l.Add(h)
+            l.AddRange(Botones(h))
+        Next
+        Return l
+    End Function
+End Class
