@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' The test database (asajasocios on 127.0.0.1:3308, loaded fresh by tests/ejecutar.sh) and the
+''' The test database (asajasocios on 127.0.0.1:3308 or $PUERTO_PRUEBAS, loaded fresh by tests/ejecutar.sh) and the
 ''' configuration, connection and session data the host hands to the plug-in.
 ''' </summary>
 Public Module Sesion
@@ -11,15 +11,16 @@ Public Module Sesion
     Public dcn As New tsl5.Datos.DatosConexionCliente
     Public dcfg As New tsl5.Datos.DatosConfiguracionCliente
     Public dsc As New tsl5.Datos.DatosSesionCliente With {.idUsuario = 1}
+    Public ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("PUERTO_PRUEBAS"), "3308")
 
     Sub New()
-        dcn.BasesDatos.Add(New tsl5.Datos.BBDD With {.Servidor = "127.0.0.1", .Puerto = 3308, .DataBase = "asajasocios", .Usuario = "socios", .Password = "socios"})
+        dcn.BasesDatos.Add(New tsl5.Datos.BBDD With {.Servidor = "127.0.0.1", .Puerto = CInt(Puerto), .DataBase = "asajasocios", .Usuario = "socios", .Password = "socios"})
         dcfg.ConstantesCliente.RutaTmp = Path.GetTempPath
     End Sub
 
     ''' <summary>Reloads asajasocios from the shipped schema and the test data.</summary>
     Public Sub ReiniciaBaseDatos()
-        Using cn As New MySqlConnection("server=127.0.0.1;port=3308;user id=socios;password=socios;SslMode=None;AllowUserVariables=True;CharSet=utf8mb4")
+        Using cn As New MySqlConnection("server=127.0.0.1;port=" & Puerto & ";user id=socios;password=socios;SslMode=None;AllowUserVariables=True;CharSet=utf8mb4")
             cn.Open()
             Call New MySqlCommand("DROP DATABASE IF EXISTS asajasocios; CREATE DATABASE asajasocios CHARACTER SET utf8mb4; USE asajasocios;", cn).ExecuteNonQuery()
             For Each Fichero In {"src/BaseDeDatos/asajasocios.sql", "tests/datos/socios.sql"}
@@ -29,7 +30,7 @@ Public Module Sesion
     End Sub
 
     Public Function Conexion() As MySqlConnection
-        Dim cn As New MySqlConnection("server=127.0.0.1;port=3308;database=asajasocios;user id=socios;password=socios;SslMode=None;CharSet=utf8mb4")
+        Dim cn As New MySqlConnection("server=127.0.0.1;port=" & Puerto & ";database=asajasocios;user id=socios;password=socios;SslMode=None;CharSet=utf8mb4")
         cn.Open()
         Return cn
     End Function
