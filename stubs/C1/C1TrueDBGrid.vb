@@ -86,7 +86,8 @@ Namespace C1.Win.C1TrueDBGrid
             Get
                 If EnPropuesta Then Return Propuesto
                 Dim fila = Grid.FilaActual(False)
-                If fila Is Nothing OrElse DataField = "" OrElse Not fila.Row.Table.Columns.Contains(DataField) Then Return DBNull.Value
+                ' With no row (or no data behind the column) the value is empty.
+                If fila Is Nothing OrElse DataField = "" OrElse Not fila.Row.Table.Columns.Contains(DataField) Then Return ""
                 Return fila(DataField)
             End Get
             Set(v As Object)
