@@ -306,7 +306,14 @@ Namespace C1.Win.C1Input
             If Not _abierto Then Return
             _abierto = False
             Hide()
-            If _propietario IsNot Nothing AndAlso _propietario.CanFocus Then _propietario.Focus()
+            If _propietario Is Nothing Then Return
+            Dim f = TryCast(_propietario.TopLevelControl, Form)
+            If f IsNot Nothing Then f.Activate()
+            Dim c As Control = _propietario
+            Do While c IsNot Nothing AndAlso Not c.CanFocus
+                c = c.Parent
+            Loop
+            If c IsNot Nothing Then c.Focus()
         End Sub
 
         Protected Overrides Sub OnDeactivate(e As EventArgs)

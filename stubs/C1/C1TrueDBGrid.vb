@@ -444,7 +444,10 @@ Namespace C1.Win.C1TrueDBGrid
             Dim fila = FilaActual(False)
             Dim ultima = CurrentRow Is Nothing OrElse CurrentRow.Index = Rows.Count - 1
             Dim nueva = fila IsNot Nothing AndAlso Nuevas.Contains(fila.Row)
-            If e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None AndAlso AllowUpdate Then
+            If e.KeyCode = Keys.Enter AndAlso Not AllowUpdate Then
+                ' A read-only grid (a lookup list) stays on the row, which Enter chooses.
+                Return True
+            ElseIf e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None Then
                 If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return True
                 Dim cols = MyBase.Columns.Cast(Of DataGridViewColumn).Where(AddressOf EsUsual).OrderBy(Function(c) c.DisplayIndex).ToList
                 If CurrentCell Is Nothing OrElse cols.Count = 0 Then
