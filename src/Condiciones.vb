@@ -41,13 +41,13 @@ Public Class Condiciones
 
 #End Region
 
-#Region "BAJA"
+#Region "BAJAS"
 
-    Public Sub Apertura_BAJA(ByVal frm As frmVDDValoresBusqueda)
+    Public Sub Apertura_BAJAS(ByVal frm As frmVDDValoresBusqueda)
         Muestra(frm, New ucBAJA)
     End Sub
 
-    Public Sub Aceptar_BAJA(ByVal frm As frmVDDValoresBusqueda, ByRef Mensaje As String)
+    Public Sub Aceptar_BAJAS(ByVal frm As frmVDDValoresBusqueda, ByRef Mensaje As String)
         Dim uc As ucBAJA = frm.Controls("UC")
         Dim d As New Bajas With {.Inicial = FechaDe(uc.FechaInicial), .Final = FechaDe(uc.FechaFinal)}
         Dim Texto = "Bajas" & TextoRango(d.Inicial, d.Final)
@@ -60,7 +60,7 @@ Public Class Condiciones
         Guarda(frm, d, Texto)
     End Sub
 
-    Public Function MYSQL_BAJA(ByVal Linea As DataRow) As String
+    Public Function MYSQL_BAJAS(ByVal Linea As DataRow) As String
         Dim d As Bajas = Lee(Of Bajas)(Linea)
         Return ObtieneSqlEntidadesInicial("entidades.FechaBaja is not null" & SqlRango("entidades.FechaBaja", d.Inicial, d.Final) &
             If(d.idCausa = 0, "", " and entidades.idcausabaja=" & d.idCausa))
