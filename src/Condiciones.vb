@@ -235,7 +235,7 @@ Public Class Condiciones
 
     Public Sub Apertura_ORGANOSDIRECTIVOS(ByVal frm As frmVDDValoresBusqueda)
         Dim uc As New ucORGANOSDIRECTIVOS
-        uc.dtOrganos = Lista(frm, "select idorgano as Codigo, Descripcion from organosdirectivos order by Descripcion")
+        uc.dtOrganos = Lista(frm, "select idorgano, Descripcion from organosdirectivos order by Descripcion")
         uc.tsrejOrganos.SetDataBinding(uc.dtOrganos, "", True)
         Muestra(frm, uc)
     End Sub
@@ -248,7 +248,7 @@ Public Class Condiciones
         If Filas.Length = 0 Then Mensaje = "Debe seleccionar algún órgano directivo" : Return
         Mensaje = LeeLugar(uc, d)
         If Mensaje <> "" Then Return
-        d.idOrganos = String.Join(",", Filas.Select(Function(f) f("Codigo").ToString))
+        d.idOrganos = String.Join(",", Filas.Select(Function(f) f(1).ToString))
         d.NombreOrganos = String.Join(", ", Filas.Select(Function(f) f("Descripcion").ToString))
         Guarda(frm, d, d.NombreOrganos & If(d.Seleccion = "", "", " en " & TextoLugar(d)))
     End Sub
@@ -264,7 +264,7 @@ Public Class Condiciones
 #Region "TIPOS INFORMACION y MIEMBROS DE (ucSELECCION)"
 
     Public Sub Apertura_TIPOSINFORMACION(ByVal frm As frmVDDValoresBusqueda)
-        Seleccion(frm, "select idenumeracion as Codigo, Descripcion from enumeraciones where Grupo='TIPIAR' order by Descripcion", "Seleccione tipos de información")
+        Seleccion(frm, "select idenumeracion, Descripcion from enumeraciones where Grupo='TIPIAR' order by Descripcion", "Seleccione tipos de información")
     End Sub
 
     Public Sub Aceptar_TIPOSINFORMACION(ByVal frm As frmVDDValoresBusqueda, ByRef Mensaje As String)
@@ -280,7 +280,7 @@ Public Class Condiciones
     End Function
 
     Public Sub Apertura_MIEMBROSDE(ByVal frm As frmVDDValoresBusqueda)
-        Seleccion(frm, "select distinct entidades.CodigoEntidad as Codigo, entidades.RazonSocial as Descripcion from entidadesrelacionadas " &
+        Seleccion(frm, "select distinct entidades.CodigoEntidad, entidades.RazonSocial as Descripcion from entidadesrelacionadas " &
             "inner join entidades on entidades.CodigoEntidad=entidadesrelacionadas.CodigoEntidadPadre order by entidades.RazonSocial", "Seleccione las entidades de las que son miembros")
     End Sub
 
@@ -310,7 +310,7 @@ Public Class Condiciones
         uc.tsrejTiposInformacion.UpdateData()
         Dim Filas = uc.dt.Select("Seleccionar=True")
         If Filas.Length = 0 Then Mensaje = "Debe seleccionar alguna fila" : Return False
-        Codigos = String.Join(",", Filas.Select(Function(f) f("Codigo").ToString))
+        Codigos = String.Join(",", Filas.Select(Function(f) f(1).ToString))
         Descripciones = String.Join(", ", Filas.Select(Function(f) f("Descripcion").ToString))
         Return True
     End Function
@@ -456,7 +456,7 @@ Public Class Condiciones
         Return New MySqlConnection(tsl5.bbdd.GeneraConnectionStringMySQL(b.Servidor, b.DataBase, b.Usuario, b.Password, b.Puerto, 60))
     End Function
 
-    ''' <summary>Filas para marcar (Seleccionar, Codigo, Descripcion).</summary>
+    ''' <summary>Filas para marcar: Seleccionar, el código y Descripcion.</summary>
     Private Shared Function Lista(ByVal frm As frmVDDValoresBusqueda, ByVal Sql As String) As DataTable
         Dim dt As New DataTable
         dt.Columns.Add("Seleccionar", GetType(Boolean)).DefaultValue = False
