@@ -5,7 +5,8 @@
 ' F7 delete, F8 close), registers the lookup windows, and checks the user's permissions.
 ' Tag keys read: IND order, NBD column ("N-E:" = not in the table), CIN key, BCO "O" = required,
 ' USC:0 skipped by Enter, VIN:HOY today on new records, ENTER:E Enter stays in the field, LIN/LINBD
-' lines table, CREL/CREC link column (lines/header); on the host: APSB:S no table, F2ESP:S own F2.
+' lines table, CREL/CREC link column (lines/header); on the host: APSB:S no table, F2ESP:S own F2;
+' SIG/LSIG/CSEP/PSIG a key drawn from a counter (see ClaveSiguiente).
 Imports System.Data.Common
 Imports C1.Win.C1Input
 Imports MySql.Data.MySqlClient
@@ -331,6 +332,7 @@ Namespace cablin
 
         ''' <summary>Accepts a control's value and moves to the next usual control (IND order, USC not 0).</summary>
         Private Sub Siguiente(c As Control)
+            If EsClave(c) AndAlso Etiqueta(c.Tag, "SIG") <> "" AndAlso Vacio(ValorControl(c)) AndAlso Not Modificado Then PonValorControl(c, ClaveSiguiente(c))
             If Not Valida(c) Then Return
             Dim i = Orden.IndexOf(c)
             For Each s In Orden.Skip(i + 1)
@@ -519,6 +521,9 @@ Namespace cablin
                 Dim cancelar As Boolean
                 RaiseEvent AntesDeAlmacenarCabecera(cancelar, Simulacion)
                 If cancelar Then Return False
+                For Each c In Controles.Where(Function(x) EsClave(x) AndAlso Etiqueta(x.Tag, "SIG") <> "" AndAlso Vacio(drCabeceraActual(Nbd(x))))
+                    drCabeceraActual(Nbd(c)) = ClaveSiguiente(c)
+                Next
                 If Not Simulacion Then GrabaTabla(dtCabecera, Tabla)
                 For Each g In Rejillas.Where(Function(x) Etiqueta(x.Tag, "LIN") <> "")
                     Dim t = dsDatos.Tables(Etiqueta(g.Tag, "LIN"))
@@ -540,6 +545,24 @@ Namespace cablin
             Next
             MueveCursor()
             Return True
+        End Function
+
+        ''' <summary>
+        ''' The next free key of a key field tagged SIG (Enter on it left empty, or saving a new record
+        ''' without it): counter SIG of constantesl advanced and stored, as LSIG digits after the prefix, the
+        ''' part after the dot of PSIG, and the separator CSEP ("SIG:K.ENT|LSIG:6|CSEP:-|PSIG:ENT.E": E-000042).
+        ''' </summary>
+        Private Function ClaveSiguiente(c As Control) As String
+            Dim psig = Etiqueta(c.Tag, "PSIG")
+            Dim prefijo = If(psig = "", "", psig.Substring(psig.LastIndexOf("."c) + 1) & Etiqueta(c.Tag, "CSEP"))
+            Dim avanza As New MySqlCommand("UPDATE constantesl SET VAN = VAN + 1 WHERE COD = @c; SELECT VAN FROM constantesl WHERE COD = @c", bdConexion)
+            avanza.Parameters.AddWithValue("@c", Etiqueta(c.Tag, "SIG"))
+            Dim existe As New MySqlCommand("SELECT COUNT(*) FROM `" & Tabla & "` WHERE `" & Nbd(c) & "` = @v", bdConexion)
+            existe.Parameters.Add("@v", MySqlDbType.VarChar)
+            Do
+                existe.Parameters("@v").Value = prefijo & avanza.ExecuteScalar().ToString.PadLeft(CInt(Val(Etiqueta(c.Tag, "LSIG"))), "0"c)
+            Loop While CLng(existe.ExecuteScalar()) > 0
+            Return existe.Parameters("@v").Value
         End Function
 
         ''' <summary>Deletes the current record and its lines after asking.</summary>
