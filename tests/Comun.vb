@@ -118,3 +118,75 @@ Public Class Dialogos
         Return l
     End Function
 End Class
+
+' ---------------------------------------------------------------- screens opened as the host opens them
+''' <summary>The host's main window as the plug-in reaches it: an MDI parent with a public tcFormularios.</summary>
+Public Class Anfitrion
+    Inherits Form
+    Public tcFormularios As New TabControl With {.Dock = DockStyle.Top, .Height = 24}
+
+    Public Sub New()
+        IsMdiContainer = True
+        Size = New Drawing.Size(1500, 950)
+        Controls.Add(tcFormularios)
+        Show()
+    End Sub
+
+    ''' <summary>Opens a form of the plug-in as the host does: its fields, its tab, MdiParent, Show.</summary>
+    Public Function Abre(Of T As Form)() As T
+        Dim f As Object = Activator.CreateInstance(GetType(T), True)
+        f.dcfg = dcfg
+        f.dcn = dcn
+        f.dsc = dsc
+        f.OtrosParametros = ""
+        tcFormularios.TabPages.Add(f.tp)
+        f.MdiParent = Me
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Closes the windows without the questions of the forms (their state goes to "S/I" first).</summary>
+    Public Sub Cierra()
+        For Each f As Object In MdiChildren
+            Try
+                f.clCab.Estado = "S/I"
+            Catch
+            End Try
+        Next
+        Close()
+        Dispose()
+    End Sub
+End Class
+
+''' <summary>The keyboard: a key goes to the form first (KeyPreview), then to the control.</summary>
+Public Module Teclado
+    Public Sub Pulsa(ByVal c As Control, ByVal Tecla As Keys)
+        Dim e As New KeyEventArgs(Tecla)
+        Dim f = c.FindForm
+        If f IsNot Nothing AndAlso f IsNot c AndAlso f.KeyPreview Then Lanza(f, e)
+        If Not e.Handled Then Lanza(c, e)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Puts a value into a control (a text box's text, or a date or number editor's value) and presses Enter.</summary>
+    Public Sub Escribe(ByVal c As Control, ByVal Texto As Object)
+        c.Focus()
+        Application.DoEvents()
+        If TypeOf c Is TextBoxBase Then c.Text = Texto Else CObj(c).Value = Texto
+        Pulsa(c, Keys.Enter)
+    End Sub
+
+    ''' <summary>Types a character (KeyPress) on a control, the form first.</summary>
+    Public Sub Caracter(ByVal c As Control, ByVal Letra As Char)
+        Dim e As New KeyPressEventArgs(Letra)
+        Dim f = c.FindForm
+        If f IsNot Nothing AndAlso f IsNot c AndAlso f.KeyPreview Then Lanza(f, e, "OnKeyPress")
+        If Not e.Handled Then Lanza(c, e, "OnKeyPress")
+        Application.DoEvents()
+    End Sub
+
+    Private Sub Lanza(ByVal c As Control, ByVal e As EventArgs, Optional ByVal Metodo As String = "OnKeyDown")
+        GetType(Control).GetMethod(Metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+    End Sub
+End Module

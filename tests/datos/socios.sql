@@ -16,7 +16,7 @@ INSERT INTO entidades (CodigoEntidad, NumeroSocio, idTipoSocio, idTipoDocumentoI
   '', @dom, @anual, 'ES79', '2100', '0813', '61', '0123456789', 'PEREZ RUIZ ANA', '2021-05-10'),
 ('E-000003', '000003', @ind, @dni, '11111111H', 'SANCHEZ GIL PEDRO', '2019-01-15', 'CALLE ANCHA 7', '41700', 'DOS HERMANAS', '41038', 'SEVILLA', 'ESPAÑA',
   '', @dom, @anual, 'ES79', '2100', '0813', '61', '0123456789', 'SANCHEZ GIL PEDRO', '2019-01-15');
-UPDATE entidades SET FechaBaja='2025-12-31' WHERE CodigoEntidad='E-000003';
+UPDATE entidades SET FechaBaja='2025-12-31', idCausaBaja=(SELECT idenumeracion FROM enumeraciones WHERE Codigo='CAUBAJ.VOLUNTARIA') WHERE CodigoEntidad='E-000003';
 UPDATE constantesl SET VAN=3 WHERE COD IN ('K.SOC', 'K.ENT');
 INSERT INTO fincas (CodigoEntidad, NombreFinca, CodigoMunicipio, HasFrutal, HasDehesa, TotalHas) VALUES
 ('E-000001', 'EL OLIVAR', '41091', 10, 2, 12), ('E-000002', 'LA VEGA', '41024', 5, 0, 5);
