@@ -118,3 +118,88 @@ Public Class Dialogos
         Return l
     End Function
 End Class
+
+''' <summary>
+''' The host's MDI window for the tests of the screens: it opens a form of the plug-in as the host does
+''' (dcfg, dcn, dsc, OtrosParametros, its tab in tcFormularios, MdiParent, Show), and works it as a user:
+''' types into the controls the form tags NBD:name and presses keys, through the keyboard messages.
+''' </summary>
+Public Class Anfitrion
+    Inherits Form
+    Public tcFormularios As New TabControl With {.Dock = DockStyle.Top, .Height = 24}
+    Public Formulario As Object
+
+    Public Sub New()
+        IsMdiContainer = True
+        StartPosition = FormStartPosition.Manual
+        Bounds = New Drawing.Rectangle(0, 0, 1500, 950)
+        Controls.Add(tcFormularios)
+        Show()
+    End Sub
+
+    ''' <summary>Opens a form of the plug-in in this window and leaves it with the focus.</summary>
+    Public Function Abre(Of T As {Form, New})(Optional ByVal OtrosParametros As String = "") As T
+        Dim f As Object = New T
+        f.dcfg = dcfg
+        f.dcn = dcn
+        f.dsc = dsc
+        f.OtrosParametros = OtrosParametros
+        tcFormularios.TabPages.Add(f.tp)
+        f.MdiParent = Me
+        f.Show()
+        Activate()
+        f.Activate()
+        Formulario = f
+        Espera()
+        Return f
+    End Function
+
+    ''' <summary>The control tagged NBD:Campo on the open form.</summary>
+    Public Function Campo(ByVal Nombre As String) As Control
+        Return Formulario.clCab.colControles(Nombre)
+    End Function
+
+    ''' <summary>Goes to the control tagged NBD:Campo, types Texto over its text and presses Enter.</summary>
+    Public Sub Escribe(ByVal Nombre As String, ByVal Texto As String)
+        Dim c = Campo(Nombre)
+        c.Focus()
+        Espera()
+        c.Text = Texto
+        Pulsa(Keys.Enter)
+    End Sub
+
+    ''' <summary>Presses a key on the control that has the focus, as the keyboard does: the key-down message
+    ''' goes through the control's PreProcessMessage and, when not taken there, to its window procedure.</summary>
+    Public Shared Sub Pulsa(ByVal Tecla As Keys)
+        Dim c = Enfocado()
+        For Each Mensaje In {&H100, &H101}
+            Dim m = Message.Create(c.Handle, Mensaje, New IntPtr(CInt(Tecla)), IntPtr.Zero)
+            If Not c.PreProcessMessage(m) Then
+                Dim Args As Object() = {m}
+                GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, Args)
+            End If
+            If c.IsDisposed Then Exit For
+        Next
+        Espera()
+    End Sub
+
+    ''' <summary>The control that has the focus in the open windows.</summary>
+    Public Shared Function Enfocado() As Control
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse
+            Dim c As Control = f
+            Do While c IsNot Nothing AndAlso Not c.Focused
+                c = c.Controls.Cast(Of Control).FirstOrDefault(Function(h) h.ContainsFocus)
+            Loop
+            If c IsNot Nothing Then Return c
+        Next
+        Throw New InvalidOperationException("Ningún control tiene el foco")
+    End Function
+
+    ''' <summary>Lets the windows handle what is pending.</summary>
+    Public Shared Sub Espera()
+        For i = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Next
+    End Sub
+End Class
