@@ -294,16 +294,17 @@ Namespace C1.Win.C1Input
         Friend Sub Abre(Propietario As C1DropDownControl)
             _propietario = Propietario
             _abierto = True
+            ' Open first: a form may size itself there.
+            RaiseEvent Open(Me, EventArgs.Empty)
+            If Not _abierto Then Return
             Dim p = Propietario.Parent.PointToScreen(New Point(Propietario.Left, Propietario.Bottom))
             Dim pantalla = Screen.FromPoint(p).WorkingArea
             Location = New Point(Math.Max(pantalla.Left, Math.Min(p.X, pantalla.Right - Width)), If(p.Y + Height > pantalla.Bottom, p.Y - Propietario.Height - Height, p.Y))
-            RaiseEvent Open(Me, EventArgs.Empty)
-            If Not _abierto Then Return
             If Visible Then Activate() Else Show(Propietario.TopLevelControl)
         End Sub
 
         Public Sub CloseDropDown()
-            If Not _abierto Then Return
+            If Not _abierto AndAlso Not Visible Then Return
             _abierto = False
             Hide()
             If _propietario Is Nothing Then Return
@@ -318,7 +319,8 @@ Namespace C1.Win.C1Input
 
         Protected Overrides Sub OnDeactivate(e As EventArgs)
             MyBase.OnDeactivate(e)
-            CloseDropDown()
+            ' A message box shown from the drop-down leaves it open.
+            If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f IsNot Me) Then CloseDropDown()
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)

@@ -74,6 +74,8 @@ Namespace C1.Win.C1TrueDBGrid
         Friend Oculta As Boolean
         Friend SoloLectura As Boolean
         Friend Ancho As Integer
+        ''' <summary>Number format lent by a C1NumericEdit editor.</summary>
+        Friend Formato As String = ""
         ''' <summary>While a change is being checked, the value proposed (see TSRejilla).</summary>
         Friend Propuesto As Object
         Friend EnPropuesta As Boolean
@@ -122,8 +124,9 @@ Namespace C1.Win.C1TrueDBGrid
             Set(v As Control)
                 _editor = v
                 Dim ne = TryCast(v, C1.Win.C1Input.C1NumericEdit)
+                If ne IsNot Nothing Then Formato = ne.CustomFormat
                 Dim dgc = Grid.ColumnaVista(Me)
-                If ne IsNot Nothing AndAlso ne.CustomFormat <> "" AndAlso dgc IsNot Nothing Then dgc.DefaultCellStyle.Format = ne.CustomFormat
+                If Formato <> "" AndAlso dgc IsNot Nothing Then dgc.DefaultCellStyle.Format = Formato
             End Set
         End Property
     End Class
@@ -238,7 +241,8 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property CellTips As CellTipEnum
         Public Property RecordSelectorWidth As Integer
         Public Property RowSubDividerColor As Color
-        Public Property AllowUpdateOnBlur As Boolean
+        ''' <summary>Leaving the grid commits the cell and row being edited.</summary>
+        Public Property AllowUpdateOnBlur As Boolean = True
         Public Property AllowSort As Boolean = True
         Public Property ErrorImage As Image
 
@@ -315,8 +319,15 @@ Namespace C1.Win.C1TrueDBGrid
             Return If(_origen Is Nothing, Nothing, _origen.Table)
         End Function
 
-        ''' <summary>Builds the C1 columns and the shown columns from the PropBag and the bound data.</summary>
+        ''' <summary>Builds the C1 columns and the shown columns from the PropBag and the bound data; a column
+        ''' already there (same DataField, or same Caption with no data) is kept, with its editor.</summary>
         Friend Sub CreaColumnas()
+            Dim anteriores = _columnas.Lista.ToList
+            Dim Columna = Function(Campo As String, Titulo As String) As C1DataColumn
+                              Dim c = anteriores.FirstOrDefault(Function(x) If(Campo = "", x.DataField = "" AndAlso x.Caption = Titulo, String.Equals(x.DataField, Campo, StringComparison.OrdinalIgnoreCase)))
+                              anteriores.Remove(c)
+                              Return If(c, New C1DataColumn With {.Grid = Me})
+                          End Function
             _columnas.Lista.Clear()
             _vistas.Clear()
             MyBase.Columns.Clear()
@@ -328,15 +339,25 @@ Namespace C1.Win.C1TrueDBGrid
                     Dim ops = p(3).ToUpper
                     Dim ancho As Integer
                     Integer.TryParse(p(2).Trim, ancho)
-                    _columnas.Lista.Add(New C1DataColumn With {.Grid = Me, .DataField = p(0).Trim, .Caption = If(p(1).Trim = "", p(0).Trim, p(1).Trim),
-                                        .Ancho = ancho, .Boton = ops.Contains("B"), .Oculta = ops.Contains("O"), .SoloLectura = ops.Contains("L")})
+                    Dim c = Columna(p(0).Trim, If(p(1).Trim = "", p(0).Trim, p(1).Trim))
+                    c.DataField = p(0).Trim
+                    c.Caption = If(p(1).Trim = "", p(0).Trim, p(1).Trim)
+                    c.Ancho = ancho
+                    c.Boton = ops.Contains("B")
+                    c.Oculta = ops.Contains("O")
+                    c.SoloLectura = ops.Contains("L")
+                    _columnas.Lista.Add(c)
                 Next
             End If
             If t IsNot Nothing Then
                 Dim sinBolsa = _columnas.Count = 0
                 For Each dc As DataColumn In t.Columns
                     If Not _columnas.Lista.Any(Function(x) String.Equals(x.DataField, dc.ColumnName, StringComparison.OrdinalIgnoreCase)) Then
-                        _columnas.Lista.Add(New C1DataColumn With {.Grid = Me, .DataField = dc.ColumnName, .Caption = dc.ColumnName, .Oculta = Not sinBolsa})
+                        Dim c = Columna(dc.ColumnName, dc.ColumnName)
+                        c.DataField = dc.ColumnName
+                        c.Caption = dc.ColumnName
+                        c.Oculta = Not sinBolsa
+                        _columnas.Lista.Add(c)
                     End If
                 Next
             End If
@@ -350,6 +371,7 @@ Namespace C1.Win.C1TrueDBGrid
                 Else
                     dgc = New DataGridViewTextBoxColumn
                     If dc IsNot Nothing AndAlso dc.DataType Is GetType(Date) Then dgc.DefaultCellStyle.Format = "dd/MM/yyyy"
+                    If c.Formato <> "" Then dgc.DefaultCellStyle.Format = c.Formato
                 End If
                 If dc IsNot Nothing Then dgc.DataPropertyName = dc.ColumnName
                 dgc.HeaderText = c.Caption
@@ -414,6 +436,8 @@ Namespace C1.Win.C1TrueDBGrid
         Friend Function Confirma() As Boolean
             If IsCurrentCellInEditMode Then EndEdit()
             If CurrentRow IsNot Nothing AndAlso Not ValidaFila(CurrentRow.Index) Then Return False
+            Dim fila = TryCast(CurrentRow?.DataBoundItem, DataRowView)
+            If fila IsNot Nothing AndAlso fila.IsEdit Then fila.EndEdit()
             For Each r In Nuevas
                 If r.RowState = DataRowState.Added Then r.Delete()
             Next
@@ -476,6 +500,13 @@ Namespace C1.Win.C1TrueDBGrid
         Protected Overridable Function EsUsual(c As DataGridViewColumn) As Boolean
             Return c.Visible AndAlso Not c.ReadOnly
         End Function
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            If AllowUpdateOnBlur AndAlso IsCurrentCellInEditMode Then EndEdit()
+            Dim fila = TryCast(CurrentRow?.DataBoundItem, DataRowView)
+            If AllowUpdateOnBlur AndAlso fila IsNot Nothing AndAlso fila.IsEdit Then fila.EndEdit()
+            MyBase.OnLeave(e)
+        End Sub
 
         Protected Overrides Sub OnDoubleClick(e As EventArgs)
             MyBase.OnDoubleClick(e)

@@ -109,6 +109,7 @@ Namespace cablin
                     For Each dc As DataColumn In t.Columns
                         dc.ReadOnly = False
                         dc.AllowDBNull = True
+                        If dc.DataType Is GetType(Boolean) Then dc.DefaultValue = False
                         If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                     Next
                     Dim crel = Etiqueta(g.Tag, "CREL"), crec = Etiqueta(g.Tag, "CREC")
