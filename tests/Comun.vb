@@ -109,6 +109,17 @@ Public Class Dialogos
         f.Close()
     End Sub
 
+    ''' <summary>Answers a file dialog (open or save) with the file Ruta.</summary>
+    Public Shared Sub Fichero(ByVal f As Form, ByVal Ruta As String)
+        Dim Nombre = Todos(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+        Nombre.Text = Ruta
+        CType(f.AcceptButton, Button).PerformClick()
+    End Sub
+
+    Private Shared Function Todos(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Todos(h)))
+    End Function
+
     Private Shared Function Botones(ByVal c As Control) As IEnumerable(Of Button)
         Dim l As New List(Of Button)
         For Each h As Control In c.Controls
@@ -165,6 +176,26 @@ Public Class Anfitrion
         c.Focus()
         Espera()
         c.Text = Texto
+        Pulsa(Keys.Enter)
+    End Sub
+
+    ''' <summary>In a grid, goes to Columna (DataField or caption) of the current row, types Texto into the
+    ''' cell's editor and presses Enter.</summary>
+    Public Sub EscribeEnRejilla(ByVal Rejilla As DataGridView, ByVal Columna As String, ByVal Texto As String)
+        Rejilla.Focus()
+        Rejilla.CurrentCell = Rejilla.CurrentRow.Cells(Rejilla.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = Columna OrElse c.HeaderText = Columna).Index)
+        Rejilla.BeginEdit(True)
+        Rejilla.EditingControl.Text = Texto
+        Pulsa(Keys.Enter)
+    End Sub
+
+    ''' <summary>In the lookup list that is open (a frmVDD*/frmVen* window), chooses with Enter the row whose
+    ''' Columna holds Valor.</summary>
+    Public Sub Elige(ByVal Columna As String, ByVal Valor As String)
+        Dim Lista = Application.OpenForms.Cast(Of Form).Last(Function(f) f.Visible AndAlso f.GetType.GetMember("TDRejilla").Length > 0)
+        Dim Rejilla As DataGridView = CallByName(Lista, "TDRejilla", CallType.Get)
+        Rejilla.Focus()
+        Rejilla.CurrentCell = Rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(CType(r.DataBoundItem, DataRowView)(Columna)) = Valor).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
         Pulsa(Keys.Enter)
     End Sub
 
