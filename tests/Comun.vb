@@ -234,3 +234,101 @@ Public Class Anfitrion
         Next
     End Sub
 End Class
+
+''' <summary>What Anfitrion.Escribe can't type: a value put into a date or number editor, a character (WM_CHAR).</summary>
+Public Module Teclado
+    ''' <summary>Goes to a control, puts Valor into it (the text of a text box, else its Value) and presses Enter.</summary>
+    Public Sub Pon(ByVal c As Control, ByVal Valor As Object)
+        c.Focus()
+        Anfitrion.Espera()
+        If TypeOf c Is TextBoxBase Then c.Text = Valor Else CObj(c).Value = Valor
+        Anfitrion.Pulsa(Keys.Enter)
+    End Sub
+
+    ''' <summary>Types a character on the control that has the focus (the WM_CHAR a key gives).</summary>
+    Public Sub Caracter(ByVal Letra As Char)
+        Dim c = Anfitrion.Enfocado()
+        Dim m = Message.Create(c.Handle, &H102, New IntPtr(AscW(Letra)), IntPtr.Zero)
+        If Not c.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {m})
+        Anfitrion.Espera()
+    End Sub
+End Module
+
+''' <summary>The lines grids in the tabs of a screen: a row made current, its button column clicked, a key pressed in it.</summary>
+Public Module Rejillas
+    ''' <summary>Brings forward the tab pages that hold the grid and makes current the cell of Fila under Columna (DataField or caption).</summary>
+    Public Function Celda(ByVal g As DataGridView, ByVal Fila As Integer, ByVal Columna As String) As DataGridViewCell
+        Muestra(g)
+        g.CurrentCell = g.Rows(Fila).Cells(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = Columna OrElse c.HeaderText = Columna).Index)
+        Anfitrion.Espera()
+        Return g.CurrentCell
+    End Function
+
+    ''' <summary>Brings forward the tab pages that hold the grid and gives it the focus.</summary>
+    Public Sub Muestra(ByVal g As DataGridView)
+        Dim p = g.Parent
+        Do While p IsNot Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = p
+            p = p.Parent
+        Loop
+        g.Focus()
+        Anfitrion.Espera()
+    End Sub
+
+    ''' <summary>Clicks the button column captioned Titulo in a row.</summary>
+    Public Sub PulsaBoton(ByVal g As DataGridView, ByVal Fila As Integer, ByVal Titulo As String)
+        Dim c = Celda(g, Fila, Titulo)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(c.ColumnIndex, Fila)})
+        Anfitrion.Espera()
+    End Sub
+
+    ''' <summary>A key, with its modifiers, pressed in a grid (Insert adds a row, Ctrl+Delete deletes the current one).</summary>
+    Public Sub PulsaEnRejilla(ByVal g As DataGridView, ByVal Tecla As Keys)
+        Muestra(g)
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New KeyEventArgs(Tecla)})
+        Anfitrion.Espera()
+    End Sub
+End Module
+Public Module Abiertos
+    Private ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath, "abiertos-" & Puerto)
+    Private ReadOnly Lista As String = Path.Combine(Carpeta, "lista.txt")
+
+    Sub New()
+        Directory.CreateDirectory(Carpeta)
+        Dim Orden = Path.Combine(Carpeta, "xdg-open")
+        File.WriteAllText(Orden, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Lista & """" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & Orden & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Carpeta & ":" & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
+    Public Sub Vacia()
+        File.WriteAllText(Lista, "")
+    End Sub
+
+    ''' <summary>The files opened since Vacia, once there are Cuantos (or after five seconds).</summary>
+    Public Function Ficheros(ByVal Cuantos As Integer) As String()
+        For i = 1 To 50
+            If File.ReadAllLines(Lista).Length >= Cuantos Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return File.ReadAllLines(Lista)
+    End Function
+End Module
+
+''' <summary>The server's service (ITaltatecSociosNR) on this machine over .NET Remoting, as the host publishes it.</summary>
+Public Module Servicio
+    Private Arrancado As Boolean
+
+    Public Sub Arranca()
+        dcfg.ServidorActivo.Servidor = "127.0.0.1"
+        dcfg.ServidorActivo.Puerto = CInt(Puerto) + 5000
+        dcfg.ConstantesCliente.NombreServicio = "TaltatecSocios"
+        If Arrancado Then Return
+        ProcesosServidorTaltatecSocios.ProcesosServidorTaltatecSocios.BaseDatos = dcn.BasesDatos(0)
+        Dim Propiedades As New Hashtable From {{"name", "pruebas"}, {"port", dcfg.ServidorActivo.Puerto}, {"bindTo", "127.0.0.1"}}
+        Runtime.Remoting.Channels.ChannelServices.RegisterChannel(New Runtime.Remoting.Channels.Tcp.TcpChannel(Propiedades, New Runtime.Remoting.Channels.BinaryClientFormatterSinkProvider,
+            New Runtime.Remoting.Channels.BinaryServerFormatterSinkProvider With {.TypeFilterLevel = Runtime.Serialization.Formatters.TypeFilterLevel.Full}), False)
+        Runtime.Remoting.RemotingConfiguration.RegisterWellKnownServiceType(GetType(ProcesosServidorTaltatecSocios.ProcesosServidorTaltatecSocios), "TaltatecSocios", Runtime.Remoting.WellKnownObjectMode.Singleton)
+        Arrancado = True
+    End Sub
+End Module

@@ -14,17 +14,22 @@ Public Class Socios
         d.Ejecuta(Sub() f = Padre.Abre(Of frmSocios)())
     End Sub
 
+    ''' <summary>The windows close without their questions (their state goes back to "S/I").</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Padre.Cierra()
+        For Each v As Object In Padre.MdiChildren
+            v.clCab.Estado = "S/I"
+        Next
+        Padre.Close()
+        Padre.Dispose()
     End Sub
 
     Private Function Campo(ByVal Nombre As String) As Control
-        Return f.clCab.colControles(Nombre)
+        Return Padre.Campo(Nombre)
     End Function
 
     <Fact>
     Public Sub BuscaPorNumeroDeSocio()
-        d.Ejecuta(Sub() Escribe(Campo("NumeroSocio"), "000002"))
+        d.Ejecuta(Sub() Pon(Campo("NumeroSocio"), "000002"))
         Assert.Equal("EXISTE", f.clCab.Estado)
         Assert.Equal("E-000002", Campo("CodigoEntidad").Text)
         Assert.Equal("PEREZ RUIZ ANA", Campo("RazonSocial").Text)
@@ -34,11 +39,10 @@ Public Class Socios
     <Fact>
     Public Sub BuscaConF2EnLaListaDeEntidades()
         d.Luego(Sub(v)
-                    Dim Lista As Object = v
-                    Lista.tbBusqueda.Text = "SANCHEZ"
-                    Caracter(v, ChrW(13))
+                    v.Controls.Find("tbBusqueda", True)(0).Text = "SANCHEZ"
+                    Caracter(ChrW(13))
                 End Sub)
-        d.Ejecuta(Sub() Pulsa(f, Keys.F2))
+        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F2))
         Assert.Equal("EXISTE", f.clCab.Estado)
         Assert.Equal("000003", Campo("NumeroSocio").Text)
         Assert.Contains(d.Vistos, Function(t) t.Contains("dado de baja por VOLUNTARIA"))
@@ -46,19 +50,19 @@ Public Class Socios
 
     <Fact>
     Public Sub NuevoSocio_NumerosDeLosContadoresYValoresIniciales()
-        d.Ejecuta(Sub() Escribe(Campo("CodigoEntidad"), ""))
+        d.Ejecuta(Sub() Pon(Campo("CodigoEntidad"), ""))
         Assert.Equal("NUEVO", f.clCab.Estado)
         Assert.Equal("E-000004", Campo("CodigoEntidad").Text)
         Assert.Equal("DOMICILIACION BANCARIA", Campo("N-E:FormaPago").Text)
         Assert.Equal("ANUAL", Campo("N-E:FraccionamientoPago").Text)
         d.Ejecuta(Sub()
-                      Escribe(Campo("N-E:TipoSocio"), "INDIVIDUAL")
-                      Escribe(Campo("N-E:TipoDI"), "D.N.I.")
-                      Escribe(Campo("DocumentoIdentidad"), "22222222J")
-                      Escribe(Campo("RazonSocial"), "NUEVO SOCIO")
+                      Pon(Campo("N-E:TipoSocio"), "INDIVIDUAL")
+                      Pon(Campo("N-E:TipoDI"), "D.N.I.")
+                      Pon(Campo("DocumentoIdentidad"), "22222222J")
+                      Pon(Campo("RazonSocial"), "NUEVO SOCIO")
                   End Sub)
         Assert.Equal("000004", Campo("NumeroSocio").Text)
-        d.Luego(Sub(v) Dialogos.Pulsa(v, "Sí")).Ejecuta(Sub() Pulsa(f, Keys.F1))
+        d.Luego(Sub(v) Dialogos.Pulsa(v, "Sí")).Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
         Assert.Contains(d.Vistos, Function(t) t.Contains("datos bancarios son obligatorios"))
         Assert.Equal("EXISTE", f.clCab.Estado)
         Assert.Equal("000004", Valor("select NumeroSocio from entidades where CodigoEntidad='E-000004'"))
@@ -70,7 +74,7 @@ Public Class Socios
 
     ''' <summary>Loads a member by its number and answers (closes) the alerts of the load.</summary>
     Private Sub Carga(ByVal NumeroSocio As String)
-        d.Ejecuta(Sub() Escribe(Campo("NumeroSocio"), NumeroSocio))
+        d.Ejecuta(Sub() Pon(Campo("NumeroSocio"), NumeroSocio))
         Assert.Equal("EXISTE", f.clCab.Estado)
     End Sub
 
@@ -79,7 +83,8 @@ Public Class Socios
         For Each r In Respuestas
             d.Luego(Sub(v) Dialogos.Pulsa(v, r))
         Next
-        d.Ejecuta(Sub() Pulsa(f, Keys.F1))
+        f.Activate()
+        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
     End Sub
 
     ''' <summary>The details of a member's history rows of one type, one a line.</summary>
@@ -91,8 +96,8 @@ Public Class Socios
     Public Sub EditaYGuarda_HistorialDeCambiosYCopiaDeLaFicha()
         Carga("000001")
         d.Ejecuta(Sub()
-                      Escribe(Campo("Direccion"), "CALLE NUEVA 2")
-                      Escribe(Campo("N-E:TipoSocio"), "SOCIEDAD LIMITADA")
+                      Pon(Campo("Direccion"), "CALLE NUEVA 2")
+                      Pon(Campo("N-E:TipoSocio"), "SOCIEDAD LIMITADA")
                   End Sub)
         Guarda()
         Assert.Equal("CALLE NUEVA 2", Valor("select Direccion from entidades where CodigoEntidad='E-000001'"))
@@ -104,10 +109,10 @@ Public Class Socios
     End Sub
 
     ''' <summary>Puts values into fields (name, value, name, value...), answering the messages they raise.</summary>
-    Private Sub Pon(ParamArray CamposValores As Object())
+    Private Sub Rellena(ParamArray CamposValores As Object())
         d.Ejecuta(Sub()
                       For i = 0 To CamposValores.Length - 1 Step 2
-                          Escribe(Campo(CamposValores(i)), CamposValores(i + 1))
+                          Teclado.Pon(Campo(CamposValores(i)), CamposValores(i + 1))
                       Next
                   End Sub)
     End Sub
@@ -123,30 +128,30 @@ Public Class Socios
     <Fact>
     Public Sub ComprobacionesAntesDeGuardar()
         Carga("000001")
-        Pon("FechaBaja", #6/30/2026#)
+        Rellena("FechaBaja", #6/30/2026#)
         Rechazado("La causa de la baja es obligatoria")
-        Pon("FechaBaja", DBNull.Value, "N-E:CausaBaja", "VOLUNTARIA")
+        Rellena("FechaBaja", DBNull.Value, "N-E:CausaBaja", "VOLUNTARIA")
         Rechazado("La fecha de la baja es obligatoria")
-        Pon("N-E:CausaBaja", "", "DocumentoIdentidad", "")
+        Rellena("N-E:CausaBaja", "", "DocumentoIdentidad", "")
         Rechazado("documento de identidad es obligatorio")
-        Pon("DocumentoIdentidad", "12345678Z", "N-E:FraccionamientoPago", "")
+        Rellena("DocumentoIdentidad", "12345678Z", "N-E:FraccionamientoPago", "")
         Rechazado("fraccionamiento de pago es obligatorio")
-        Pon("N-E:FraccionamientoPago", "ANUAL", "N-E:FormaPago", "")
+        Rellena("N-E:FraccionamientoPago", "ANUAL", "N-E:FormaPago", "")
         Rechazado("forma de pago es obligatoria")
-        Pon("N-E:FormaPago", "DOMICILIACION BANCARIA", "CuentaBancaria", "")
+        Rellena("N-E:FormaPago", "DOMICILIACION BANCARIA", "CuentaBancaria", "")
         Rechazado("datos bancarios son obligatorios", "No")
-        Pon("CuentaBancaria", "0200051333")
+        Rellena("CuentaBancaria", "0200051333")
         Rechazado("datos bancarios son erróneos", "No")
-        Pon("CuentaBancaria", "0200051332", "PrefijoIBAN", "ES00")
+        Rellena("CuentaBancaria", "0200051332", "PrefijoIBAN", "ES00")
         Assert.Contains(d.Vistos, Function(t) t.Contains("El Código IBAN es erróneo"))
         Rechazado("El Código IBAN es erróneo ¿Desea continuar", "No")
         ' Before they are taken: another entity's document or name, a D.N.I. with a wrong letter.
         d.Vistos.Clear()
-        Pon("PrefijoIBAN", "ES91", "DocumentoIdentidad", "87654321X", "RazonSocial", "PEREZ RUIZ ANA", "DocumentoIdentidad", "33333333A")
+        Rellena("PrefijoIBAN", "ES91", "DocumentoIdentidad", "87654321X", "RazonSocial", "PEREZ RUIZ ANA", "DocumentoIdentidad", "33333333A")
         Assert.Equal(3, d.Vistos.Where(Function(t) t.Contains("Ya existe la entidad PEREZ RUIZ ANA") OrElse t.Contains("letra del D.N.I. no es correcta: 33333333P")).Count)
         Assert.Equal("12345678Z", Campo("DocumentoIdentidad").Text)
         ' A D.N.I. gets its letter when the type is chosen.
-        Pon("N-E:TipoDI", "C.I.F.", "DocumentoIdentidad", "33333333", "N-E:TipoDI", "D.N.I.")
+        Rellena("N-E:TipoDI", "C.I.F.", "DocumentoIdentidad", "33333333", "N-E:TipoDI", "D.N.I.")
         Assert.Equal("33333333P", Campo("DocumentoIdentidad").Text)
         Guarda()
         Assert.Equal("33333333P", Valor("select DocumentoIdentidad from entidades where CodigoEntidad='E-000001'"))
@@ -155,10 +160,10 @@ Public Class Socios
     <Fact>
     Public Sub Historial_BajaYNuevaAlta()
         Carga("000001")
-        Pon("FechaBaja", #6/30/2026#, "N-E:CausaBaja", "FALLECIMIENTO", "ObservacionesBaja", "AVISO DE LA FAMILIA")
+        Rellena("FechaBaja", #6/30/2026#, "N-E:CausaBaja", "FALLECIMIENTO", "ObservacionesBaja", "AVISO DE LA FAMILIA")
         Guarda()
         Assert.Equal("Causa: FALLECIMIENTO Observaciones: AVISO DE LA FAMILIA", Historial("E-000001", "TIPHIS.BAJA"))
-        Pon("FechaBaja", DBNull.Value, "N-E:CausaBaja", "")
+        Rellena("FechaBaja", DBNull.Value, "N-E:CausaBaja", "")
         Guarda()
         Assert.Equal("Tipo: INDIVIDUAL", Historial("E-000001", "TIPHIS.ALTA"))
         Assert.Equal(DBNull.Value, Valor("select FechaBaja from entidades where CodigoEntidad='E-000001'"))
@@ -167,7 +172,7 @@ Public Class Socios
     <Fact>
     Public Sub NuevoSocio_SaltaLosNumerosYaUsados()
         Ejecuta("insert into entidades (CodigoEntidad, NumeroSocio, RazonSocial) values ('E-000004', '000004', 'ALTA A MANO')")
-        Pon("CodigoEntidad", "", "N-E:TipoSocio", "COOPERATIVA", "N-E:TipoDI", "C.I.F.", "DocumentoIdentidad", "F41000000", "RazonSocial", "COOPERATIVA NUEVA")
+        Rellena("CodigoEntidad", "", "N-E:TipoSocio", "COOPERATIVA", "N-E:TipoDI", "C.I.F.", "DocumentoIdentidad", "F41000000", "RazonSocial", "COOPERATIVA NUEVA")
         Assert.Equal("E-000005", Campo("CodigoEntidad").Text)
         Assert.Equal("000005", Campo("NumeroSocio").Text)
         Ejecuta("insert into entidades (CodigoEntidad, NumeroSocio, RazonSocial) values ('E-000099', '000005', 'OTRA A MANO')")
@@ -175,6 +180,69 @@ Public Class Socios
         Assert.Equal("000006", Valor("select NumeroSocio from entidades where CodigoEntidad='E-000005'"))
         Assert.Equal(5, Valor("select VAN from constantesl where COD='K.ENT'"))
         Assert.Equal(6, Valor("select VAN from constantesl where COD='K.SOC'"))
+    End Sub
+
+    ''' <summary>The index of the row of a grid whose column holds Texto.</summary>
+    Private Function FilaDe(ByVal g As DataGridView, ByVal Columna As String, ByVal Texto As String) As Integer
+        Return g.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(CType(r.DataBoundItem, DataRowView)(Columna)) = Texto).Index
+    End Function
+
+    ''' <summary>Starts typing in a cell whose column has a drop-down list, and chooses in it the row whose ColumnaLista is Valor.</summary>
+    Private Sub EligeEnCelda(ByVal g As DataGridView, ByVal Fila As Integer, ByVal Columna As String, ByVal ColumnaLista As String, ByVal Valor As String)
+        Celda(g, Fila, Columna)
+        g.BeginEdit(True)
+        Anfitrion.Espera()
+        Padre.Elige(ColumnaLista, Valor)
+    End Sub
+
+    <Fact>
+    Public Sub Fincas_TotalDeHectareas()
+        Carga("000001")
+        Celda(f.TsRejFincas, 0, "HasExtensivoRegadio")
+        Padre.EscribeEnRejilla(f.TsRejFincas, "HasExtensivoRegadio", "3.5")
+        Assert.Equal(15.5D, CDec(f.TsRejFincas.Columns("TotalHas").Value))
+        Guarda()
+        Assert.Equal(15.5D, CDec(Valor("select TotalHas from fincas where NombreFinca='EL OLIVAR'")))
+    End Sub
+
+    <Fact>
+    Public Sub OrganosDirectivos_VerDetallesAbreElOrgano()
+        Carga("000001")
+        Dim g = f.tsrejOrganosDirectivos
+        PulsaEnRejilla(g, Keys.Insert)
+        EligeEnCelda(g, 0, "Descripcion", "Descripcion", "JUNTA DIRECTIVA")
+        Guarda()
+        Assert.Equal(1L, Valor("select count(*) from miembrosorganos m join organosdirectivos o on o.idorgano=m.idorgano where CodigoEntidad='E-000001' and o.Descripcion='JUNTA DIRECTIVA'"))
+        PulsaBoton(g, 0, "Ver Detalles")
+        Dim Organo As frmOrganosDirectivos = Padre.MdiChildren.OfType(Of frmOrganosDirectivos).Single
+        Assert.Equal("EXISTE", Organo.clCab.Estado)
+        Assert.Equal("E-000001", Organo.TsrejCompuestoPor.Columns("CodigoEntidad").Value)
+        Assert.Same(Organo.tp, Padre.tcFormularios.SelectedTab)
+    End Sub
+
+    <Fact>
+    Public Sub Historial_AdjuntaYVeFicheros()
+        Servicio.Arranca()
+        Ejecuta("insert into ficheros (idFichero, Descripcion, Fecha, Fichero, NombreFichero) values (50, 'CARTA', now(), 'texto de la carta', 'carta-50.txt')")
+        Ejecuta("insert into historicoentidades (CodigoEntidad, idTipo, Detalle, Fecha, idUsuario, NombreFichero, idFicheroAsociado) select 'E-000001', idenumeracion, 'CARTA ENVIADA', now() - interval 1 day, 1, 'carta-50.txt', 50 from enumeraciones where Codigo='TIPHIS.IMP'")
+        Carga("000001")
+        Dim g = f.TsRejHistorico
+        PulsaEnRejilla(g, Keys.Insert)
+        Dim n = g.CurrentRow.Index
+        EligeEnCelda(g, n, "Tipo", "Descripcion", "OBSERVACION")
+        Celda(g, n, "Detalle")
+        Padre.EscribeEnRejilla(g, "Detalle", "CONTRATO FIRMADO")
+        Dim Contrato = IO.Path.Combine(IO.Path.GetTempPath, "contrato.txt")
+        IO.File.WriteAllText(Contrato, "contrato de prueba")
+        d.Luego(Sub(v) Dialogos.Fichero(v, Contrato)).Ejecuta(Sub() PulsaBoton(g, n, "Adjuntar Fichero"))
+        Guarda()
+        Assert.Equal("contrato de prueba", Text.Encoding.UTF8.GetString(Valor("select Fichero from historicoentidades where Detalle='CONTRATO FIRMADO' and NombreFichero='contrato.txt' and idUsuario=1")))
+        ' Each file is written out to be opened: the attached one under a new name, the stored one as the service names it.
+        Dim Antes = IO.Directory.GetFiles(IO.Path.GetTempPath, "*.txt")
+        d.Ejecuta(Sub() PulsaBoton(g, FilaDe(g, "Detalle", "CONTRATO FIRMADO"), "Ver Fichero"))
+        Assert.Equal("contrato de prueba", IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.GetTempPath, "*.txt").Except(Antes).Single))
+        d.Ejecuta(Sub() PulsaBoton(g, FilaDe(g, "Detalle", "CARTA ENVIADA"), "Ver Fichero"))
+        Assert.Equal("texto de la carta", IO.File.ReadAllText(IO.Path.Combine(dcfg.ConstantesCliente.RutaTmp, "carta-50.txt")))
     End Sub
 
 End Class
