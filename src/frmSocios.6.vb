@@ -106,7 +106,7 @@ Partial Public Class frmSocios
 
     Private Sub TsRejHistorico_AntesEliminar(ByVal sender As Object, ByRef Cancelar As Boolean) Handles TsRejHistorico.AntesEliminar
         ' Rows with a non-zero idFicheroAsociado cannot be deleted.
-        Cancelar = TsRejHistorico.Columns("idFicheroAsociado").Value <> 0
+        Cancelar = TsRejHistorico.Columns("idFicheroAsociado").Value IsNot DBNull.Value AndAlso TsRejHistorico.Columns("idFicheroAsociado").Value <> 0
         If Cancelar Then MsgBox("No se puede eliminar este tipo de historial.")
     End Sub
     Private Sub TsRejHistorico_ButtonClick(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles TsRejHistorico.ButtonClick

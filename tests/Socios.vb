@@ -243,6 +243,15 @@ Public Class Socios
         Assert.Equal("contrato de prueba", IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.GetTempPath, "*.txt").Except(Antes).Single))
         d.Ejecuta(Sub() PulsaBoton(g, FilaDe(g, "Detalle", "CARTA ENVIADA"), "Ver Fichero"))
         Assert.Equal("texto de la carta", IO.File.ReadAllText(IO.Path.Combine(dcfg.ConstantesCliente.RutaTmp, "carta-50.txt")))
+        ' An entry written by hand can be deleted, not one the program wrote.
+        Celda(g, FilaDe(g, "Detalle", "CARTA ENVIADA"), "Detalle")
+        d.Ejecuta(Sub() PulsaEnRejilla(g, Keys.Control Or Keys.Delete))
+        Assert.Contains(d.Vistos, Function(t) t.Contains("No se puede eliminar este tipo de historial"))
+        Celda(g, FilaDe(g, "Detalle", "CONTRATO FIRMADO"), "Detalle")
+        PulsaEnRejilla(g, Keys.Control Or Keys.Delete)
+        Guarda()
+        Assert.Equal(0L, Valor("select count(*) from historicoentidades where Detalle='CONTRATO FIRMADO'"))
+        Assert.Equal(1L, Valor("select count(*) from historicoentidades where Detalle='CARTA ENVIADA'"))
     End Sub
 
 End Class
