@@ -29,7 +29,7 @@ Partial Public Class frmSocios
                     ' NOMBREBANCO and BIC keep their previous values. An obsolete bank is only
                     ' warned about, not rejected.
                     If clCab.drCabeceraActual("CodigoBanco") <> "" Then
-                        Dim dr As DataRow = cablin.clFuncionesGenericas.Lee_Registro(bdTaltatecSocios, "Bancos", "Codigo='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(CStr(sender.text & "")) & "'", "", 0, False, True, Nothing)
+                        Dim dr As DataRow = cablin.clFuncionesGenericas.Lee_Registro(bdTaltatecSocios, "Bancos", "Codigo='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(CStr(clCab.drCabeceraActual("CodigoBanco") & "")) & "'", "", 0, False, True, Nothing)
                         If dr IsNot Nothing Then
                             clCab.AsignaValorAFila(clCab.drCabeceraActual, "N-E:NOMBREBANCO", dr("Nombre"), False, True, False)
                             clCab.AsignaValorAFila(clCab.drCabeceraActual, "N-E:BIC", dr("BIC"), False, True, False)

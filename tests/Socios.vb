@@ -155,6 +155,11 @@ Public Class Socios
         Assert.Equal("33333333P", Campo("DocumentoIdentidad").Text)
         Guarda()
         Assert.Equal("33333333P", Valor("select DocumentoIdentidad from entidades where CodigoEntidad='E-000001'"))
+        ' The bank's name follows the bank code, whichever part of the account is typed.
+        d.Vistos.Clear()
+        Rellena("CodigoOficinaBanco", "0030")
+        Assert.Equal("CAIXABANK", Campo("N-E:NombreBanco").Text)
+        Assert.DoesNotContain(d.Vistos, Function(t) t.Contains("obsoleto"))
     End Sub
 
     <Fact>
