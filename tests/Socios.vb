@@ -259,4 +259,35 @@ Public Class Socios
         Assert.Equal(1L, Valor("select count(*) from historicoentidades where Detalle='CARTA ENVIADA'"))
     End Sub
 
+    <Fact>
+    Public Sub Recibos_MasDetallesAbreElRecibo()
+        Carga("000002")
+        PulsaBoton(f.tsrejRecibosPendientes, 0, "Mas Detalles")
+        Dim Recibo As frmRecibos = Padre.MdiChildren.OfType(Of frmRecibos).Single
+        Assert.Equal("EXISTE", Recibo.clCab.Estado)
+        Assert.Equal("CU26-000002", Recibo.clCab.colControles("CodigoRecibo").Text)
+        Assert.Equal("DEVUELTO POR EL BANCO", Recibo.clCab.colControles("N-E:UltimoMovimientoEconomico").Text)
+        Assert.Equal(3, Recibo.clCab.dsDatos.Tables("movimientosrecibos").Rows.Count)
+        Assert.Equal("DEVUELTO POR EL BANCO", CType(f.tsrejHistorialRecibos.DataSource, DataView)(0)("UltimoMovimiento"))
+        PulsaBoton(f.tsrejHistorialRecibos, 0, "Mas Detalles")
+        Assert.Equal(2, Padre.MdiChildren.OfType(Of frmRecibos).Count)
+        Assert.Same(Padre.MdiChildren.OfType(Of frmRecibos).Last.tp, Padre.tcFormularios.SelectedTab)
+    End Sub
+
+    <Fact>
+    Public Sub InformacionCompuestoPorYMiembroDe()
+        Carga("000001")
+        PulsaEnRejilla(f.tsrejTiposInformacion, Keys.Insert)
+        EligeEnCelda(f.tsrejTiposInformacion, 0, "descripcion", "descripcion", "CIRCULARES")
+        PulsaEnRejilla(f.TsrejCompuestoPor, Keys.Insert)
+        EligeEnCelda(f.TsrejCompuestoPor, 0, "CodigoEntidadHija", "CodigoEntidad", "E-000002")
+        PulsaEnRejilla(f.TsRejMiembroDe, Keys.Insert)
+        EligeEnCelda(f.TsRejMiembroDe, 0, "CodigoEntidadPadre", "CodigoEntidad", "E-000003")
+        Guarda()
+        Assert.Equal(1L, Valor("select count(*) from informacionarecibir i join enumeraciones e on e.idenumeracion=i.idTipoInformacion where CodigoEntidad='E-000001' and e.Codigo='TIPIAR.CIRCULARES'"))
+        Assert.Equal(1L, Valor("select count(*) from entidadesrelacionadas where CodigoEntidadPadre='E-000001' and CodigoEntidadHija='E-000002'"))
+        Assert.Equal(1L, Valor("select count(*) from entidadesrelacionadas where CodigoEntidadPadre='E-000003' and CodigoEntidadHija='E-000001'"))
+        Assert.Equal("PEREZ RUIZ ANA", f.TsrejCompuestoPor.Columns("RazonSocial").Text)
+    End Sub
+
 End Class
