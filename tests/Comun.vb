@@ -245,6 +245,14 @@ Public Module Teclado
         Anfitrion.Pulsa(Keys.Enter)
     End Sub
 
+    ''' <summary>Clicks a button, by its name, of a screen's toolbar (the tbGenerico of its ucBarraGenerica).</summary>
+    Public Sub PulsaBarra(ByVal f As Form, ByVal Boton As String)
+        Dim Barra As ToolBar = f.Controls.Find("tbGenerico", True)(0)
+        Dim b = Barra.Buttons.Cast(Of ToolBarButton).First(Function(x) x.Name = Boton)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Barra, {New ToolBarButtonClickEventArgs(b)})
+        Anfitrion.Espera()
+    End Sub
+
     ''' <summary>Types a character on the control that has the focus (the WM_CHAR a key gives).</summary>
     Public Sub Caracter(ByVal Letra As Char)
         Dim c = Anfitrion.Enfocado()

@@ -290,4 +290,34 @@ Public Class Socios
         Assert.Equal("PEREZ RUIZ ANA", f.TsrejCompuestoPor.Columns("RazonSocial").Text)
     End Sub
 
+    ''' <summary>The files stored for a member's printed documents, as text (the ODT's content.xml, the DOCX's document.xml).</summary>
+    Private Function Impreso(ByVal Extension As String) As String
+        Dim Bytes As Byte() = Valor("select f.Fichero from historicoentidades h join ficheros f on f.idFichero=h.idFicheroAsociado join enumeraciones t on t.idenumeracion=f.idTipo " &
+                                    "where h.CodigoEntidad='E-000002' and t.Codigo='TIPFIC.CARENT' and f.NombreFichero like '%." & Extension & "'")
+        Using z As New IO.Compression.ZipArchive(New IO.MemoryStream(Bytes))
+            Using r As New IO.StreamReader(z.GetEntry(If(Extension = "odt", "content.xml", "word/document.xml")).Open)
+                Return r.ReadToEnd
+            End Using
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ImprimeDocumentosDePlantilla()
+        Carga("000002")
+        For Each Plantilla In {"CARTA.ODT", "CARTA.DOCX"}
+            d.Luego(Sub(v)
+                        Dim g As DataGridView = v.Controls.Find("TDRejilla", True)(0)
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CType(r.DataBoundItem, DataRowView)("Codigo") = Plantilla).Cells(0)
+                        v.BeginInvoke(Sub()
+                                          CType(v.Controls.Find("GenerarImpreso", True)(0), Button).PerformClick()
+                                          v.Close()
+                                      End Sub)
+                    End Sub).Ejecuta(Sub() PulsaBarra(f, "tlbODT"))
+        Next
+        Assert.Contains("Estimado socio nº 000002", Impreso("odt"))
+        Assert.Contains("CU26-000002 (CUOTA 2026), es de 60,00 euros", Impreso("odt"))
+        Assert.Contains("tiene 1 recibos pendientes", Impreso("docx"))
+        Assert.Equal(2L, Valor("select count(*) from historicoentidades h join enumeraciones t on t.idenumeracion=h.idTipo where CodigoEntidad='E-000002' and t.Codigo='TIPHIS.IMP' and Detalle like 'Impresión : CARTA%'"))
+    End Sub
+
 End Class
