@@ -320,4 +320,47 @@ Public Class Socios
         Assert.Equal(2L, Valor("select count(*) from historicoentidades h join enumeraciones t on t.idenumeracion=h.idTipo where CodigoEntidad='E-000002' and t.Codigo='TIPHIS.IMP' and Detalle like 'Impresión : CARTA%'"))
     End Sub
 
+    <Fact>
+    Public Sub GeneraLosRecibosDeEsteSocio()
+        Ejecuta("delete from movimientosrecibos where CodigoRecibo='CU26-000001'")
+        Ejecuta("delete from recibos where CodigoRecibo='CU26-000001'")
+        Carga("000001")
+        d.Ejecuta(Sub() PulsaBarra(f, "tlbGeneraRecibo"))
+        Dim g As frmGeneracionRecibosOrdinarios = Padre.MdiChildren.OfType(Of frmGeneracionRecibosOrdinarios).Single
+        Assert.Same(g.tp, Padre.tcFormularios.SelectedTab)
+        g.Activate()
+        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F5))
+        Assert.Equal({"E-000001"}, CType(g.TDRejilla.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) r("CodigoEntidad").ToString).Distinct)
+        ' The wait window's thread has ended; under Mono its window stays open (Windows would destroy it).
+        Application.OpenForms.OfType(Of frmEspere).ToList.ForEach(Sub(w) w.Dispose())
+        g.TDRejilla.Focus()
+        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
+        Assert.Contains(d.Vistos, Function(t) t.Contains("Se han generado 1 recibos"))
+        Assert.Equal(1L, Valor("select count(*) from recibos where CodigoEntidad='E-000001' and Periodo=2026"))
+        Assert.Equal("EXISTE", f.clCab.Estado)
+        Assert.Equal(1, f.clCab.dsDatos.Tables("recibospendientes").Rows.Count)
+    End Sub
+
+    ''' <summary>The text boxes of a window, at any depth.</summary>
+    Private Shared Function Cajas(ByVal c As Control) As IEnumerable(Of TextBox)
+        Return c.Controls.OfType(Of TextBox).Concat(c.Controls.Cast(Of Control).SelectMany(AddressOf Cajas))
+    End Function
+
+    <Fact>
+    Public Sub CambiaElNumeroDeSocio_SoloConPermiso()
+        Carga("000002")
+        d.Luego(Sub(v)
+                    Cajas(v).First.Text = "42"
+                    Dialogos.Pulsa(v, "OK")
+                End Sub).Ejecuta(Sub() PulsaBarra(f, "tlbCambiarSocio"))
+        Assert.Equal("EXISTE", f.clCab.Estado)
+        Assert.Equal("E-000042", Campo("CodigoEntidad").Text)
+        Assert.Equal("000042", Valor("select NumeroSocio from entidades where CodigoEntidad='E-000042'"))
+        Assert.Equal("E-000042", Valor("select CodigoEntidad from recibos where CodigoRecibo='CU26-000002'"))
+        Ejecuta("delete from autorizaciones where CodigoPermiso='VAR.CAMBIONUMSOC'")
+        Dim Otro As frmSocios = Nothing
+        d.Ejecuta(Sub() Otro = Padre.Abre(Of frmSocios)())
+        Assert.False(Otro.Controls.Find("tbGenerico", True).Cast(Of ToolBar).Single.Buttons.Cast(Of ToolBarButton).Single(Function(b) b.Name = "tlbCambiarSocio").Visible)
+    End Sub
+
 End Class
