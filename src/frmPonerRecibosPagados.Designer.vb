@@ -64,9 +64,9 @@ Partial Class frmPonerRecibosPagados
         '
         'FechaInicio
         '
-        Me.Fecha.Calendar.MonthlyBoldedDates = New Date() {New Date(2002, 6, 5, 0, 0, 0, 0), New Date(2002, 6, 16, 0, 0, 0, 0)}
-        Me.Fecha.Calendar.TitleBackColor = System.Drawing.Color.RoyalBlue
-        Me.Fecha.Calendar.UIStrings.Content = New String() {"&Clear:&Limpiar", "&Today:&Hoy"}
+        Me.FechaInicio.Calendar.MonthlyBoldedDates = New Date() {New Date(2002, 6, 5, 0, 0, 0, 0), New Date(2002, 6, 16, 0, 0, 0, 0)}
+        Me.FechaInicio.Calendar.TitleBackColor = System.Drawing.Color.RoyalBlue
+        Me.FechaInicio.Calendar.UIStrings.Content = New String() {"&Clear:&Limpiar", "&Today:&Hoy"}
         Me.FechaInicio.CustomFormat = "dd/MM/yyyy hh:mm:ss"
         Me.FechaInicio.DisableOnNoData = False
         Me.FechaInicio.EmptyAsNull = True

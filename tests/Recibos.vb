@@ -1,0 +1,210 @@
+Imports System.IO
+Imports System.IO.Compression
+
+''' <summary>
+''' The receipts jobs, each worked through its screen as the host opens it, on socios.sql plus
+''' recibos.sql; then the rules they rest on (instalments and fee differences of GeneraRecibos, the
+''' bank's return file).
+''' </summary>
+Public Class Recibos
+    Implements IDisposable
+
+    Public Sub New()
+        ReiniciaBaseDatos()
+        CargaDatos("recibos.sql")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CierraPantallas()
+    End Sub
+
+    ''' <summary>Last movement of a receipt: type code, value date and detail.</summary>
+    Private Shared Function UltimoMovimiento(ByVal Recibo As String) As String
+        Return Valor("select concat(e.Codigo, '|', date(m.FechaValor), '|', m.Detalles) from movimientosrecibos m join enumeraciones e on e.idenumeracion=m.idTipoMovimiento where m.CodigoRecibo='" & Recibo & "' order by m.idmovimiento desc limit 1").ToString
+    End Function
+
+    Private Shared Function EstadoRecibo(ByVal Recibo As String) As String
+        Return Valor("select concat(e.Codigo, '|', date(r.FechaUltimoMovimientoEconomico), '|', ifnull(date(r.FechaPago), ''), '|', ifnull(date(r.FechaAnulacion), '')) from recibos r join enumeraciones e on e.idenumeracion=r.idUltimoMovimientoEconomico where r.CodigoRecibo='" & Recibo & "'").ToString
+    End Function
+
+    <Fact>
+    Public Sub GeneracionRecibos_GeneraNumeraYGuardaLosMarcados()
+        Dim f = Abre("frmGeneracionRecibosOrdinarios")
+        Miembro(f, "FechaEfecto").Value = #5/10/2026#
+        Dim d As New Dialogos
+        d.Ejecuta(Sub() Pulsa(f, Keys.F5))
+        Assert.Equal(5, Filas(f).Rows.Count)
+        PonCelda(f, "Concepto", "Finca: HUERTA BAJA", "Generar", False)
+        d.Ejecuta(Sub() Pulsa(f, Keys.F1))
+        Assert.Contains(d.Vistos, Function(t) t.Contains("Se han generado 4 recibos."))
+        Assert.Equal("CU26-000007,CU26-000008,CU26-000009,CU26-000010", Valor("select group_concat(CodigoRecibo order by CodigoRecibo) from recibos where CodigoRecibo>'CU26-000006'"))
+        Assert.Equal(0L, Valor("select count(*) from recibos where Concepto like '%HUERTA BAJA'"))
+        Assert.Equal("MOVREC.GR|2026-05-10|FORMA PAGO INICIAL: COBRO DIRECTO", UltimoMovimiento(Valor("select CodigoRecibo from recibos where CodigoEntidad='E-000005' and Periodo=2026 and idFinca is not null")))
+        Assert.Equal(10, Valor("select ContadorRecibos from cuotas where Periodo=2026"))
+    End Sub
+
+    <Fact>
+    Public Sub EnvioABanco_EscribeElFicheroSepaYMarcaLosEnviados()
+        Dim f = Abre("frmEnvioRecibosABanco")
+        Assert.Equal({"CU26-000005", "CU26-000006"}, Filas(f).Rows.Cast(Of DataRow).Select(Function(r) r("CodigoRecibo").ToString).OrderBy(Function(x) x))
+        PonCelda(f, "CodigoRecibo", "CU26-000006", "Enviar", False)
+        Miembro(f, "Presentador").Text = "ASOCIACION"
+        Miembro(f, "Fecha").Value = #3/20/2026#
+        Dim Fichero = Path.Combine(Path.GetTempPath, "remesa-recibos.xml")
+        File.Delete(Fichero)
+        Dim d = New Dialogos().Luego(EligeFichero(Fichero))
+        d.Ejecuta(Sub() Pulsa(f, Keys.F1))
+        Dim Xml = File.ReadAllText(Fichero)
+        Assert.Contains("<EndToEndId>CU26000005</EndToEndId>", Xml)
+        Assert.Contains("<InstdAmt Ccy=""EUR"">30.00</InstdAmt>", Xml)
+        Assert.Contains("<ReqdColltnDt>2026-03-20</ReqdColltnDt>", Xml)
+        Assert.DoesNotContain("CU26000006", Xml)
+        Assert.Equal("remesa-recibos.xml|TIPFIC.SEPA1914", Valor("select concat(f.NombreFichero, '|', e.Codigo) from ficheros f join enumeraciones e on e.idenumeracion=f.idTipo"))
+        Assert.StartsWith("MOVREC.EC|", UltimoMovimiento("CU26-000005"))
+        Assert.StartsWith("MOVREC.EC|", EstadoRecibo("CU26-000005"))
+        Assert.StartsWith("MOVREC.GR|", EstadoRecibo("CU26-000006"))
+    End Sub
+
+    <Fact>
+    Public Sub DevolucionRecibos_GuardaElFicheroYDevuelveLosMarcados()
+        Dim f = Abre("frmDevolucionRecibos")
+        Dim d = New Dialogos().Luego(EligeFichero(Path.Combine(Raiz, "tests", "datos", "devolucion.txt")))
+        d.Ejecuta(Sub() Boton(f, "tlbAbrir"))
+        d.Ejecuta(Sub() Pulsa(f, Keys.F1))
+        Assert.Contains(d.Vistos, Function(t) t.Contains("Se han marcado como devueltos 1 recibos."))
+        Assert.Equal("MOVREC.DEVBAN|2026-03-10|CAUSA DEVOLUCIÓN: SALDO INSUFICIENTE", UltimoMovimiento("CU26-000001"))
+        Assert.Equal("devolucion.txt|TIPFIC.DEVSEPA1914", Valor("select concat(f.NombreFichero, '|', e.Codigo) from movimientosrecibos m join ficheros f on f.idFichero=m.idFicheroAsociado join enumeraciones e on e.idenumeracion=f.idTipo where m.CodigoRecibo='CU26-000001' and m.idFicheroAsociado is not null"))
+        Assert.Equal("MOVREC.DEVBAN|2026-03-10||", EstadoRecibo("CU26-000001"))
+        Assert.Equal("CAUDEV.AM04", Valor("select e.Codigo from recibos r join enumeraciones e on e.idenumeracion=r.idUltimoEnumAsociadoEconomico where r.CodigoRecibo='CU26-000001'"))
+        Assert.StartsWith("MOVREC.GR|", EstadoRecibo("CU26-000005"))
+    End Sub
+
+    <Fact>
+    Public Sub PasarAlCobro_VuelveAlCobroLosDevueltosMarcados()
+        Dim f = Abre("frmPasarAlCobro")
+        PonCelda(f, "CodigoRecibo", "CU26-000003", "Marcar", False)
+        Miembro(f, "Fecha").Value = #4/1/2026#
+        Call New Dialogos().Ejecuta(Sub() Pulsa(f, Keys.F1))
+        Assert.Equal("MOVREC.PASCOB|2026-04-01|PASADO DE NUEVO AL COBRO", UltimoMovimiento("CU26-000002"))
+        Assert.Equal("MOVREC.PASCOB|2026-04-01||", EstadoRecibo("CU26-000002"))
+        Assert.StartsWith("MOVREC.DEVBAN|", UltimoMovimiento("CU26-000003"))
+    End Sub
+
+    <Fact>
+    Public Sub CobrosDirectosPendientes_MarcaPendientesLosCobrosDirectos()
+        Dim f = Abre("frmPonerCobrosDirectosPendientes")
+        Assert.Equal("CU26-000004", Filas(f).Rows.Cast(Of DataRow).Single()("CodigoRecibo"))
+        Miembro(f, "Fecha").Value = #4/2/2026#
+        Call New Dialogos().Ejecuta(Sub() Pulsa(f, Keys.F1))
+        Assert.Equal("MOVREC.CDPP|2026-04-02|COBRO DIRECTO PENDIENTE DE PAGO", UltimoMovimiento("CU26-000004"))
+        Assert.Equal("MOVREC.CDPP|2026-04-02||", EstadoRecibo("CU26-000004"))
+    End Sub
+
+    <Fact>
+    Public Sub RecibosPagados_MarcaPagadosLosEnviadosEntreFechas()
+        Dim f = Abre("frmPonerRecibosPagados")
+        Miembro(f, "FechaFin").Value = #12/31/2026#
+        Call New Dialogos().Ejecuta(Sub() Boton(f, "tlbSeleccionarRecibos"))
+        Assert.Equal("CU26-000001", Filas(f).Rows.Cast(Of DataRow).Single()("CodigoRecibo"))
+        Miembro(f, "Fecha").Value = #4/15/2026#
+        Call New Dialogos().Ejecuta(Sub() Pulsa(f, Keys.F1))
+        Assert.Equal("MOVREC.PAG|2026-04-15|PAGADO", UltimoMovimiento("CU26-000001"))
+        Assert.Equal("MOVREC.PAG|2026-04-15|2026-04-15|", EstadoRecibo("CU26-000001"))
+    End Sub
+
+    <Fact>
+    Public Sub BajaSocios_DaDeBajaALosMorososYAnulaSusRecibos()
+        Dim f = Abre("frmBajaSocios")
+        Miembro(f, "FechaEfectoInicial").Value = #1/1/2026#
+        Miembro(f, "FechaEfectoFinal").Value = #12/31/2026#
+        Miembro(f, "Minimo").Value = 2
+        Call New Dialogos().Ejecuta(Sub() Boton(f, "tlbSeleccionarRecibos"))
+        Assert.Equal("E-000002", Filas(f).Rows.Cast(Of DataRow).Single()("CodigoEntidad"))
+        Miembro(f, "FechaBaja").Value = #6/30/2026#
+        Dim d As New Dialogos
+        d.Ejecuta(Sub() Pulsa(f, Keys.F1))
+        Assert.Contains(d.Vistos, Function(t) t.Contains("Se han dado de baja 1 socios."))
+        Assert.Equal("2026-06-30|CAUBAJ.IMPAGO", Valor("select concat(date(s.FechaBaja), '|', e.Codigo) from entidades s join enumeraciones e on e.idenumeracion=s.idCausaBaja where CodigoEntidad='E-000002'"))
+        Assert.Equal("TIPHIS.BAJA|Causa: IMPAGO DE CUOTAS", Valor("select concat(e.Codigo, '|', h.Detalle) from historicoentidades h join enumeraciones e on e.idenumeracion=h.idTipo where h.CodigoEntidad='E-000002'"))
+        For Each Recibo In {"CU26-000002", "CU26-000006"}
+            Assert.Equal("MOVREC.ANUREC|2026-06-30||2026-06-30", EstadoRecibo(Recibo))
+            Assert.StartsWith("MOVREC.ANUREC|2026-06-30|", UltimoMovimiento(Recibo))
+        Next
+        Assert.Equal(DBNull.Value, Valor("select FechaBaja from entidades where CodigoEntidad='E-000001'"))
+        Assert.StartsWith("MOVREC.EC|", EstadoRecibo("CU26-000001"))
+    End Sub
+
+    <Fact>
+    Public Sub Exportaciones_LibroConLosMarcadosYPdfDeLaRejilla()
+        Dim f = Abre("frmPasarAlCobro")
+        PonCelda(f, "CodigoRecibo", "CU26-000003", "Marcar", False)
+        Dim Desde = Now.AddSeconds(-1)
+        Call New Dialogos().Ejecuta(Sub() Boton(f, "tlbExportarAExcel"))
+        Using Libro As New ClosedXML.Excel.XLWorkbook(FicheroTemporal("xlsx", Desde))
+            Dim Hoja = Libro.Worksheets.First
+            Dim Codigos = Hoja.Column(Hoja.FirstRowUsed.CellsUsed.First(Function(c) c.GetString = "CodigoRecibo").Address.ColumnNumber).CellsUsed.Skip(1).Select(Function(c) c.GetString).ToList
+            Assert.Equal({"CU26-000002"}, Codigos)
+        End Using
+        Dim Pdf = Path.Combine(Path.GetTempPath, "recibos-al-cobro.pdf")
+        File.Delete(Pdf)
+        Dim d = New Dialogos().Luego(EligeFichero(Pdf))
+        d.Ejecuta(Sub() Boton(f, "TlbCrearPdf"))
+        Assert.StartsWith("%PDF", File.ReadAllText(Pdf).Substring(0, 4))
+    End Sub
+
+    <Fact>
+    Public Sub ReciboaOdt_RellenaLaPlantillaRecibo()
+        Dim Desde = Now.AddSeconds(-1)
+        Using cn = Conexion()
+            Call New Dialogos().Ejecuta(Sub() ProcesosClienteTaltatecSocios.ProcesosClienteTaltatecSocios.ReciboaOdt(cn, "CU26-000001"))
+        End Using
+        Using Odt = ZipFile.OpenRead(FicheroTemporal("odt", Desde)), r As New StreamReader(Odt.GetEntry("content.xml").Open)
+            Dim Texto = r.ReadToEnd
+            Assert.Contains("RECIBO CU26-000001", Texto)
+            Assert.Contains("Socio: GARCIA LOPEZ JUAN (12345678Z)", Texto)
+            Assert.Contains("Importe: 48,00 EUR", Texto)
+            Assert.Contains("Expedido en SEVILLA, a 01/02/2026", Texto)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GeneraRecibos_FraccionaPorPlazosFincasYDiferencias()
+        Dim ds As New DataSet With {.EnforceConstraints = False}
+        Using cn = Conexion()
+            Dim ad As New MySql.Data.MySqlClient.MySqlDataAdapter("select * from recibos", cn)
+            ad.FillSchema(ds, SchemaType.Mapped, "recibos")
+            For Each c In {"Advertencia", "Generar"}
+                ds.Tables("recibos").Columns.Add(c, GetType(Boolean))
+            Next
+            For Each c In {"NumeroSocio", "FormaPago"}
+                ds.Tables("recibos").Columns.Add(c, GetType(String))
+            Next
+            ds.Tables("recibos").Columns.Add("FechaAlta", GetType(Date))
+            Call New Dialogos().Ejecuta(Sub() ProcesosClienteTaltatecSocios.ProcesosClienteTaltatecSocios.GeneraRecibos(New Form, cn, ds, 2026, #5/10/2026#, "", 1))
+        End Using
+        Dim Propuestos = ds.Tables("recibos").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("CodigoEntidad"), r("MesInicial") & "-" & r("MesFinal"), CDec(r("Importe")).ToString("0.00"), r("Advertencia"), r("Concepto")))
+        Assert.Equal({"E-000001|1-12|12.00|True|DIFERENCIA POR AUMENTO DE Has. CUOTA 2026 10 Has Frutal, 2 Has Dehesa",
+                      "E-000004|4-6|30.00|False|CUOTA 2026 2º Trimestre ",
+                      "E-000005|1-12|60.00|False|CUOTA 2026 4 Has Dehesa Finca: HUERTA BAJA",
+                      "E-000005|1-12|90.00|False|CUOTA 2026 20 Has Frutal Finca: CORTIJO ALTO",
+                      "E-000006|1-6|45.00|True|CUOTA 2026 1º Semestre "}, Propuestos.OrderBy(Function(x) x))
+    End Sub
+
+    <Fact>
+    Public Sub FicheroDevolucion_LeeCadaReciboConSusIncidencias()
+        Dim f = Abre("frmDevolucionRecibos")
+        Dim d = New Dialogos().Luego(EligeFichero(Path.Combine(Raiz, "tests", "datos", "devolucion.txt")))
+        d.Ejecuta(Sub() Boton(f, "tlbAbrir"))
+        Dim Leidos = Filas(f).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("NumeroRecibo"), r("Importe"), CDate(r("FechaEnvio")).ToString("yyyy-MM-dd"), CDate(r("FechaDevolucion")).ToString("yyyy-MM-dd"), r("CodigoMotivo"), r("Devolver"), r("Incidencias")))
+        Assert.Equal({"CU26-000001|48|2026-02-05|2026-03-10|CAUDEV.AM04|True|",
+                      "CU26-000002|60|2026-02-05|2026-03-10|CAUDEV.MD06|False|El recibo ya está marcado como devuelto",
+                      "CU26-000005|35|2026-03-01|2026-03-10|CAUDEV.AC04|False|Importe del recibo actual diferente 35",
+                      "CU26-000099|25|2026-02-05|2026-03-10||False|Recibo no encontrado en la B.D.Motivo XX99 desconocido"}, Leidos)
+        Assert.Equal(4, Miembro(f, "neNumeroRecibos").Value)
+        Assert.Equal(168.0, Miembro(f, "neTotalImporte").Value)
+        Miembro(f, "btDesmarcar").PerformClick()
+        Miembro(f, "btMarcar").PerformClick()
+        Assert.Equal({True, False, False, False}, Filas(f).Rows.Cast(Of DataRow).Select(Function(r) CBool(r("Devolver"))))
+    End Sub
+
+End Class
