@@ -179,6 +179,20 @@ Public Class Anfitrion
         Pulsa(Keys.Enter)
     End Sub
 
+    ''' <summary>Clicks the toolbar button named Nombre (e.g. "tlbExportarAExcel") on the open form.</summary>
+    Public Sub PulsaBoton(ByVal Nombre As String)
+        For Each Barra In Controles(Formulario).OfType(Of ToolBar)
+            For Each b As ToolBarButton In Barra.Buttons
+                If b.Name = Nombre Then GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Barra, {New ToolBarButtonClickEventArgs(b)})
+            Next
+        Next
+        Espera()
+    End Sub
+
+    Private Shared Function Controles(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
     ''' <summary>In a grid, goes to Columna (DataField or caption) of the current row, types Texto into the
     ''' cell's editor and presses Enter.</summary>
     Public Sub EscribeEnRejilla(ByVal Rejilla As DataGridView, ByVal Columna As String, ByVal Texto As String)
@@ -199,11 +213,13 @@ Public Class Anfitrion
         Pulsa(Keys.Enter)
     End Sub
 
-    ''' <summary>Presses a key on the control that has the focus, as the keyboard does: the key-down message
+    ''' <summary>Presses a key on the control that has the focus, as the keyboard does: each key message
     ''' goes through the control's PreProcessMessage and, when not taken there, to its window procedure.</summary>
     Public Shared Sub Pulsa(ByVal Tecla As Keys)
         Dim c = Enfocado()
-        For Each Mensaje In {&H100, &H101}
+        ' Enter, Esc, Backspace and Tab also give their character (WM_CHAR), as the keyboard does.
+        Dim Caracter = {Keys.Enter, Keys.Escape, Keys.Back, Keys.Tab}.Contains(Tecla)
+        For Each Mensaje In If(Caracter, {&H100, &H102, &H101}, {&H100, &H101})
             Dim m = Message.Create(c.Handle, Mensaje, New IntPtr(CInt(Tecla)), IntPtr.Zero)
             If Not c.PreProcessMessage(m) Then
                 Dim Args As Object() = {m}

@@ -119,4 +119,51 @@ Public Class Referencia
         Assert.Contains(d.Vistos, Function(t) t.Contains("No está autorizado a cambiar esta cuenta"))
         Assert.Equal("S/I", f.clCab.Estado)
     End Sub
+    <Fact>
+    Public Sub Permisos_AutorizaAUnUsuarioYExportaAExcel()
+        Dim f = a.Abre(Of frmPermisos)()
+        a.Escribe("CodigoPermiso", "AP.BANCOS")
+        Dim g = f.TsrejAutorizaciones
+        Assert.Equal("ADMINISTRADORES", g.Columns("Nombre").Text)
+        g.Focus()
+        a.Pulsa(Keys.Insert)
+        a.Pulsa(Keys.F2)
+        a.Elige("Descripcion", "USUARIO")
+        a.Pulsa(Keys.Enter)
+        a.Pulsa(Keys.F2)
+        a.Elige("codigo", "admin")
+        g.Columns("PermitirConsultas").Value = True
+        d.Ejecuta(Sub() a.Pulsa(Keys.F1))
+        Assert.Equal("1 1 0", Valor("select concat(idUsuarioOGrupo,' ',PermitirConsultas,' ',PermitirModificaciones) from autorizaciones where CodigoPermiso='AP.BANCOS' and Tipo='USUARIO'"))
+        Dim Antes = Now.AddSeconds(-1)
+        d.Ejecuta(Sub() a.PulsaBoton("tlbExportarAExcel"))
+        Dim Libro = IO.Directory.GetFiles(IO.Path.GetTempPath, "*.xlsx").Where(Function(x) IO.File.GetLastWriteTime(x) >= Antes).Single
+        Using wb As New ClosedXML.Excel.XLWorkbook(Libro)
+            Assert.Equal({"Grupos", "Usuarios"}, wb.Worksheets.Select(Function(h) h.Name))
+            Assert.Equal("ADMINISTRADOR", wb.Worksheet("Usuarios").Cell(2, 2).GetString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Plantillas_NuevaConSuFicheroYUnParametro()
+        Dim f = a.Abre(Of frmPlantillas)()
+        a.Escribe("Codigo", "CARTA1")
+        a.Escribe("Descripcion", "CARTA DE PRUEBA")
+        a.Pulsa(Keys.F2)
+        a.Elige("Descripcion", "CARTAS A ENTIDADES")
+        a.Pulsa(Keys.F2)
+        a.Elige("Descripcion", "OpenDocument")
+        Dim Fichero = IO.Path.Combine(IO.Path.GetTempPath, "plantilla-prueba.odt")
+        IO.File.WriteAllText(Fichero, "contenido de la plantilla")
+        d.Luego(Sub(m) Dialogos.Fichero(m, Fichero)).Ejecuta(Sub() f.btAdjuntar.PerformClick())
+        f.TsrejParametros.Focus()
+        a.Pulsa(Keys.Insert)
+        a.EscribeEnRejilla(f.TsrejParametros, "Codigo", "FECHACARTA")
+        a.Pulsa(Keys.F2)
+        a.Elige("Descripcion", "FECHA")
+        d.Ejecuta(Sub() a.Pulsa(Keys.F1))
+        Assert.Equal("CARTA DE PRUEBA 47 44 contenido de la plantilla", Valor("select concat(Descripcion,' ',idTipo,' ',idGrupo,' ',convert(Plantilla using utf8)) from plantillas where Codigo='CARTA1'"))
+        Assert.Equal("FECHACARTA 50", Valor("select concat(p.Codigo,' ',idtipoparametro) from parametrosplantillas p join plantillas using (idplantilla) where plantillas.Codigo='CARTA1'"))
+        Assert.Empty(d.Vistos.Skip(1))
+    End Sub
 End Class
