@@ -108,10 +108,13 @@ Namespace cablin
                     Dim t = dsDatos.Tables(lin)
                     For Each dc As DataColumn In t.Columns
                         dc.ReadOnly = False
+                        dc.AllowDBNull = True
                         If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                     Next
+                    Dim crel = Etiqueta(g.Tag, "CREL"), crec = Etiqueta(g.Tag, "CREC")
+                    AddHandler t.TableNewRow, Sub(s, e) If drCabeceraActual IsNot Nothing AndAlso t.Columns.Contains(crel) Then e.Row(crel) = drCabeceraActual(crec)
                     g.LanzaDespuesFillSchema(ad, dsDatos)
-                    g.SetDataBinding(t.DefaultView, "", True)
+                    g.SetDataBinding(New DataView(t), "", True)
                 Next
             End If
             Dim tsf = TryCast(Host, tsFormulario)
@@ -177,6 +180,7 @@ Namespace cablin
                 End Using
                 For Each dc As DataColumn In t.Columns
                     dc.ReadOnly = False
+                    If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                 Next
                 Esquemas(Nombre) = t
             End If
@@ -365,6 +369,12 @@ Namespace cablin
             Return True
         End Function
 
+        ''' <summary>Hands on the value of the control being edited.</summary>
+        Private Function ValidaActivo() As Boolean
+            Dim activo = Controles.FirstOrDefault(Function(c) c.ContainsFocus)
+            Return activo Is Nothing OrElse Valida(activo)
+        End Function
+
         ''' <summary>True when there is no unsaved work or the user agrees to lose it.</summary>
         Private Function Descartar() As Boolean
             Return Not Modificado OrElse MsgBox("Hay cambios sin guardar. ¿Desea descartarlos?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Atención") = MsgBoxResult.Yes
@@ -418,13 +428,16 @@ Namespace cablin
         Private Sub CargaLineas(Vacias As Boolean)
             For Each g In Rejillas.Where(Function(x) Etiqueta(x.Tag, "LIN") <> "")
                 Dim t = dsDatos.Tables(Etiqueta(g.Tag, "LIN"))
+                g.DataSource = Nothing
                 t.Clear()
-                If Vacias Then Continue For
-                Dim ad As New MySqlDataAdapter(ConsultaLineas(g), bdConexion)
-                ad.SelectCommand.Parameters.AddWithValue("@crec", drCabeceraActual(Etiqueta(g.Tag, "CREC")))
-                ad.Fill(t)
-                g.LanzaDespuesFill(ad, dsDatos)
-                t.AcceptChanges()
+                If Not Vacias Then
+                    Dim ad As New MySqlDataAdapter(ConsultaLineas(g), bdConexion)
+                    ad.SelectCommand.Parameters.AddWithValue("@crec", drCabeceraActual(Etiqueta(g.Tag, "CREC")))
+                    ad.Fill(t)
+                    g.LanzaDespuesFill(ad, dsDatos)
+                    t.AcceptChanges()
+                End If
+                g.SetDataBinding(New DataView(t), "", True)
             Next
         End Sub
 
@@ -469,12 +482,9 @@ Namespace cablin
         ''' <summary>Saves the header and its lines; True when saved. The record is then loaded again.</summary>
         Public Function Almacena(Simulacion As Boolean, p2 As Boolean) As Boolean
             If Anulado OrElse Not (Estado = "NUEVO" OrElse Estado = "EXISTE") Then Return False
-            Dim activo = Controles.FirstOrDefault(Function(c) c.ContainsFocus)
-            If activo IsNot Nothing AndAlso Not Valida(activo) Then Return False
+            If Not ValidaActivo() Then Return False
             Try
-                For Each g In Rejillas
-                    g.UpdateData()
-                Next
+                If Rejillas.Any(Function(g) Not g.Confirma()) Then Return False
                 For Each c In Controles
                     Dim dc = ColumnaDe(c)
                     If dc IsNot Nothing AndAlso Not EsClave(c) Then
@@ -566,9 +576,7 @@ Namespace cablin
 
         ''' <summary>Empties the controls and lines and sets "S/I".</summary>
         Private Sub Limpia()
-            For Each t As DataTable In dsDatos.Tables
-                t.Clear()
-            Next
+            If dtCabecera IsNot Nothing Then CargaLineas(True)
             If dtCabecera IsNot Nothing Then dtCabecera.Clear()
             drCabeceraActual = Nothing
             For Each c In Controles
@@ -609,10 +617,11 @@ Namespace cablin
             Select Case Tecla
                 Case "1" : Almacena(False, False)
                 Case "2" : If Not F2ESP Then AbreVentana()
-                Case "6" : If Descartar() Then Limpia()
+                Case "6" : If ValidaActivo() AndAlso Descartar() Then Limpia()
                 Case "7" : Elimina()
                 Case "8"
                     ' With no unsaved work the screen is cleared first, so closing doesn't ask.
+                    If Not ValidaActivo() Then Return
                     If Not Modificado AndAlso Estado <> "S/I" Then Limpia()
                     If Formulario IsNot Nothing Then Formulario.Close()
             End Select
