@@ -35,8 +35,7 @@ Public Class Condiciones
     End Function
 
     Public Shared Function obtienesqlMovimientosRecibos(ByVal Where As String) As String
-        Return "select movimientosrecibos.*, recibos.CodigoEntidad from movimientosrecibos " &
-            "inner join recibos on recibos.CodigoRecibo=movimientosrecibos.CodigoRecibo where " & Where
+        Return "select movimientosrecibos.* from movimientosrecibos where " & Where
     End Function
 
 #End Region

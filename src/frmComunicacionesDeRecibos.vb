@@ -52,6 +52,7 @@ Public Class frmComunicacionesDeRecibos
             tlbBarraGenerica.tlbSalir.Enabled = True
             tlbBarraGenerica.tlbExportarAExcel.Visible = True
             tlbBarraGenerica.tlbExportarAExcel.Enabled = False
+            tlbBarraGenerica.TlbCrearPdf.Visible = True
             tlbBarraGenerica.tlbGenerarRecibos.Visible = False
             RedibujaBarraGenerica(tlbBarraGenerica.tbGenerico)
             Fecha.Value = Now

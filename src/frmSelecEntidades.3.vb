@@ -391,12 +391,13 @@ Partial Public Class frmSelecEntidades
                 TSFill(doRecibo, ds, "MovimientosRecibos", 20000)
             End If
             dtm = ds.Tables("MovimientosRecibos")
+            dtr = ds.Tables("recibos")
             ' Movements are trimmed only when both receipts and movements have rows; otherwise
             ' MovimientosRecibos is left as loaded.
             If dtr.Rows.Count > 0 And dtm.Rows.Count > 0 Then
                 Dim rlm() As DataRow = dtr.AsEnumerable.Join(dtm.AsEnumerable,
-                                        Function(dr1) dr1("codigoentidad").ToString,
-                                        Function(dr2) dr2("codigoentidad").ToString,
+                                        Function(dr1) dr1("codigorecibo").ToString,
+                                        Function(dr2) dr2("codigorecibo").ToString,
                                         Function(drm, drd) drd).ToArray()
                 If rlm.Length > 0 Then
                     Dim dt As New DataTable("recibosfiltrados")

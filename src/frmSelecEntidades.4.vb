@@ -66,7 +66,7 @@ Partial Public Class frmSelecEntidades
             Dim vlPlantilla As DataRow = tsl5.bbdd.ObtienePrimeraFilaMysql(bdTaltatecSocios, "SELECT plantillas.* FROM asajasocios.plantillas inner join enumeraciones on idGrupo=idEnumeracion where enumeraciones.Codigo='GRUPLA.ENT' and plantillas.Descripcion='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(CStr(clCab.colControles("N-E:ModeloCE").text) & "") & "'", Nothing)
 
 
-            Dim vlRet As String = Servidor.GeneraInformesCartasEmailsEntidades(dsc.idUsuario, "CORREOSELECTRONICOS", vlPlantilla("Codigo").ToString, tsddCuentaRemitente.Value.ToString, tbAsunto.Text, tbCuerpo.Text, vlArchivos, vlnombres, cbGenerarCartaNoEmail.Checked, cbEnviarCartasFormatoPDF.Checked, Now(), ds2, vlEnt, Exten)
+            Dim vlRet As String = Servidor.GeneraInformesCartasEmailsEntidades(dsc.idUsuario, "CORREOSELECTRONICOS", If(vlPlantilla Is Nothing, "", vlPlantilla("Codigo").ToString), tsddCuentaRemitente.Value.ToString, tbAsunto.Text, tbCuerpo.Text, vlArchivos, vlnombres, cbGenerarCartaNoEmail.Checked, cbEnviarCartasFormatoPDF.Checked, Now(), ds2, vlEnt, Exten)
             ' The server reports failure through this ByRef argument instead of throwing. It must
             ' be checked before vlEnt or vlRet are used.
             If Exten IsNot Nothing Then
