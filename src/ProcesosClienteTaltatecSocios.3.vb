@@ -114,7 +114,7 @@ Partial Public Class ProcesosClienteTaltatecSocios
     End Sub
 
     ''' <summary>
-    ''' This only clears the flag that ends the DoEvents loop. The waiting form is not closed here.
+    ''' This only clears the flag that ends the DoEvents loop; the waiting thread then closes the form.
     ''' </summary>
     Friend Shared Sub DetenerEspera(fInicio As Form)
         fInicio.Enabled = True
@@ -127,6 +127,7 @@ Partial Public Class ProcesosClienteTaltatecSocios
         Do
             Application.DoEvents()
         Loop While Esperando = True
+        fEsperar.Close()
     End Sub
 
     Private Shared Sub ObtieneNombre(ByVal NombreCompleto As String, ByRef Nombre As String, ByRef Apellidos As String)
