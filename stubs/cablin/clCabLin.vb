@@ -327,7 +327,9 @@ Namespace cablin
             If Etiqueta(CType(sender, Control).Tag, "ENTER").ToUpper = "E" OrElse (tb IsNot Nothing AndAlso tb.Multiline) Then Return
             e.SuppressKeyPress = True
             e.Handled = True
+            Dim foco = Enfocado()
             Siguiente(sender)
+            DevuelveFoco(foco)
         End Sub
 
         ''' <summary>Accepts a control's value and moves to the next usual control (IND order, USC not 0).</summary>
@@ -608,8 +610,28 @@ Namespace cablin
 
         ''' <summary>Runs the standard action of a function key, then raises DespuesFPulsado.</summary>
         Private Sub FPulsado(Tecla As String)
+            Dim foco = Enfocado()
             Formulario_FPulsado(Tecla, Host.FindForm, False)
             If Not Host.IsDisposed Then RaiseEvent DespuesFPulsado(Tecla)
+            DevuelveFoco(foco)
+        End Sub
+
+        ''' <summary>The control of the host that has the focus.</summary>
+        Private Function Enfocado() As Control
+            Dim c = Host
+            Do While c IsNot Nothing AndAlso Not c.Focused
+                c = c.Controls.Cast(Of Control).FirstOrDefault(Function(h) h.ContainsFocus)
+            Loop
+            Return c
+        End Function
+
+        ''' <summary>Gives the focus back to a control of the host when a message box closed left it nowhere
+        ''' (Mono under X without a window manager), so the keys reach the screen again.</summary>
+        Private Sub DevuelveFoco(c As Control)
+            If c Is Nothing OrElse c.IsDisposed OrElse Host.IsDisposed OrElse Host.ContainsFocus OrElse Not c.CanFocus Then Return
+            Dim f = Host.FindForm
+            If f IsNot Nothing Then f.Activate()
+            c.Focus()
         End Sub
 
         ''' <summary>The standard action of function key Tecla (1 save, 2 lookup, 6 clear, 7 delete, 8 close).</summary>
