@@ -486,8 +486,10 @@ Namespace C1.Win.C1TrueDBGrid
                 ElseIf AllowAddNew AndAlso Not nueva Then
                     BeginInvoke(New Action(Sub() AnadeFila()))
                 End If
-            ElseIf AllowAddNew AndAlso AllowUpdate AndAlso Not IsCurrentCellInEditMode AndAlso (e.KeyCode = Keys.Insert OrElse (ultima AndAlso e.KeyCode = Keys.Down)) Then
-                If Not nueva Then BeginInvoke(New Action(Sub() AnadeFila()))
+            ElseIf AllowAddNew AndAlso AllowUpdate AndAlso (e.KeyCode = Keys.Insert OrElse (ultima AndAlso e.KeyCode = Keys.Down)) Then
+                ' A cell being edited (a click on the current cell edits it) is committed first.
+                If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return True
+                If fila Is Nothing OrElse Not Nuevas.Contains(fila.Row) Then BeginInvoke(New Action(Sub() AnadeFila()))
             ElseIf AllowDelete AndAlso e.KeyCode = Keys.Delete AndAlso Not IsCurrentCellInEditMode AndAlso (e.Control OrElse SelectedRows.Count > 0) Then
                 Delete()
             Else
