@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' The test database (asajasocios on 127.0.0.1:3308, loaded fresh by tests/ejecutar.sh) and the
+''' The test database (asajasocios on 127.0.0.1:3308 or $PUERTO_PRUEBAS, loaded fresh by tests/ejecutar.sh) and the
 ''' configuration, connection and session data the host hands to the plug-in.
 ''' </summary>
 Public Module Sesion
@@ -11,15 +11,16 @@ Public Module Sesion
     Public dcn As New tsl5.Datos.DatosConexionCliente
     Public dcfg As New tsl5.Datos.DatosConfiguracionCliente
     Public dsc As New tsl5.Datos.DatosSesionCliente With {.idUsuario = 1}
+    Public ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("PUERTO_PRUEBAS"), "3308")
 
     Sub New()
-        dcn.BasesDatos.Add(New tsl5.Datos.BBDD With {.Servidor = "127.0.0.1", .Puerto = 3308, .DataBase = "asajasocios", .Usuario = "socios", .Password = "socios"})
+        dcn.BasesDatos.Add(New tsl5.Datos.BBDD With {.Servidor = "127.0.0.1", .Puerto = CInt(Puerto), .DataBase = "asajasocios", .Usuario = "socios", .Password = "socios"})
         dcfg.ConstantesCliente.RutaTmp = Path.GetTempPath
     End Sub
 
     ''' <summary>Reloads asajasocios from the shipped schema and the test data.</summary>
     Public Sub ReiniciaBaseDatos()
-        Using cn As New MySqlConnection("server=127.0.0.1;port=3308;user id=socios;password=socios;SslMode=None;AllowUserVariables=True;CharSet=utf8mb4")
+        Using cn As New MySqlConnection("server=127.0.0.1;port=" & Puerto & ";user id=socios;password=socios;SslMode=None;AllowUserVariables=True;CharSet=utf8mb4")
             cn.Open()
             Call New MySqlCommand("DROP DATABASE IF EXISTS asajasocios; CREATE DATABASE asajasocios CHARACTER SET utf8mb4; USE asajasocios;", cn).ExecuteNonQuery()
             For Each Fichero In {"src/BaseDeDatos/asajasocios.sql", "tests/datos/socios.sql"}
@@ -29,7 +30,7 @@ Public Module Sesion
     End Sub
 
     Public Function Conexion() As MySqlConnection
-        Dim cn As New MySqlConnection("server=127.0.0.1;port=3308;database=asajasocios;user id=socios;password=socios;SslMode=None;CharSet=utf8mb4")
+        Dim cn As New MySqlConnection("server=127.0.0.1;port=" & Puerto & ";database=asajasocios;user id=socios;password=socios;SslMode=None;CharSet=utf8mb4")
         cn.Open()
         Return cn
     End Function
@@ -108,6 +109,17 @@ Public Class Dialogos
         f.Close()
     End Sub
 
+    ''' <summary>Answers a file dialog (open or save) with the file Ruta.</summary>
+    Public Shared Sub Fichero(ByVal f As Form, ByVal Ruta As String)
+        Dim Nombre = Todos(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+        Nombre.Text = Ruta
+        CType(f.AcceptButton, Button).PerformClick()
+    End Sub
+
+    Private Shared Function Todos(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Todos(h)))
+    End Function
+
     Private Shared Function Botones(ByVal c As Control) As IEnumerable(Of Button)
         Dim l As New List(Of Button)
         For Each h As Control In c.Controls
@@ -116,4 +128,125 @@ Public Class Dialogos
         Next
         Return l
     End Function
+End Class
+
+''' <summary>
+''' The host's MDI window for the tests of the screens: it opens a form of the plug-in as the host does
+''' (dcfg, dcn, dsc, OtrosParametros, its tab in tcFormularios, MdiParent, Show), and works it as a user:
+''' types into the controls the form tags NBD:name and presses keys, through the keyboard messages.
+''' </summary>
+Public Class Anfitrion
+    Inherits Form
+    Public tcFormularios As New TabControl With {.Dock = DockStyle.Top, .Height = 24}
+    Public Formulario As Object
+
+    Public Sub New()
+        IsMdiContainer = True
+        StartPosition = FormStartPosition.Manual
+        Bounds = New Drawing.Rectangle(0, 0, 1500, 950)
+        Controls.Add(tcFormularios)
+        Show()
+    End Sub
+
+    ''' <summary>Opens a form of the plug-in in this window and leaves it with the focus.</summary>
+    Public Function Abre(Of T As {Form, New})(Optional ByVal OtrosParametros As String = "") As T
+        Dim f As Object = New T
+        f.dcfg = dcfg
+        f.dcn = dcn
+        f.dsc = dsc
+        f.OtrosParametros = OtrosParametros
+        tcFormularios.TabPages.Add(f.tp)
+        f.MdiParent = Me
+        f.Show()
+        Activate()
+        f.Activate()
+        Formulario = f
+        Espera()
+        Return f
+    End Function
+
+    ''' <summary>The control tagged NBD:Campo on the open form.</summary>
+    Public Function Campo(ByVal Nombre As String) As Control
+        Return Formulario.clCab.colControles(Nombre)
+    End Function
+
+    ''' <summary>Goes to the control tagged NBD:Campo, types Texto over its text and presses Enter.</summary>
+    Public Sub Escribe(ByVal Nombre As String, ByVal Texto As String)
+        Dim c = Campo(Nombre)
+        c.Focus()
+        Espera()
+        c.Text = Texto
+        Pulsa(Keys.Enter)
+    End Sub
+
+    ''' <summary>Clicks the toolbar button named Nombre (e.g. "tlbExportarAExcel") on the open form.</summary>
+    Public Sub PulsaBoton(ByVal Nombre As String)
+        For Each Barra In Controles(Formulario).OfType(Of ToolBar)
+            For Each b As ToolBarButton In Barra.Buttons
+                If b.Name = Nombre Then GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Barra, {New ToolBarButtonClickEventArgs(b)})
+            Next
+        Next
+        Espera()
+    End Sub
+
+    Private Shared Function Controles(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
+    ''' <summary>In a grid, goes to Columna (DataField or caption) of the current row, types Texto into the
+    ''' cell's editor and presses Enter.</summary>
+    Public Sub EscribeEnRejilla(ByVal Rejilla As DataGridView, ByVal Columna As String, ByVal Texto As String)
+        Rejilla.Focus()
+        Rejilla.CurrentCell = Rejilla.CurrentRow.Cells(Rejilla.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = Columna OrElse c.HeaderText = Columna).Index)
+        Rejilla.BeginEdit(True)
+        Rejilla.EditingControl.Text = Texto
+        Pulsa(Keys.Enter)
+    End Sub
+
+    ''' <summary>In the lookup list that is open (a frmVDD*/frmVen* window), chooses with Enter the row whose
+    ''' Columna holds Valor.</summary>
+    Public Sub Elige(ByVal Columna As String, ByVal Valor As String)
+        Dim Lista = Application.OpenForms.Cast(Of Form).Last(Function(f) f.Visible AndAlso f.GetType.GetMember("TDRejilla").Length > 0)
+        Dim Rejilla As DataGridView = CallByName(Lista, "TDRejilla", CallType.Get)
+        Rejilla.Focus()
+        Rejilla.CurrentCell = Rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(CType(r.DataBoundItem, DataRowView)(Columna)) = Valor).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Pulsa(Keys.Enter)
+    End Sub
+
+    ''' <summary>Presses a key on the control that has the focus, as the keyboard does: each key message
+    ''' goes through the control's PreProcessMessage and, when not taken there, to its window procedure.</summary>
+    Public Shared Sub Pulsa(ByVal Tecla As Keys)
+        Dim c = Enfocado()
+        ' Enter, Esc, Backspace and Tab also give their character (WM_CHAR), as the keyboard does.
+        Dim Caracter = {Keys.Enter, Keys.Escape, Keys.Back, Keys.Tab}.Contains(Tecla)
+        For Each Mensaje In If(Caracter, {&H100, &H102, &H101}, {&H100, &H101})
+            Dim m = Message.Create(c.Handle, Mensaje, New IntPtr(CInt(Tecla)), IntPtr.Zero)
+            If Not c.PreProcessMessage(m) Then
+                Dim Args As Object() = {m}
+                GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, Args)
+            End If
+            If c.IsDisposed Then Exit For
+        Next
+        Espera()
+    End Sub
+
+    ''' <summary>The control that has the focus in the open windows.</summary>
+    Public Shared Function Enfocado() As Control
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse
+            Dim c As Control = f
+            Do While c IsNot Nothing AndAlso Not c.Focused
+                c = c.Controls.Cast(Of Control).FirstOrDefault(Function(h) h.ContainsFocus)
+            Loop
+            If c IsNot Nothing Then Return c
+        Next
+        Throw New InvalidOperationException("Ningún control tiene el foco")
+    End Function
+
+    ''' <summary>Lets the windows handle what is pending.</summary>
+    Public Shared Sub Espera()
+        For i = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Next
+    End Sub
 End Class

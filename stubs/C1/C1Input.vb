@@ -181,7 +181,7 @@ Namespace C1.Win.C1Input
         Inherits TextBox
         Implements ISupportInitialize
 
-        Private WithEvents Boton As New Button With {.Text = "▾", .Dock = DockStyle.Right, .Width = 18, .TabStop = False, .Cursor = Cursors.Default}
+        Private WithEvents Boton As New Button With {.Dock = DockStyle.Right, .Width = 16, .TabStop = False, .Cursor = Cursors.Default}
         Private _botones As DropDownControlButtonFlags = DropDownControlButtonFlags.DropDown
         Private _formulario As DropDownForm
 
@@ -244,6 +244,11 @@ Namespace C1.Win.C1Input
             If _formulario IsNot Nothing Then _formulario.CloseDropDown()
         End Sub
 
+        Private Sub Boton_Paint(sender As Object, e As PaintEventArgs) Handles Boton.Paint
+            Dim x = Boton.Width \ 2, y = Boton.Height \ 2
+            e.Graphics.FillPolygon(If(Enabled, Brushes.Black, Brushes.Gray), {New Point(x - 4, y - 2), New Point(x + 4, y - 2), New Point(x, y + 2)})
+        End Sub
+
         Private Sub Boton_Click(sender As Object, e As EventArgs) Handles Boton.Click
             Focus()
             OpenDropDown()
@@ -289,24 +294,33 @@ Namespace C1.Win.C1Input
         Friend Sub Abre(Propietario As C1DropDownControl)
             _propietario = Propietario
             _abierto = True
+            ' Open first: a form may size itself there.
+            RaiseEvent Open(Me, EventArgs.Empty)
+            If Not _abierto Then Return
             Dim p = Propietario.Parent.PointToScreen(New Point(Propietario.Left, Propietario.Bottom))
             Dim pantalla = Screen.FromPoint(p).WorkingArea
             Location = New Point(Math.Max(pantalla.Left, Math.Min(p.X, pantalla.Right - Width)), If(p.Y + Height > pantalla.Bottom, p.Y - Propietario.Height - Height, p.Y))
-            RaiseEvent Open(Me, EventArgs.Empty)
-            If Not _abierto Then Return
             If Visible Then Activate() Else Show(Propietario.TopLevelControl)
         End Sub
 
         Public Sub CloseDropDown()
-            If Not _abierto Then Return
+            If Not _abierto AndAlso Not Visible Then Return
             _abierto = False
             Hide()
-            If _propietario IsNot Nothing AndAlso _propietario.CanFocus Then _propietario.Focus()
+            If _propietario Is Nothing Then Return
+            Dim f = TryCast(_propietario.TopLevelControl, Form)
+            If f IsNot Nothing Then f.Activate()
+            Dim c As Control = _propietario
+            Do While c IsNot Nothing AndAlso Not c.CanFocus
+                c = c.Parent
+            Loop
+            If c IsNot Nothing Then c.Focus()
         End Sub
 
         Protected Overrides Sub OnDeactivate(e As EventArgs)
             MyBase.OnDeactivate(e)
-            CloseDropDown()
+            ' A message box shown from the drop-down leaves it open.
+            If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f IsNot Me) Then CloseDropDown()
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)

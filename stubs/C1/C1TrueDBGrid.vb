@@ -74,6 +74,8 @@ Namespace C1.Win.C1TrueDBGrid
         Friend Oculta As Boolean
         Friend SoloLectura As Boolean
         Friend Ancho As Integer
+        ''' <summary>Number format lent by a C1NumericEdit editor.</summary>
+        Friend Formato As String = ""
         ''' <summary>While a change is being checked, the value proposed (see TSRejilla).</summary>
         Friend Propuesto As Object
         Friend EnPropuesta As Boolean
@@ -86,7 +88,8 @@ Namespace C1.Win.C1TrueDBGrid
             Get
                 If EnPropuesta Then Return Propuesto
                 Dim fila = Grid.FilaActual(False)
-                If fila Is Nothing OrElse DataField = "" OrElse Not fila.Row.Table.Columns.Contains(DataField) Then Return DBNull.Value
+                ' With no row (or no data behind the column) the value is empty.
+                If fila Is Nothing OrElse DataField = "" OrElse Not fila.Row.Table.Columns.Contains(DataField) Then Return ""
                 Return fila(DataField)
             End Get
             Set(v As Object)
@@ -121,8 +124,9 @@ Namespace C1.Win.C1TrueDBGrid
             Set(v As Control)
                 _editor = v
                 Dim ne = TryCast(v, C1.Win.C1Input.C1NumericEdit)
+                If ne IsNot Nothing Then Formato = ne.CustomFormat
                 Dim dgc = Grid.ColumnaVista(Me)
-                If ne IsNot Nothing AndAlso ne.CustomFormat <> "" AndAlso dgc IsNot Nothing Then dgc.DefaultCellStyle.Format = ne.CustomFormat
+                If Formato <> "" AndAlso dgc IsNot Nothing Then dgc.DefaultCellStyle.Format = Formato
             End Set
         End Property
     End Class
@@ -210,6 +214,12 @@ Namespace C1.Win.C1TrueDBGrid
         Private _columnas As New C1DataColumnCollection
         Private _vistas As New Dictionary(Of C1DataColumn, C1DisplayColumn)
         Private _propBag As String
+        Private _origen As DataView
+        Private _filaAnterior As DataRow
+        ''' <summary>The row the C1 columns refer to while it is being checked (else the current row).</summary>
+        Friend FilaEnCurso As DataRowView
+        ''' <summary>Rows added by the user and not yet filled in.</summary>
+        Friend Nuevas As New HashSet(Of DataRow)
 
         Public Event ButtonClick(sender As Object, e As ColEventArgs)
         Public Event OnAddNew(sender As Object, e As EventArgs)
@@ -231,7 +241,8 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property CellTips As CellTipEnum
         Public Property RecordSelectorWidth As Integer
         Public Property RowSubDividerColor As Color
-        Public Property AllowUpdateOnBlur As Boolean
+        ''' <summary>Leaving the grid commits the cell and row being edited.</summary>
+        Public Property AllowUpdateOnBlur As Boolean = True
         Public Property AllowSort As Boolean = True
         Public Property ErrorImage As Image
 
@@ -244,7 +255,7 @@ Namespace C1.Win.C1TrueDBGrid
             AllowUserToDeleteRows = False
             AllowUserToResizeRows = False
             RowHeadersWidth = 24
-            SelectionMode = DataGridViewSelectionMode.CellSelect
+            SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
             BackgroundColor = SystemColors.Window
         End Sub
 
@@ -254,23 +265,10 @@ Namespace C1.Win.C1TrueDBGrid
             End Get
         End Property
 
+        ''' <summary>Rows can be added: Down or Enter on the last row, Insert, or a double click below the rows.</summary>
         Public Property AllowAddNew As Boolean
-            Get
-                Return AllowUserToAddRows
-            End Get
-            Set(v As Boolean)
-                AllowUserToAddRows = v
-            End Set
-        End Property
-
+        ''' <summary>Rows can be deleted: Ctrl+Delete, or Delete with the row selected by its header.</summary>
         Public Property AllowDelete As Boolean
-            Get
-                Return AllowUserToDeleteRows
-            End Get
-            Set(v As Boolean)
-                AllowUserToDeleteRows = v
-            End Set
-        End Property
 
         Public Property AllowUpdate As Boolean
             Get
@@ -295,7 +293,7 @@ Namespace C1.Win.C1TrueDBGrid
                 Return RowTemplate.Height
             End Get
             Set(v As Integer)
-                RowTemplate.Height = Math.Max(v, 3)
+                RowTemplate.Height = Math.Max(v, 3) + 5
             End Set
         End Property
 
@@ -312,17 +310,24 @@ Namespace C1.Win.C1TrueDBGrid
 
         Public Sub SetDataBinding(Origen As Object, Miembro As String, MantenerColumnas As Boolean)
             If TypeOf Origen Is DataTable Then Origen = CType(Origen, DataTable).DefaultView
+            _origen = TryCast(Origen, DataView)
             DataSource = Origen
             CreaColumnas()
         End Sub
 
         Private Function Tabla() As DataTable
-            Dim dv = TryCast(DataSource, DataView)
-            Return If(dv Is Nothing, Nothing, dv.Table)
+            Return If(_origen Is Nothing, Nothing, _origen.Table)
         End Function
 
-        ''' <summary>Builds the C1 columns and the shown columns from the PropBag and the bound data.</summary>
+        ''' <summary>Builds the C1 columns and the shown columns from the PropBag and the bound data; a column
+        ''' already there (same DataField, or same Caption with no data) is kept, with its editor.</summary>
         Friend Sub CreaColumnas()
+            Dim anteriores = _columnas.Lista.ToList
+            Dim Columna = Function(Campo As String, Titulo As String) As C1DataColumn
+                              Dim c = anteriores.FirstOrDefault(Function(x) If(Campo = "", x.DataField = "" AndAlso x.Caption = Titulo, String.Equals(x.DataField, Campo, StringComparison.OrdinalIgnoreCase)))
+                              anteriores.Remove(c)
+                              Return If(c, New C1DataColumn With {.Grid = Me})
+                          End Function
             _columnas.Lista.Clear()
             _vistas.Clear()
             MyBase.Columns.Clear()
@@ -334,15 +339,25 @@ Namespace C1.Win.C1TrueDBGrid
                     Dim ops = p(3).ToUpper
                     Dim ancho As Integer
                     Integer.TryParse(p(2).Trim, ancho)
-                    _columnas.Lista.Add(New C1DataColumn With {.Grid = Me, .DataField = p(0).Trim, .Caption = If(p(1).Trim = "", p(0).Trim, p(1).Trim),
-                                        .Ancho = ancho, .Boton = ops.Contains("B"), .Oculta = ops.Contains("O"), .SoloLectura = ops.Contains("L")})
+                    Dim c = Columna(p(0).Trim, If(p(1).Trim = "", p(0).Trim, p(1).Trim))
+                    c.DataField = p(0).Trim
+                    c.Caption = If(p(1).Trim = "", p(0).Trim, p(1).Trim)
+                    c.Ancho = ancho
+                    c.Boton = ops.Contains("B")
+                    c.Oculta = ops.Contains("O")
+                    c.SoloLectura = ops.Contains("L")
+                    _columnas.Lista.Add(c)
                 Next
             End If
             If t IsNot Nothing Then
                 Dim sinBolsa = _columnas.Count = 0
                 For Each dc As DataColumn In t.Columns
                     If Not _columnas.Lista.Any(Function(x) String.Equals(x.DataField, dc.ColumnName, StringComparison.OrdinalIgnoreCase)) Then
-                        _columnas.Lista.Add(New C1DataColumn With {.Grid = Me, .DataField = dc.ColumnName, .Caption = dc.ColumnName, .Oculta = Not sinBolsa})
+                        Dim c = Columna(dc.ColumnName, dc.ColumnName)
+                        c.DataField = dc.ColumnName
+                        c.Caption = dc.ColumnName
+                        c.Oculta = Not sinBolsa
+                        _columnas.Lista.Add(c)
                     End If
                 Next
             End If
@@ -356,6 +371,7 @@ Namespace C1.Win.C1TrueDBGrid
                 Else
                     dgc = New DataGridViewTextBoxColumn
                     If dc IsNot Nothing AndAlso dc.DataType Is GetType(Date) Then dgc.DefaultCellStyle.Format = "dd/MM/yyyy"
+                    If c.Formato <> "" Then dgc.DefaultCellStyle.Format = c.Formato
                 End If
                 If dc IsNot Nothing Then dgc.DataPropertyName = dc.ColumnName
                 dgc.HeaderText = c.Caption
@@ -363,7 +379,7 @@ Namespace C1.Win.C1TrueDBGrid
                 dgc.Visible = Not c.Oculta
                 dgc.ReadOnly = c.SoloLectura
                 dgc.SortMode = If(AllowSort, DataGridViewColumnSortMode.Automatic, DataGridViewColumnSortMode.NotSortable)
-                If c.Ancho > 0 Then dgc.Width = c.Ancho Else dgc.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCellsExceptHeader
+                dgc.Width = If(c.Ancho > 0, c.Ancho, 100)
                 dgc.Tag = c
                 MyBase.Columns.Add(dgc)
             Next
@@ -384,38 +400,126 @@ Namespace C1.Win.C1TrueDBGrid
             Return MyBase.Columns(Indice).Tag
         End Function
 
-        ''' <summary>The current row's data; with Crear, a new row is started when there is none.</summary>
+        ''' <summary>The current row's data; with Crear, a new row is added when there is none.</summary>
         Friend Function FilaActual(Crear As Boolean) As DataRowView
+            If FilaEnCurso IsNot Nothing Then Return FilaEnCurso
             If CurrentRow IsNot Nothing AndAlso TypeOf CurrentRow.DataBoundItem Is DataRowView Then Return CurrentRow.DataBoundItem
-            Dim dv = TryCast(DataSource, DataView)
-            If Not Crear OrElse dv Is Nothing Then Return Nothing
-            Dim cm = CType(BindingContext(dv), CurrencyManager)
-            cm.AddNew()
-            Return cm.Current
+            If Crear AndAlso _origen IsNot Nothing Then Return AnadeFila()
+            Return Nothing
         End Function
 
-        ''' <summary>Commits the current row to the bound data.</summary>
-        Public Overridable Sub UpdateData()
+        ''' <summary>Adds a row to the bound data, makes it current and raises OnAddNew.</summary>
+        Friend Function AnadeFila() As DataRowView
             If IsCurrentCellInEditMode Then EndEdit()
-            Dim dv = TryCast(DataSource, DataView)
-            If dv IsNot Nothing Then CType(BindingContext(dv), CurrencyManager).EndCurrentEdit()
+            If CurrentRow IsNot Nothing AndAlso Not ValidaFila(CurrentRow.Index) Then Return Nothing
+            Dim fila = _origen.Table.NewRow()
+            _origen.Table.Rows.Add(fila)
+            Nuevas.Add(fila)
+            Dim i = Rows.Cast(Of DataGridViewRow).First(Function(r) CType(r.DataBoundItem, DataRowView).Row Is fila).Index
+            Dim col = MyBase.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso Not c.ReadOnly).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault
+            If col IsNot Nothing Then CurrentCell = Rows(i).Cells(col.Index)
+            RaiseEvent OnAddNew(Me, EventArgs.Empty)
+            Return CurrentRow.DataBoundItem
+        End Function
+
+        ''' <summary>Checks a row being left; False keeps it current.</summary>
+        Protected Overridable Function ValidaFila(Indice As Integer) As Boolean
+            Return True
+        End Function
+
+        ''' <summary>Commits the current cell and row to the bound data.</summary>
+        Public Sub UpdateData()
+            Confirma()
         End Sub
 
+        ''' <summary>Commits the current cell and row and drops added rows left empty; False when the row is refused.</summary>
+        Friend Function Confirma() As Boolean
+            If IsCurrentCellInEditMode Then EndEdit()
+            If CurrentRow IsNot Nothing AndAlso Not ValidaFila(CurrentRow.Index) Then Return False
+            Dim fila = TryCast(CurrentRow?.DataBoundItem, DataRowView)
+            If fila IsNot Nothing AndAlso fila.IsEdit Then fila.EndEdit()
+            For Each r In Nuevas
+                If r.RowState = DataRowState.Added Then r.Delete()
+            Next
+            Nuevas.Clear()
+            Return True
+        End Function
+
         ''' <summary>Deletes the current row.</summary>
-        Public Sub Delete()
+        Public Overridable Sub Delete()
             Dim fila = FilaActual(False)
             If fila IsNot Nothing Then fila.Delete()
+        End Sub
+
+        ''' <summary>Leaving a row checks it (ValidaFila); a refused row becomes current again.</summary>
+        Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
+            MyBase.OnCurrentCellChanged(e)
+            Dim actual = FilaActual(False)
+            Dim anterior = _filaAnterior
+            _filaAnterior = If(actual Is Nothing, Nothing, actual.Row)
+            If anterior Is Nothing OrElse anterior Is _filaAnterior Then Return
+            Dim r = Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(x) TypeOf x.DataBoundItem Is DataRowView AndAlso CType(x.DataBoundItem, DataRowView).Row Is anterior)
+            If r IsNot Nothing AndAlso Not ValidaFila(r.Index) Then BeginInvoke(New Action(Sub() CurrentCell = r.Cells(CurrentCell.ColumnIndex)))
+        End Sub
+
+        ''' <summary>Enter goes to the next usual column, then to the next row (adding one after the last);
+        ''' Insert or Down on the last row adds a row; Ctrl+Delete (or Delete on a selected row) deletes it.</summary>
+        Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+            Dim fila = FilaActual(False)
+            Dim ultima = CurrentRow Is Nothing OrElse CurrentRow.Index = Rows.Count - 1
+            Dim nueva = fila IsNot Nothing AndAlso Nuevas.Contains(fila.Row)
+            If e.KeyCode = Keys.Enter AndAlso Not AllowUpdate Then
+                ' A read-only grid (a lookup list) stays on the row, which Enter chooses.
+                Return True
+            ElseIf e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None Then
+                If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return True
+                Dim cols = MyBase.Columns.Cast(Of DataGridViewColumn).Where(AddressOf EsUsual).OrderBy(Function(c) c.DisplayIndex).ToList
+                If CurrentCell Is Nothing OrElse cols.Count = 0 Then
+                    If AllowAddNew AndAlso Rows.Count = 0 Then AnadeFila()
+                    Return True
+                End If
+                Dim sig = cols.FirstOrDefault(Function(c) c.DisplayIndex > CurrentCell.OwningColumn.DisplayIndex)
+                If sig IsNot Nothing Then
+                    CurrentCell = CurrentRow.Cells(sig.Index)
+                ElseIf Not ultima Then
+                    CurrentCell = Rows(CurrentRow.Index + 1).Cells(cols(0).Index)
+                ElseIf AllowAddNew AndAlso Not nueva Then
+                    BeginInvoke(New Action(Sub() AnadeFila()))
+                End If
+            ElseIf AllowAddNew AndAlso AllowUpdate AndAlso (e.KeyCode = Keys.Insert OrElse (ultima AndAlso e.KeyCode = Keys.Down)) Then
+                ' A cell being edited (a click on the current cell edits it) is committed first.
+                If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return True
+                If fila Is Nothing OrElse Not Nuevas.Contains(fila.Row) Then BeginInvoke(New Action(Sub() AnadeFila()))
+            ElseIf AllowDelete AndAlso e.KeyCode = Keys.Delete AndAlso Not IsCurrentCellInEditMode AndAlso (e.Control OrElse SelectedRows.Count > 0) Then
+                Delete()
+            Else
+                Return MyBase.ProcessDataGridViewKey(e)
+            End If
+            Return True
+        End Function
+
+        ''' <summary>Whether Enter stops at a column.</summary>
+        Protected Overridable Function EsUsual(c As DataGridViewColumn) As Boolean
+            Return c.Visible AndAlso Not c.ReadOnly
+        End Function
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            If AllowUpdateOnBlur AndAlso IsCurrentCellInEditMode Then EndEdit()
+            Dim fila = TryCast(CurrentRow?.DataBoundItem, DataRowView)
+            If AllowUpdateOnBlur AndAlso fila IsNot Nothing AndAlso fila.IsEdit Then fila.EndEdit()
+            MyBase.OnLeave(e)
+        End Sub
+
+        Protected Overrides Sub OnDoubleClick(e As EventArgs)
+            MyBase.OnDoubleClick(e)
+            Dim p = PointToClient(Cursor.Position)
+            If AllowAddNew AndAlso AllowUpdate AndAlso HitTest(p.X, p.Y).Type = DataGridViewHitTestType.None Then AnadeFila()
         End Sub
 
         Protected Overrides Sub OnCellContentClick(e As DataGridViewCellEventArgs)
             MyBase.OnCellContentClick(e)
             Dim c = ColumnaDe(e.ColumnIndex)
             If e.RowIndex >= 0 AndAlso c IsNot Nothing AndAlso c.Boton Then RaiseEvent ButtonClick(Me, New ColEventArgs(e.ColumnIndex, Vista(c)))
-        End Sub
-
-        Protected Overrides Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
-            MyBase.OnUserAddedRow(e)
-            RaiseEvent OnAddNew(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnDataError(displayErrorDialogIfNoHandler As Boolean, e As DataGridViewDataErrorEventArgs)

@@ -108,10 +108,14 @@ Namespace cablin
                     Dim t = dsDatos.Tables(lin)
                     For Each dc As DataColumn In t.Columns
                         dc.ReadOnly = False
+                        dc.AllowDBNull = True
+                        If dc.DataType Is GetType(Boolean) Then dc.DefaultValue = False
                         If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                     Next
+                    Dim crel = Etiqueta(g.Tag, "CREL"), crec = Etiqueta(g.Tag, "CREC")
+                    AddHandler t.TableNewRow, Sub(s, e) If drCabeceraActual IsNot Nothing AndAlso t.Columns.Contains(crel) Then e.Row(crel) = drCabeceraActual(crec)
                     g.LanzaDespuesFillSchema(ad, dsDatos)
-                    g.SetDataBinding(t.DefaultView, "", True)
+                    g.SetDataBinding(New DataView(t), "", True)
                 Next
             End If
             Dim tsf = TryCast(Host, tsFormulario)
@@ -177,6 +181,7 @@ Namespace cablin
                 End Using
                 For Each dc As DataColumn In t.Columns
                     dc.ReadOnly = False
+                    If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                 Next
                 Esquemas(Nombre) = t
             End If
@@ -322,7 +327,9 @@ Namespace cablin
             If Etiqueta(CType(sender, Control).Tag, "ENTER").ToUpper = "E" OrElse (tb IsNot Nothing AndAlso tb.Multiline) Then Return
             e.SuppressKeyPress = True
             e.Handled = True
+            Dim foco = Enfocado()
             Siguiente(sender)
+            DevuelveFoco(foco)
         End Sub
 
         ''' <summary>Accepts a control's value and moves to the next usual control (IND order, USC not 0).</summary>
@@ -363,6 +370,12 @@ Namespace cablin
             Modificado = True
             RaiseEvent DespuesAsignarValor(c)
             Return True
+        End Function
+
+        ''' <summary>Hands on the value of the control being edited.</summary>
+        Private Function ValidaActivo() As Boolean
+            Dim activo = Controles.FirstOrDefault(Function(c) c.ContainsFocus)
+            Return activo Is Nothing OrElse Valida(activo)
         End Function
 
         ''' <summary>True when there is no unsaved work or the user agrees to lose it.</summary>
@@ -418,13 +431,16 @@ Namespace cablin
         Private Sub CargaLineas(Vacias As Boolean)
             For Each g In Rejillas.Where(Function(x) Etiqueta(x.Tag, "LIN") <> "")
                 Dim t = dsDatos.Tables(Etiqueta(g.Tag, "LIN"))
+                g.DataSource = Nothing
                 t.Clear()
-                If Vacias Then Continue For
-                Dim ad As New MySqlDataAdapter(ConsultaLineas(g), bdConexion)
-                ad.SelectCommand.Parameters.AddWithValue("@crec", drCabeceraActual(Etiqueta(g.Tag, "CREC")))
-                ad.Fill(t)
-                g.LanzaDespuesFill(ad, dsDatos)
-                t.AcceptChanges()
+                If Not Vacias Then
+                    Dim ad As New MySqlDataAdapter(ConsultaLineas(g), bdConexion)
+                    ad.SelectCommand.Parameters.AddWithValue("@crec", drCabeceraActual(Etiqueta(g.Tag, "CREC")))
+                    ad.Fill(t)
+                    g.LanzaDespuesFill(ad, dsDatos)
+                    t.AcceptChanges()
+                End If
+                g.SetDataBinding(New DataView(t), "", True)
             Next
         End Sub
 
@@ -469,12 +485,9 @@ Namespace cablin
         ''' <summary>Saves the header and its lines; True when saved. The record is then loaded again.</summary>
         Public Function Almacena(Simulacion As Boolean, p2 As Boolean) As Boolean
             If Anulado OrElse Not (Estado = "NUEVO" OrElse Estado = "EXISTE") Then Return False
-            Dim activo = Controles.FirstOrDefault(Function(c) c.ContainsFocus)
-            If activo IsNot Nothing AndAlso Not Valida(activo) Then Return False
+            If Not ValidaActivo() Then Return False
             Try
-                For Each g In Rejillas
-                    g.UpdateData()
-                Next
+                If Rejillas.Any(Function(g) Not g.Confirma()) Then Return False
                 For Each c In Controles
                     Dim dc = ColumnaDe(c)
                     If dc IsNot Nothing AndAlso Not EsClave(c) Then
@@ -566,9 +579,7 @@ Namespace cablin
 
         ''' <summary>Empties the controls and lines and sets "S/I".</summary>
         Private Sub Limpia()
-            For Each t As DataTable In dsDatos.Tables
-                t.Clear()
-            Next
+            If dtCabecera IsNot Nothing Then CargaLineas(True)
             If dtCabecera IsNot Nothing Then dtCabecera.Clear()
             drCabeceraActual = Nothing
             For Each c In Controles
@@ -599,8 +610,28 @@ Namespace cablin
 
         ''' <summary>Runs the standard action of a function key, then raises DespuesFPulsado.</summary>
         Private Sub FPulsado(Tecla As String)
+            Dim foco = Enfocado()
             Formulario_FPulsado(Tecla, Host.FindForm, False)
             If Not Host.IsDisposed Then RaiseEvent DespuesFPulsado(Tecla)
+            DevuelveFoco(foco)
+        End Sub
+
+        ''' <summary>The control of the host that has the focus.</summary>
+        Private Function Enfocado() As Control
+            Dim c = Host
+            Do While c IsNot Nothing AndAlso Not c.Focused
+                c = c.Controls.Cast(Of Control).FirstOrDefault(Function(h) h.ContainsFocus)
+            Loop
+            Return c
+        End Function
+
+        ''' <summary>Gives the focus back to a control of the host when a message box closed left it nowhere
+        ''' (Mono under X without a window manager), so the keys reach the screen again.</summary>
+        Private Sub DevuelveFoco(c As Control)
+            If c Is Nothing OrElse c.IsDisposed OrElse Host.IsDisposed OrElse Host.ContainsFocus OrElse Not c.CanFocus Then Return
+            Dim f = Host.FindForm
+            If f IsNot Nothing Then f.Activate()
+            c.Focus()
         End Sub
 
         ''' <summary>The standard action of function key Tecla (1 save, 2 lookup, 6 clear, 7 delete, 8 close).</summary>
@@ -609,10 +640,11 @@ Namespace cablin
             Select Case Tecla
                 Case "1" : Almacena(False, False)
                 Case "2" : If Not F2ESP Then AbreVentana()
-                Case "6" : If Descartar() Then Limpia()
+                Case "6" : If ValidaActivo() AndAlso Descartar() Then Limpia()
                 Case "7" : Elimina()
                 Case "8"
                     ' With no unsaved work the screen is cleared first, so closing doesn't ask.
+                    If Not ValidaActivo() Then Return
                     If Not Modificado AndAlso Estado <> "S/I" Then Limpia()
                     If Formulario IsNot Nothing Then Formulario.Close()
             End Select
