@@ -15,7 +15,7 @@ Public Class frmBajaSocios
 
     Dim bdTaltatecSocios As New MySql.Data.MySqlClient.MySqlConnection
     Private WithEvents tlbBarraGenerica As New ucBarraGenerica
-    Public tp As TabPage = New TabPage("Generación de cartas/emails de recibos")
+    Public tp As TabPage = New TabPage("Bajas de socios")
 
     Sub New()
         InitializeComponent()

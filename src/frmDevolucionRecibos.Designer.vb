@@ -82,7 +82,7 @@ Partial Class frmDevolucionRecibos
         Me.Recibos.Name = "Recibos"
         Me.Recibos.Size = New System.Drawing.Size(1225, 375)
         Me.Recibos.TabIndex = 18
-        Me.Recibos.Text = "Recibos a marcar como Pagados"
+        Me.Recibos.Text = "Recibos a marcar como Devueltos"
         '
         'btDesmarcar
         '

@@ -18,7 +18,7 @@ Public Class frmDevolucionRecibos
     Private bdTaltatecSocios As New MySqlConnection
     Private WithEvents tlbBarraGenerica As New ucBarraGenerica
     Public WithEvents clCab As cablin.clCabLin
-    Public tp As New System.Windows.Forms.TabPage("Marcar Recibos como pagados")
+    Public tp As New System.Windows.Forms.TabPage("Devolución de Recibos")
     Dim ds As DataSet = New DataSet()
     Dim dv As DataView
     Dim adrecibos As MySqlDataAdapter

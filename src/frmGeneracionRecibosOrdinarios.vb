@@ -90,7 +90,7 @@ Public Class frmGeneracionRecibosOrdinarios
             Case "N-E:FECHA"
                 If Sender.value <> FechaAnterior Then
                     If ds.Tables("recibos").Rows.Count > 0 Then
-                        If MsgBox("Si cambia el periodo, se perderán los cambios que haya podido realizar. ¿Desea continuar?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo, "Atención") = MsgBoxResult.No Then
+                        If MsgBox("Si cambia la fecha, se perderán los cambios que haya podido realizar. ¿Desea continuar?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo, "Atención") = MsgBoxResult.No Then
                             Cancelar = True
                         Else
                             ds.Tables("recibos").Clear()

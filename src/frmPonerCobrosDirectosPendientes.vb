@@ -11,7 +11,7 @@ Public Class frmPonerCobrosDirectosPendientes
     Dim bdTaltatecSocios As MySqlConnection = New MySqlConnection
     Private WithEvents tlbBarraGenerica As ucBarraGenerica = New ucBarraGenerica
     Public WithEvents clCab As cablin.clCabLin
-    Public tp As System.Windows.Forms.TabPage = New TabPage("Marcar Recibos como pagados")
+    Public tp As System.Windows.Forms.TabPage = New TabPage("Marcar Recibos como pendientes de pago")
     Dim ds As New DataSet
     Dim dv As DataView
     Dim adrecibos As MySql.Data.MySqlClient.MySqlDataAdapter
@@ -191,7 +191,7 @@ Public Class frmPonerCobrosDirectosPendientes
     Private Sub frmEnvioRecibosABanco_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
         ' An empty result closes the form as soon as it has been shown.
         If ds.Tables("recibos").Rows.Count = 0 Then
-            MsgBox("No hay recibos que marcar como pagados", MsgBoxStyle.Information, "Atención")
+            MsgBox("No hay recibos que marcar como pendientes de pago", MsgBoxStyle.Information, "Atención")
             Me.Close()
         End If
     End Sub
