@@ -1,5 +1,5 @@
 Imports MySql.Data.MySqlClient
-Imports cablin.clFuncionesGenericas
+Imports tsl5.bbdd
 
 Partial Public Class ProcesosClienteTaltatecSocios
 
@@ -28,16 +28,16 @@ Partial Public Class ProcesosClienteTaltatecSocios
     ''' </summary>
     Private Shared Sub AnadeMovimientoRecibos(ByVal bd As MySqlConnection, ByVal ds As DataSet, ByVal CodigoMovimiento As String, ByVal Fecha As Date, ByVal idUsuario As Integer, Optional ByVal Pagado As Boolean = False)
         Try
-            Dim TMR As DataRow = Lee_Registro(bd, "enumeraciones", "codigo='" & CodigoMovimiento & "'")
+            Dim TMR As DataRow = ObtienePrimeraFilaMysql(bd, "SELECT * FROM enumeraciones WHERE Codigo=?", CodigoMovimiento)
             For Each drR As DataRow In ds.Tables("recibos").Select("Marcar=True")
-                norbeno.bbdd.EjecutaComandoMysql(bd, "INSERT INTO movimientosrecibos (CodigoRecibo, idTipoMovimiento, Detalles, FechaMovimiento, FechaValor, idUsuario) VALUES (?, ?, ?, ?, ?, ?)", _
-                                                 {drR("CodigoRecibo"), TMR("idenumeracion"), TMR("Descripcion"), Now, Fecha, idUsuario})
+                EjecutaComandoMysql(bd, "INSERT INTO movimientosrecibos (CodigoRecibo, idTipoMovimiento, Detalles, FechaMovimiento, FechaValor, idUsuario) VALUES (?, ?, ?, ?, ?, ?)", _
+                                    {drR("CodigoRecibo"), TMR("idenumeracion"), TMR("Descripcion"), Now, Fecha, idUsuario})
                 If TMR("ValorNumerico1") = 1 Then
-                    norbeno.bbdd.EjecutaComandoMysql(bd, "UPDATE recibos SET idUltimoMovimientoEconomico=?, FechaUltimoMovimientoEconomico=? WHERE CodigoRecibo=?", _
-                                                     {TMR("idenumeracion"), Fecha, drR("CodigoRecibo")})
+                    EjecutaComandoMysql(bd, "UPDATE recibos SET idUltimoMovimientoEconomico=?, FechaUltimoMovimientoEconomico=? WHERE CodigoRecibo=?", _
+                                        {TMR("idenumeracion"), Fecha, drR("CodigoRecibo")})
                 End If
                 If Pagado Then
-                    norbeno.bbdd.EjecutaComandoMysql(bd, "UPDATE recibos SET FechaPago=? WHERE CodigoRecibo=?", {Fecha, drR("CodigoRecibo")})
+                    EjecutaComandoMysql(bd, "UPDATE recibos SET FechaPago=? WHERE CodigoRecibo=?", {Fecha, drR("CodigoRecibo")})
                 End If
             Next
         Catch ex As Exception
