@@ -251,7 +251,7 @@ Public Class Anfitrion
     End Sub
 End Class
 
-''' <summary>What Anfitrion.Escribe can't type: a value put into a date or number editor, a character (WM_CHAR).</summary>
+''' <summary>What Anfitrion.Escribe can't type: a value put into a date or number editor.</summary>
 Public Module Teclado
     ''' <summary>Goes to a control, puts Valor into it (the text of a text box, else its Value) and presses Enter.</summary>
     Public Sub Pon(ByVal c As Control, ByVal Valor As Object)
@@ -259,22 +259,6 @@ Public Module Teclado
         Anfitrion.Espera()
         If TypeOf c Is TextBoxBase Then c.Text = Valor Else CObj(c).Value = Valor
         Anfitrion.Pulsa(Keys.Enter)
-    End Sub
-
-    ''' <summary>Clicks a button, by its name, of a screen's toolbar (the tbGenerico of its ucBarraGenerica).</summary>
-    Public Sub PulsaBarra(ByVal f As Form, ByVal Boton As String)
-        Dim Barra As ToolBar = f.Controls.Find("tbGenerico", True)(0)
-        Dim b = Barra.Buttons.Cast(Of ToolBarButton).First(Function(x) x.Name = Boton)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Barra, {New ToolBarButtonClickEventArgs(b)})
-        Anfitrion.Espera()
-    End Sub
-
-    ''' <summary>Types a character on the control that has the focus (the WM_CHAR a key gives).</summary>
-    Public Sub Caracter(ByVal Letra As Char)
-        Dim c = Anfitrion.Enfocado()
-        Dim m = Message.Create(c.Handle, &H102, New IntPtr(AscW(Letra)), IntPtr.Zero)
-        If Not c.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {m})
-        Anfitrion.Espera()
     End Sub
 End Module
 
@@ -300,7 +284,7 @@ Public Module Rejillas
     End Sub
 
     ''' <summary>Clicks the button column captioned Titulo in a row.</summary>
-    Public Sub PulsaBoton(ByVal g As DataGridView, ByVal Fila As Integer, ByVal Titulo As String)
+    Public Sub PulsaBotonDeRejilla(ByVal g As DataGridView, ByVal Fila As Integer, ByVal Titulo As String)
         Dim c = Celda(g, Fila, Titulo)
         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(c.ColumnIndex, Fila)})
         Anfitrion.Espera()
@@ -312,31 +296,6 @@ Public Module Rejillas
         GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New KeyEventArgs(Tecla)})
         Anfitrion.Espera()
     End Sub
-End Module
-Public Module Abiertos
-    Private ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath, "abiertos-" & Puerto)
-    Private ReadOnly Lista As String = Path.Combine(Carpeta, "lista.txt")
-
-    Sub New()
-        Directory.CreateDirectory(Carpeta)
-        Dim Orden = Path.Combine(Carpeta, "xdg-open")
-        File.WriteAllText(Orden, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Lista & """" & vbLf)
-        Diagnostics.Process.Start("chmod", "+x """ & Orden & """").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", Carpeta & ":" & Environment.GetEnvironmentVariable("PATH"))
-    End Sub
-
-    Public Sub Vacia()
-        File.WriteAllText(Lista, "")
-    End Sub
-
-    ''' <summary>The files opened since Vacia, once there are Cuantos (or after five seconds).</summary>
-    Public Function Ficheros(ByVal Cuantos As Integer) As String()
-        For i = 1 To 50
-            If File.ReadAllLines(Lista).Length >= Cuantos Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Return File.ReadAllLines(Lista)
-    End Function
 End Module
 
 ''' <summary>The server's service (ITaltatecSociosNR) on this machine over .NET Remoting, as the host publishes it.</summary>

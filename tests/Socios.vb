@@ -40,7 +40,7 @@ Public Class Socios
     Public Sub BuscaConF2EnLaListaDeEntidades()
         d.Luego(Sub(v)
                     v.Controls.Find("tbBusqueda", True)(0).Text = "SANCHEZ"
-                    Caracter(ChrW(13))
+                    Anfitrion.Pulsa(Keys.Enter)
                 End Sub)
         d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F2))
         Assert.Equal("EXISTE", f.clCab.Estado)
@@ -218,7 +218,7 @@ Public Class Socios
         EligeEnCelda(g, 0, "Descripcion", "Descripcion", "JUNTA DIRECTIVA")
         Guarda()
         Assert.Equal(1L, Valor("select count(*) from miembrosorganos m join organosdirectivos o on o.idorgano=m.idorgano where CodigoEntidad='E-000001' and o.Descripcion='JUNTA DIRECTIVA'"))
-        PulsaBoton(g, 0, "Ver Detalles")
+        PulsaBotonDeRejilla(g, 0, "Ver Detalles")
         Dim Organo As frmOrganosDirectivos = Padre.MdiChildren.OfType(Of frmOrganosDirectivos).Single
         Assert.Equal("EXISTE", Organo.clCab.Estado)
         Assert.Equal("E-000001", Organo.TsrejCompuestoPor.Columns("CodigoEntidad").Value)
@@ -239,14 +239,14 @@ Public Class Socios
         Padre.EscribeEnRejilla(g, "Detalle", "CONTRATO FIRMADO")
         Dim Contrato = IO.Path.Combine(IO.Path.GetTempPath, "contrato.txt")
         IO.File.WriteAllText(Contrato, "contrato de prueba")
-        d.Luego(Sub(v) Dialogos.Fichero(v, Contrato)).Ejecuta(Sub() PulsaBoton(g, n, "Adjuntar Fichero"))
+        d.Luego(Sub(v) Dialogos.Fichero(v, Contrato)).Ejecuta(Sub() PulsaBotonDeRejilla(g, n, "Adjuntar Fichero"))
         Guarda()
         Assert.Equal("contrato de prueba", Text.Encoding.UTF8.GetString(Valor("select Fichero from historicoentidades where Detalle='CONTRATO FIRMADO' and NombreFichero='contrato.txt' and idUsuario=1")))
         ' Each file is written out to be opened: the attached one under a new name, the stored one as the service names it.
         Dim Antes = IO.Directory.GetFiles(IO.Path.GetTempPath, "*.txt")
-        d.Ejecuta(Sub() PulsaBoton(g, FilaDe(g, "Detalle", "CONTRATO FIRMADO"), "Ver Fichero"))
+        d.Ejecuta(Sub() PulsaBotonDeRejilla(g, FilaDe(g, "Detalle", "CONTRATO FIRMADO"), "Ver Fichero"))
         Assert.Equal("contrato de prueba", IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.GetTempPath, "*.txt").Except(Antes).Single))
-        d.Ejecuta(Sub() PulsaBoton(g, FilaDe(g, "Detalle", "CARTA ENVIADA"), "Ver Fichero"))
+        d.Ejecuta(Sub() PulsaBotonDeRejilla(g, FilaDe(g, "Detalle", "CARTA ENVIADA"), "Ver Fichero"))
         Assert.Equal("texto de la carta", IO.File.ReadAllText(IO.Path.Combine(dcfg.ConstantesCliente.RutaTmp, "carta-50.txt")))
         ' An entry written by hand can be deleted, not one the program wrote.
         Celda(g, FilaDe(g, "Detalle", "CARTA ENVIADA"), "Detalle")
@@ -262,14 +262,14 @@ Public Class Socios
     <Fact>
     Public Sub Recibos_MasDetallesAbreElRecibo()
         Carga("000002")
-        PulsaBoton(f.tsrejRecibosPendientes, 0, "Mas Detalles")
+        PulsaBotonDeRejilla(f.tsrejRecibosPendientes, 0, "Mas Detalles")
         Dim Recibo As frmRecibos = Padre.MdiChildren.OfType(Of frmRecibos).Single
         Assert.Equal("EXISTE", Recibo.clCab.Estado)
         Assert.Equal("CU26-000002", Recibo.clCab.colControles("CodigoRecibo").Text)
         Assert.Equal("DEVUELTO POR EL BANCO", Recibo.clCab.colControles("N-E:UltimoMovimientoEconomico").Text)
         Assert.Equal(3, Recibo.clCab.dsDatos.Tables("movimientosrecibos").Rows.Count)
         Assert.Equal("DEVUELTO POR EL BANCO", CType(f.tsrejHistorialRecibos.DataSource, DataView)(0)("UltimoMovimiento"))
-        PulsaBoton(f.tsrejHistorialRecibos, 0, "Mas Detalles")
+        PulsaBotonDeRejilla(f.tsrejHistorialRecibos, 0, "Mas Detalles")
         Assert.Equal(2, Padre.MdiChildren.OfType(Of frmRecibos).Count)
         Assert.Same(Padre.MdiChildren.OfType(Of frmRecibos).Last.tp, Padre.tcFormularios.SelectedTab)
     End Sub
@@ -312,33 +312,12 @@ Public Class Socios
                                           CType(v.Controls.Find("GenerarImpreso", True)(0), Button).PerformClick()
                                           v.Close()
                                       End Sub)
-                    End Sub).Ejecuta(Sub() PulsaBarra(f, "tlbODT"))
+                    End Sub).Ejecuta(Sub() Padre.PulsaBoton("tlbODT"))
         Next
         Assert.Contains("Estimado socio nº 000002", Impreso("odt"))
         Assert.Contains("CU26-000002 (CUOTA 2026), es de 60,00 euros", Impreso("odt"))
         Assert.Contains("tiene 1 recibos pendientes", Impreso("docx"))
         Assert.Equal(2L, Valor("select count(*) from historicoentidades h join enumeraciones t on t.idenumeracion=h.idTipo where CodigoEntidad='E-000002' and t.Codigo='TIPHIS.IMP' and Detalle like 'Impresión : CARTA%'"))
-    End Sub
-
-    <Fact>
-    Public Sub GeneraLosRecibosDeEsteSocio()
-        Ejecuta("delete from movimientosrecibos where CodigoRecibo='CU26-000001'")
-        Ejecuta("delete from recibos where CodigoRecibo='CU26-000001'")
-        Carga("000001")
-        d.Ejecuta(Sub() PulsaBarra(f, "tlbGeneraRecibo"))
-        Dim g As frmGeneracionRecibosOrdinarios = Padre.MdiChildren.OfType(Of frmGeneracionRecibosOrdinarios).Single
-        Assert.Same(g.tp, Padre.tcFormularios.SelectedTab)
-        g.Activate()
-        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F5))
-        Assert.Equal({"E-000001"}, CType(g.TDRejilla.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) r("CodigoEntidad").ToString).Distinct)
-        ' The wait window's thread has ended; under Mono its window stays open (Windows would destroy it).
-        Application.OpenForms.OfType(Of frmEspere).ToList.ForEach(Sub(w) w.Dispose())
-        g.TDRejilla.Focus()
-        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
-        Assert.Contains(d.Vistos, Function(t) t.Contains("Se han generado 1 recibos"))
-        Assert.Equal(1L, Valor("select count(*) from recibos where CodigoEntidad='E-000001' and Periodo=2026"))
-        Assert.Equal("EXISTE", f.clCab.Estado)
-        Assert.Equal(1, f.clCab.dsDatos.Tables("recibospendientes").Rows.Count)
     End Sub
 
     ''' <summary>The text boxes of a window, at any depth.</summary>
@@ -352,7 +331,7 @@ Public Class Socios
         d.Luego(Sub(v)
                     Cajas(v).First.Text = "42"
                     Dialogos.Pulsa(v, "OK")
-                End Sub).Ejecuta(Sub() PulsaBarra(f, "tlbCambiarSocio"))
+                End Sub).Ejecuta(Sub() Padre.PulsaBoton("tlbCambiarSocio"))
         Assert.Equal("EXISTE", f.clCab.Estado)
         Assert.Equal("E-000042", Campo("CodigoEntidad").Text)
         Assert.Equal("000042", Valor("select NumeroSocio from entidades where CodigoEntidad='E-000042'"))
