@@ -9,7 +9,6 @@ Public Class frmRecibos
     Inherits cablin.tsFormulario
 
     Public tp As New TabPage("Recibos")
-    Public Shared sNumeroActuacion As String
     Public WithEvents clCab As cablin.clCabLin
 
     Private WithEvents tlbBarraGenerica As New ucBarraGenerica

@@ -28,12 +28,16 @@ Public Class Socios
     End Function
 
     <Fact>
-    Public Sub BuscaPorNumeroDeSocio()
+    Public Sub BuscaPorNumeroDeSocioOCodigoDeEntidad()
         d.Ejecuta(Sub() Pon(Campo("NumeroSocio"), "000002"))
         Assert.Equal("EXISTE", f.clCab.Estado)
         Assert.Equal("E-000002", Campo("CodigoEntidad").Text)
         Assert.Equal("PEREZ RUIZ ANA", Campo("RazonSocial").Text)
         Assert.Contains(d.Vistos, Function(t) t.Contains("recibos devueltos o no pagados"))
+        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F6))
+        Padre.Escribe("CodigoEntidad", "E-000001")
+        Assert.Equal("000001", Campo("NumeroSocio").Text)
+        Assert.Equal("GARCIA LOPEZ JUAN", Campo("RazonSocial").Text)
     End Sub
 
     <Fact>
