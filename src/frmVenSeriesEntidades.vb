@@ -7,7 +7,7 @@ Public Class frmVenSeriesEntidades
     ''' Enter returns the serie of the current grid row; Escape closes leaving sValorRetorno
     ''' unchanged.
     ''' </summary>
-    Private Sub TDRejilla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TDRejilla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TDRejilla.KeyPress
         Select Case e.KeyChar
             Case ChrW(Keys.Escape)
                 Me.Close()
