@@ -272,8 +272,8 @@ Public Module Rejillas
         Return g.CurrentCell
     End Function
 
-    ''' <summary>Brings forward the tab pages that hold the grid and gives it the focus.</summary>
-    Public Sub Muestra(ByVal g As DataGridView)
+    ''' <summary>Brings forward the tab pages that hold the control (a grid, a button) and gives it the focus.</summary>
+    Public Sub Muestra(ByVal g As Control)
         Dim p = g.Parent
         Do While p IsNot Nothing
             If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = p

@@ -519,7 +519,10 @@ Namespace C1.Win.C1TrueDBGrid
         Protected Overrides Sub OnCellContentClick(e As DataGridViewCellEventArgs)
             MyBase.OnCellContentClick(e)
             Dim c = ColumnaDe(e.ColumnIndex)
-            If e.RowIndex >= 0 AndAlso c IsNot Nothing AndAlso c.Boton Then RaiseEvent ButtonClick(Me, New ColEventArgs(e.ColumnIndex, Vista(c)))
+            If e.RowIndex < 0 OrElse c Is Nothing OrElse Not c.Boton Then Return
+            RaiseEvent ButtonClick(Me, New ColEventArgs(e.ColumnIndex, Vista(c)))
+            ' A dialog the button opened (a file to attach) leaves the focus nowhere: it comes back to the grid.
+            If Not IsDisposed AndAlso FindForm() IsNot Nothing AndAlso Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.ContainsFocus) Then FindForm.Activate() : Focus()
         End Sub
 
         Protected Overrides Sub OnDataError(displayErrorDialogIfNoHandler As Boolean, e As DataGridViewDataErrorEventArgs)

@@ -110,11 +110,16 @@ Namespace cablin
                     For Each dc As DataColumn In t.Columns
                         dc.ReadOnly = False
                         dc.AllowDBNull = True
-                        If dc.DataType Is GetType(Boolean) Then dc.DefaultValue = False
                         If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                     Next
                     Dim crel = Etiqueta(g.Tag, "CREL"), crec = Etiqueta(g.Tag, "CREC")
-                    AddHandler t.TableNewRow, Sub(s, e) If drCabeceraActual IsNot Nothing AndAlso t.Columns.Contains(crel) Then e.Row(crel) = drCabeceraActual(crec)
+                    ' A new line's check boxes start False, also in columns the screen retypes to Boolean afterwards.
+                    AddHandler t.TableNewRow, Sub(s, e)
+                                                  For Each dc As DataColumn In t.Columns
+                                                      If dc.DataType Is GetType(Boolean) AndAlso IsDBNull(e.Row(dc)) Then e.Row(dc) = False
+                                                  Next
+                                                  If drCabeceraActual IsNot Nothing AndAlso t.Columns.Contains(crel) Then e.Row(crel) = drCabeceraActual(crec)
+                                              End Sub
                     g.LanzaDespuesFillSchema(ad, dsDatos)
                     g.SetDataBinding(New DataView(t), "", True)
                 Next
@@ -629,6 +634,9 @@ Namespace cablin
         Private Sub Barra_ButtonClick(sender As Object, e As ToolBarButtonClickEventArgs)
             Dim tecla = Etiqueta(e.Button.Tag, "FUN")
             If Not Anulado AndAlso tecla <> "" Then FPulsado(tecla)
+            ' The screen's own handler of the button ran first: a file dialog it opened leaves the focus
+            ' nowhere, as a message box does.
+            If Not Anulado AndAlso Host.FindForm IsNot Nothing Then DevuelveFoco(Host.FindForm.ActiveControl)
         End Sub
 
         ''' <summary>Runs the standard action of a function key, then raises DespuesFPulsado.</summary>
@@ -648,10 +656,10 @@ Namespace cablin
             Return c
         End Function
 
-        ''' <summary>Gives the focus back to a control of the host when a message box closed left it nowhere
-        ''' (Mono under X without a window manager), so the keys reach the screen again.</summary>
+        ''' <summary>Gives the focus back to a control of the host when a message box or dialog closed left it
+        ''' nowhere (Mono under X without a window manager), so the keys reach the screen again.</summary>
         Private Sub DevuelveFoco(c As Control)
-            If c Is Nothing OrElse c.IsDisposed OrElse Host.IsDisposed OrElse Host.ContainsFocus OrElse Not c.CanFocus Then Return
+            If c Is Nothing OrElse c.IsDisposed OrElse Host.IsDisposed OrElse Not c.CanFocus OrElse Application.OpenForms.Cast(Of Form).Any(Function(x) x.ContainsFocus) Then Return
             Dim f = Host.FindForm
             If f IsNot Nothing Then f.Activate()
             c.Focus()
