@@ -86,6 +86,7 @@ Public Class Comunicaciones
         a.Escribe("NumeroBusqueda", "")
         a.Escribe("Descripcion", "FRUTALES EN SEVILLA")
         f.cbIncluirSocios.Checked = True
+        f.cbIncluirBajas.Checked = True
         Muestra(f.tsrejCamposEntidades)
         For Each Campo In {"CodigoEntidad", "RazonSocial"}
             Marca(a, f.tsrejCamposEntidades, "CodigoCampo", Campo, "Seleccionar")
@@ -100,20 +101,27 @@ Public Class Comunicaciones
                                                          uc.tsddProvincia.OpenDropDown()
                                                          a.Elige("Nombre", "SEVILLA")
                                                      End Sub)
+        Linea(Of ucBAJA)(f, "O", "BAJAS", Sub(uc)
+                                              Pon(uc.FechaInicial, #1/1/2025#)
+                                              uc.cbFiltrarCausa.Checked = True
+                                              uc.tsddCausa.OpenDropDown()
+                                              a.Elige("Descripcion", "VOLUNTARIA")
+                                          End Sub)
         d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
-        Assert.Equal("0000001|FRUTALES EN SEVILLA|1", Valor("select concat(NumeroBusqueda, '|', Descripcion, '|', IncluirSocios) from busquedas"))
-        Assert.Equal("Y:FINCAS:Fincas, Frutal regadío > 4|Y:DOMICILIOS:Domicilio en provincia SEVILLA",
+        Assert.Equal("0000001|FRUTALES EN SEVILLA|1|1", Valor("select concat(NumeroBusqueda, '|', Descripcion, '|', IncluirSocios, '|', IncluirBajas) from busquedas"))
+        Assert.Equal("Y:FINCAS:Fincas, Frutal regadío > 4|Y:DOMICILIOS:Domicilio en provincia SEVILLA|O:BAJAS:Bajas desde 01/01/2025 hasta " & Today.ToString("dd/MM/yyyy") & " por VOLUNTARIA",
                      Valor("select group_concat(concat(YOOE, ':', Condicion, ':', Valor) order by idparametrobusqueda separator '|') from parametrosbusqueda where NumeroBusqueda='0000001'"))
 
-        ' Reopened on another screen, run, filtered.
+        ' Reopened on another screen, run, filtered; the former member unticked.
         f = a.Abre(Of frmSelecEntidades)()
         a.Escribe("NumeroBusqueda", "0000001")
-        Assert.Equal(2, f.TsrejParametros.Rows.Count)
+        Assert.Equal(3, f.TsrejParametros.Rows.Count)
         d.Ejecuta(Sub() Pulsa(f.btBuscar))
-        Assert.Equal("E-000001,E-000002", Halladas(f))
+        Assert.Equal("E-000001,E-000002,E-000003", Halladas(f))
         f.tbBusqueda.Text = "PEREZ"
         Assert.Equal("E-000002", Halladas(f))
         f.tbBusqueda.Text = ""
+        Marca(a, f.tdEntidades, "CodigoEntidad", "E-000003", "Seleccionar")
 
         ' E-mails with an attachment, and the letter of the entity without an address, as PDF.
         Dim Circular = Path.Combine(Path.GetTempPath, "circular.txt")
@@ -160,6 +168,9 @@ Public Class Comunicaciones
 
     <Fact>
     Public Sub ComunicacionesDeRecibos_CartasEnUnPdfYCorreosConElRecibo()
+        ' E-000001 and E-000002 owe two periods.
+        Ejecuta("insert into recibos (CodigoRecibo, CodigoEntidad, RazonSocial, Concepto, FechaEmision, Periodo, Importe) values " &
+                "('CU25-000007', 'E-000001', 'GARCIA LOPEZ JUAN', 'CUOTA 2025', '2026-01-10', 2025, 40), ('CU25-000008', 'E-000002', 'PEREZ RUIZ ANA', 'CUOTA 2025', '2026-01-10', 2025, 40)")
         Dim f = a.Abre(Of frmComunicacionesDeRecibos)()
         d.Ejecuta(Sub()
                       Pon(a.Campo("N-E:Modelo"), "AVISO DE RECIBO PENDIENTE")
@@ -168,31 +179,33 @@ Public Class Comunicaciones
                       Pon(a.Campo("N-E:Fecha"), #4/20/2026#)
                       f.rbForpagSeleccionado.Checked = True
                       Pon(a.Campo("N-E:FormaPago"), "DOMICILIACION BANCARIA")
-                      Pon(a.Campo("N-E:Minimo"), 1)
+                      Pon(a.Campo("N-E:Minimo"), 2)
                       Pon(a.Campo("N-E:FiltroAdicional"), "recibos.Importe >= 30")
                   End Sub)
         f.Asunto.Text = "RECIBO PENDIENTE"
         d.Ejecuta(Sub() a.PulsaBoton("tlbSeleccionarRecibos"))
-        Assert.Equal({"CU26-000001|True|False", "CU26-000002|False|True", "CU26-000005|False|False"},
+        Assert.Equal({"CU25-000007|True|False", "CU25-000008|False|True", "CU26-000001|True|False", "CU26-000002|False|True"},
                      Filas(f.TDRejilla).Select(Function(r) String.Join("|", r("CodigoRecibo"), r("ComPorEmail"), r("ComPorCorreoOrdinario"))))
-        Marca(a, f.TDRejilla, "CodigoRecibo", "CU26-000005", "ComPorCorreoOrdinario")
+        Marca(a, f.TDRejilla, "CodigoRecibo", "CU25-000007", "ComPorEmail")
         Dim Desde = Now.AddSeconds(-1)
         d.Ejecuta(Sub() a.PulsaBoton("tlbExportarAExcel"))
         Using Libro As New ClosedXML.Excel.XLWorkbook(FicheroTemporal("xlsx", Desde))
-            Assert.Equal(4, Libro.Worksheets.First.RowsUsed.Count)
+            Assert.Equal(5, Libro.Worksheets.First.RowsUsed.Count)
         End Using
         Dim Lista = Path.Combine(Path.GetTempPath, "cartas-de-recibos.pdf")
         File.Delete(Lista)
         d.Luego(Sub(v) Dialogos.Fichero(v, Lista)).Ejecuta(Sub() a.PulsaBoton("TlbCrearPdf"))
         Assert.StartsWith("%PDF", File.ReadAllText(Lista))
-        ' F1 after the file dialog: the screen has the keys again.
+        ' F1 after the file dialog: the screen has the keys again. The receipt left without a way is dropped.
         Desde = Now.AddSeconds(-1)
-        d.Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
+        d.Vistos.Clear()
+        d.Luego(Sub(v) Dialogos.Pulsa(v, "Yes")).Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
+        Assert.Contains("ni email ni carta", d.Vistos(0))
         Dim Cartas = Documento("pdf", Desde)
-        Assert.Matches("(?s)PEREZ RUIZ ANA.*recibo CU26-000002 \(CUOTA 2026\).*SAT LOS LLANOS.*recibo CU26-000005", Cartas)
-        Assert.DoesNotContain("CU26-000001", Cartas)
+        Assert.Matches("(?s)PEREZ RUIZ ANA.*recibo CU25-000008 \(CUOTA 2025\).*PEREZ RUIZ ANA.*recibo CU26-000002 \(CUOTA 2026\)", Cartas)
+        Assert.DoesNotMatch("CU26-000001|CU25-000007", Cartas)
         Assert.Matches("(?s)To: juan@example.com.*Subject: RECIBO PENDIENTE.*filename=""Recibo CU26-000001.pdf""", Buzon.Mensajes.Single)
-        Assert.Equal("CU26-000001|EMAIL: juan@example.com|2026-04-20,CU26-000002|CARTA|2026-04-20,CU26-000005|CARTA|2026-04-20",
+        Assert.Equal("CU25-000008|CARTA|2026-04-20,CU26-000001|EMAIL: juan@example.com|2026-04-20,CU26-000002|CARTA|2026-04-20",
                      Valor("select group_concat(concat(m.CodigoRecibo, '|', m.Detalles, '|', date(r.FechaUltimoMovimientoEconomico)) order by m.CodigoRecibo) from movimientosrecibos m " &
                            "join enumeraciones e on e.idenumeracion=m.idTipoMovimiento join recibos r on r.CodigoRecibo=m.CodigoRecibo where e.Codigo='MOVREC.CRC'"))
     End Sub

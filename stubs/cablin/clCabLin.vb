@@ -4,9 +4,9 @@
 ' saves, clears and deletes through the function keys and the toolbar (F1 save, F2 lookup, F6 clear,
 ' F7 delete, F8 close), registers the lookup windows, and checks the user's permissions.
 ' Tag keys read: IND order, NBD column ("N-E:" = not in the table), CIN key, BCO "O" = required,
-' USC:0 skipped by Enter, VIN:HOY today on new records, ENTER:E Enter stays in the field, LIN/LINBD
-' lines table, CREL/CREC link column (lines/header); on the host: APSB:S no table, F2ESP:S own F2;
-' SIG/LSIG/CSEP/PSIG a key drawn from a counter (see ClaveSiguiente).
+' USC:0 skipped by Enter, VIN:HOY today on new records (on a panel, from the start), ENTER:E Enter
+' stays in the field, LIN/LINBD lines table, CREL/CREC link column (lines/header); on the host: APSB:S
+' no table, F2ESP:S own F2; SIG/LSIG/CSEP/PSIG a key drawn from a counter (see ClaveSiguiente).
 Imports System.Data.Common
 Imports C1.Win.C1Input
 Imports MySql.Data.MySqlClient
@@ -89,6 +89,8 @@ Namespace cablin
                 AddHandler c.Enter, AddressOf Control_Enter
                 AddHandler c.Validating, AddressOf Control_Validating
                 AddHandler c.KeyDown, AddressOf Control_KeyDown
+                ' A host without a table (a panel) starts with the initial values, as a new record does.
+                If APSB AndAlso Etiqueta(c.Tag, "VIN").ToUpper = "HOY" Then PonValorControl(c, Today)
                 Aceptado(c) = ValorControl(c)
             Next
             For Each g In Rejillas
