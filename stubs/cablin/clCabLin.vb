@@ -638,7 +638,7 @@ Namespace cablin
             If Not Anulado AndAlso tecla <> "" Then FPulsado(tecla)
             ' The screen's own handler of the button ran first: a file dialog it opened leaves the focus
             ' nowhere, as a message box does.
-            If Not Anulado AndAlso Host.FindForm IsNot Nothing Then DevuelveFoco(Host.FindForm.ActiveControl)
+            If Not Anulado AndAlso Not Host.IsDisposed AndAlso Host.FindForm IsNot Nothing Then DevuelveFoco(Host.FindForm.ActiveControl)
         End Sub
 
         ''' <summary>Runs the standard action of a function key, then raises DespuesFPulsado.</summary>
