@@ -118,6 +118,8 @@ Public Class Comunicaciones
         Assert.Equal(3, f.TsrejParametros.Rows.Count)
         d.Ejecuta(Sub() Pulsa(f.btBuscar))
         Assert.Equal("E-000001,E-000002,E-000003", Halladas(f))
+        Anfitrion.Espera()
+        Assert.Same(f, Anfitrion.Enfocado().FindForm)
         f.tbBusqueda.Text = "PEREZ"
         Assert.Equal("E-000002", Halladas(f))
         f.tbBusqueda.Text = ""
