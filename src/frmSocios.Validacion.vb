@@ -6,8 +6,7 @@ Partial Public Class frmSocios
     ''' <summary>
     ''' Runs before a header field takes the value typed in it; Cancelar refuses the value and the field
     ''' gets its previous one back. The name and the identity document are unique among the entities (a
-    ''' repeated one would fail the save after its history rows were written), and a D.N.I. must carry
-    ''' its control letter.
+    ''' repeated one would fail the save after its history rows were written).
     ''' </summary>
     Private Sub clCab_AntesValidarControl(ByVal Sender As Object, ByRef Cancelar As Boolean) Handles clCab.AntesValidarControl
         Dim Campo As String = cablin.clFuncionesGenericas.Ttag(Sender.tag, "NBD")
@@ -23,14 +22,6 @@ Partial Public Class frmSocios
                     Cancelar = True
                     MsgBox("Ya existe la entidad " & Otra.ToString & " con ese valor.", MsgBoxStyle.Critical, "Atención")
                     Exit Sub
-                End If
-                If Campo.ToUpper = "DOCUMENTOIDENTIDAD" Then
-                    cmd = New MySqlCommand("select Codigo from enumeraciones where idenumeracion=@Tipo", bdTaltatecSocios)
-                    cmd.Parameters.AddWithValue("@Tipo", clCab.drCabeceraActual("idTipoDocumentoIdentidad"))
-                    If Convert.ToString(cmd.ExecuteScalar) = "TIPDI.DNI" AndAlso cablin.clFuncionesGenericas.CalculoLetraCif(Valor) <> Valor Then
-                        Cancelar = True
-                        MsgBox("La letra del D.N.I. no es correcta: " & cablin.clFuncionesGenericas.CalculoLetraCif(Valor), MsgBoxStyle.Critical, "Atención")
-                    End If
                 End If
         End Select
     End Sub

@@ -149,10 +149,10 @@ Public Class Socios
         Rellena("CuentaBancaria", "0200051332", "PrefijoIBAN", "ES00")
         Assert.Contains(d.Vistos, Function(t) t.Contains("El Código IBAN es erróneo"))
         Rechazado("El Código IBAN es erróneo ¿Desea continuar", "No")
-        ' Before they are taken: another entity's document or name, a D.N.I. with a wrong letter.
+        ' Before they are taken: another entity's document or name.
         d.Vistos.Clear()
-        Rellena("PrefijoIBAN", "ES91", "DocumentoIdentidad", "87654321X", "RazonSocial", "PEREZ RUIZ ANA", "DocumentoIdentidad", "33333333A")
-        Assert.Equal(3, d.Vistos.Where(Function(t) t.Contains("Ya existe la entidad PEREZ RUIZ ANA") OrElse t.Contains("letra del D.N.I. no es correcta: 33333333P")).Count)
+        Rellena("PrefijoIBAN", "ES91", "DocumentoIdentidad", "87654321X", "RazonSocial", "PEREZ RUIZ ANA")
+        Assert.Equal(2, d.Vistos.Where(Function(t) t.Contains("Ya existe la entidad PEREZ RUIZ ANA")).Count)
         Assert.Equal("12345678Z", Campo("DocumentoIdentidad").Text)
         ' A D.N.I. gets its letter when the type is chosen.
         Rellena("N-E:TipoDI", "C.I.F.", "DocumentoIdentidad", "33333333", "N-E:TipoDI", "D.N.I.")
