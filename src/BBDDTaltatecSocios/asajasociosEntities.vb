@@ -26,9 +26,7 @@ Namespace Global.BBDDTaltatecSocios
         Private ReadOnly Leidos As New Dictionary(Of Object, Object())
 
         Public Sub New(bd As norbeno.Datos.BBDD)
-            Dim cs As New MySqlConnectionStringBuilder With {.Server = bd.Servidor, .Port = CUInt(bd.Puerto), .Database = bd.DataBase,
-                .UserID = bd.Usuario, .Password = bd.Password, .SslMode = MySqlSslMode.None, .ConnectionTimeout = 60}
-            CadenaConexion = cs.ConnectionString
+            CadenaConexion = tsl5.bbdd.GeneraConnectionStringMySQL(bd.Servidor, bd.DataBase, bd.Usuario, bd.Password, bd.Puerto, 60)
         End Sub
 
         ''' <summary>A new context on the same database as Otro.</summary>
