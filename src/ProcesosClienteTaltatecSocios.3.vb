@@ -114,11 +114,12 @@ Partial Public Class ProcesosClienteTaltatecSocios
     End Sub
 
     ''' <summary>
-    ''' This only clears the flag that ends the DoEvents loop; the waiting thread then closes the form.
+    ''' This clears the flag that ends the DoEvents loop and waits for the waiting thread to close the form.
     ''' </summary>
     Friend Shared Sub DetenerEspera(fInicio As Form)
         fInicio.Enabled = True
         Esperando = False
+        thEspera.Join()
     End Sub
 
     Private Shared Sub EmpiezaEspera()

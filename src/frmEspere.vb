@@ -19,7 +19,7 @@ Public Class frmEspere
     End Function
 
     Private Sub frmEspere_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        If Anterior IsNot Nothing Then Anterior.BeginInvoke(New MethodInvoker(Sub() Anterior.Focus()))
+        If Anterior IsNot Nothing AndAlso Anterior.IsHandleCreated Then Anterior.BeginInvoke(New MethodInvoker(Sub() Anterior.Focus()))
     End Sub
 
 End Class

@@ -27,6 +27,8 @@ Public Class Anfitrion
 
     Public Shared Sub Main(ByVal Argumentos As String())
         Dim Ajustes As String = If(Argumentos.Length > 0, Argumentos(0), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Anfitrion.ini"))
+        ' An error raised in a screen is shown and the program goes on, as the maker's host does for its plug-ins.
+        AddHandler Application.ThreadException, Sub(s, e) MsgBox(e.Exception.Message, MsgBoxStyle.Exclamation, "Error")
         Application.Run(New Anfitrion(Ajustes))
     End Sub
 
