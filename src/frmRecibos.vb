@@ -49,6 +49,17 @@ Public Class frmRecibos
         End Try
     End Sub
 
+    ''' <summary>Los recibos vienen de la generación: un código que no existe se rechaza en lugar de abrir una ficha nueva.</summary>
+    Private Sub clCab_AntesValidarControl(ByVal Sender As Object, ByRef Cancelar As Boolean) Handles clCab.AntesValidarControl
+        If Ttag(Sender.Tag, "NBD").ToUpper <> "CODIGORECIBO" OrElse Sender.Text = "" Then Exit Sub
+        Dim cmd As New MySqlCommand("select count(*) from recibos where CodigoRecibo=@Codigo", bdTaltatecSocios)
+        cmd.Parameters.AddWithValue("@Codigo", Sender.Text)
+        If cmd.ExecuteScalar = 0 Then
+            Cancelar = True
+            MsgBox("No existe el recibo " & Sender.Text, MsgBoxStyle.Critical, "Error")
+        End If
+    End Sub
+
     Private Sub clCab_InicializaVentanas(ByVal Campo As String) Handles clCab.InicializaVentanas
         If Campo.ToUpper = "CODIGORECIBO" Then
             clCab.AnadeVentanas("CodigoRecibo", New frmVDDRecibos, bdTaltatecSocios, "recibos.*, enumeraciones.descripcion", "recibos left join enumeraciones on enumeraciones.idenumeracion=recibos.idUltimoMovimientoEconomico", "FechaEmision desc, CodigoRecibo desc", "", "CodigoRecibo", False, Nothing)

@@ -230,6 +230,22 @@ Public Class Recibos
         f.btDesmarcar.PerformClick()
         f.btMarcar.PerformClick()
         Assert.Equal({True, False, False, False}, Filas(f.TDRejilla).Select(Function(r) CBool(r("Devolver"))))
+        ' A line with incidences is refused when ticked.
+        d.Ejecuta(Sub() Marca(a, f.TDRejilla, "NumeroRecibo", "CU26-000005", "Devolver"))
+        Assert.Contains(d.Vistos, Function(t) t.Contains("No se pueden devolver recibos con incidencias"))
+        Assert.Equal({True, False, False, False}, Filas(f.TDRejilla).Select(Function(r) CBool(r("Devolver"))))
+    End Sub
+
+    <Fact>
+    Public Sub Recibo_MuestraUnReciboConSusMovimientosYRechazaUnCodigoQueNoExiste()
+        Dim f = a.Abre(Of frmRecibos)()
+        d.Ejecuta(Sub() a.Escribe("CodigoRecibo", "CU26-000099"))
+        Assert.Contains(d.Vistos, Function(t) t.Contains("No existe el recibo CU26-000099"))
+        Assert.Equal("S/I", f.clCab.Estado)
+        a.Escribe("CodigoRecibo", "CU26-000002")
+        Assert.Equal("EXISTE", f.clCab.Estado)
+        Assert.Equal("DEVUELTO POR EL BANCO", a.Campo("N-E:UltimoMovimientoEconomico").Text)
+        Assert.Equal(3, f.clCab.dsDatos.Tables("movimientosrecibos").Rows.Count)
     End Sub
 
 End Class

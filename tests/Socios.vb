@@ -65,11 +65,17 @@ Public Class Socios
                       Pon(Campo("DocumentoIdentidad"), "22222222J")
                       Pon(Campo("RazonSocial"), "NUEVO SOCIO")
                   End Sub)
+        d.Ejecuta(Sub()
+                      Muestra(Campo("Poblacion"))
+                      Anfitrion.Pulsa(Keys.F4)
+                      Padre.Elige("Nombre", "UTRERA")
+                  End Sub)
+        Assert.Equal("ESPAÑA", Campo("Nacion").Text)
         Assert.Equal("000004", Campo("NumeroSocio").Text)
         d.Luego(Sub(v) Dialogos.Pulsa(v, "Yes")).Ejecuta(Sub() Anfitrion.Pulsa(Keys.F1))
         Assert.Contains(d.Vistos, Function(t) t.Contains("datos bancarios son obligatorios"))
         Assert.Equal("EXISTE", f.clCab.Estado)
-        Assert.Equal("000004", Valor("select NumeroSocio from entidades where CodigoEntidad='E-000004'"))
+        Assert.Equal("000004 UTRERA 41095 ESPAÑA", Valor("select concat_ws(' ', NumeroSocio, Poblacion, CodigoMunicipio, Nacion) from entidades where CodigoEntidad='E-000004'"))
         Assert.Equal(4, Valor("select VAN from constantesl where COD='K.SOC'"))
         Assert.Equal(4, Valor("select VAN from constantesl where COD='K.ENT'"))
         Assert.Equal(1L, Valor("select count(*) from informacionarecibir i join enumeraciones e on e.idenumeracion=i.idTipoInformacion where CodigoEntidad='E-000004' and e.Codigo='TIPIAR.BOLETIN'"))
@@ -210,8 +216,14 @@ Public Class Socios
         Celda(f.TsRejFincas, 0, "HasExtensivoRegadio")
         Padre.EscribeEnRejilla(f.TsRejFincas, "HasExtensivoRegadio", "3.5")
         Assert.Equal(15.5D, CDec(f.TsRejFincas.Columns("TotalHas").Value))
+        ' A new line starts with no hectares and adds up what is typed.
+        PulsaEnRejilla(f.TsRejFincas, Keys.Insert)
+        Padre.EscribeEnRejilla(f.TsRejFincas, "NombreFinca", "LA VEGA")
+        Padre.EscribeEnRejilla(f.TsRejFincas, "HasFrutal", "2")
+        Assert.Equal(2D, CDec(f.TsRejFincas.Columns("TotalHas").Value))
         Guarda()
         Assert.Equal(15.5D, CDec(Valor("select TotalHas from fincas where NombreFinca='EL OLIVAR'")))
+        Assert.Equal("0.0000 2.0000", Valor("select concat(HasExtensivoRegadio, ' ', TotalHas) from fincas where NombreFinca='LA VEGA' and CodigoEntidad='E-000001'"))
     End Sub
 
     <Fact>

@@ -310,7 +310,7 @@ CREATE TABLE plantillas (
   Codigo VARCHAR(50) NOT NULL UNIQUE,
   Descripcion VARCHAR(150),
   Observaciones TEXT,
-  idTipo INT,
+  idTipo INT DEFAULT 0,
   idGrupo INT,
   Plantilla LONGBLOB
 );

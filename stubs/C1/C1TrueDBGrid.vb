@@ -491,6 +491,8 @@ Namespace C1.Win.C1TrueDBGrid
                 If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return True
                 If fila Is Nothing OrElse Not Nuevas.Contains(fila.Row) Then BeginInvoke(New Action(Sub() AnadeFila()))
             ElseIf AllowDelete AndAlso e.KeyCode = Keys.Delete AndAlso Not IsCurrentCellInEditMode AndAlso (e.Control OrElse SelectedRows.Count > 0) Then
+                ' Delete removes the row selected by its header, which becomes the current row first.
+                If Not e.Control AndAlso (CurrentRow Is Nothing OrElse Not CurrentRow.Selected) Then CurrentCell = SelectedRows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
                 Delete()
             Else
                 Return MyBase.ProcessDataGridViewKey(e)

@@ -139,9 +139,35 @@ Namespace cablin
             End If
             Dim c = ColumnaDe(e.ColumnIndex)
             Dim cancelar As Boolean
-            If c IsNot Nothing Then RaiseEvent AntesEditarColumna(Me, c, cancelar)
+            ' A check box is asked about once a click (or the space bar) has changed it (PreguntaCasilla).
+            If c IsNot Nothing AndAlso Not TypeOf Rows(e.RowIndex).Cells(e.ColumnIndex) Is DataGridViewCheckBoxCell Then RaiseEvent AntesEditarColumna(Me, c, cancelar)
             e.Cancel = cancelar
             MyBase.OnCellBeginEdit(e)
+        End Sub
+
+        Protected Overrides Sub OnCellContentClick(e As DataGridViewCellEventArgs)
+            MyBase.OnCellContentClick(e)
+            PreguntaCasilla()
+        End Sub
+
+        ''' <summary>A check box the user has just changed: AntesEditarColumna sees its new value; a refusal puts the old one back.</summary>
+        Private Sub PreguntaCasilla()
+            Dim celda = TryCast(CurrentCell, DataGridViewCheckBoxCell)
+            If celda Is Nothing OrElse ColumnaDe(celda.ColumnIndex) Is Nothing OrElse Not IsCurrentCellInEditMode OrElse Equals(celda.EditedFormattedValue, celda.FormattedValue) Then Return
+            Dim c = ColumnaDe(celda.ColumnIndex)
+            Dim cancelar As Boolean
+            c.Propuesto = celda.EditedFormattedValue
+            c.EnPropuesta = True
+            Try
+                RaiseEvent AntesEditarColumna(Me, c, cancelar)
+            Finally
+                c.EnPropuesta = False
+            End Try
+            If Not cancelar Then Return
+            ' The cell shows its value again, not the refused change.
+            celda.EditingCellValueChanged = False
+            CancelEdit()
+            InvalidateCell(celda)
         End Sub
 
         Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)

@@ -103,16 +103,24 @@ Namespace cablin
             Next
             If Not APSB Then
                 dtCabecera = Esquema(Tabla).Clone
+                AddHandler dtCabecera.ColumnChanged, AddressOf Cabecera_ColumnChanged
+                ' A bound text field takes no more characters than its column holds.
+                For Each tb In Controles.OfType(Of TextBoxBase).Where(Function(x) dtCabecera.Columns.Contains(Nbd(x)) AndAlso dtCabecera.Columns(Nbd(x)).MaxLength > 0)
+                    tb.MaxLength = dtCabecera.Columns(Nbd(tb)).MaxLength
+                Next
                 For Each g In Rejillas.Where(Function(x) Etiqueta(x.Tag, "LIN") <> "")
                     Dim lin = Etiqueta(g.Tag, "LIN")
                     Dim ad As New MySqlDataAdapter(ConsultaLineas(g) & " LIMIT 0", Conexion)
                     ad.SelectCommand.Parameters.AddWithValue("@crec", DBNull.Value)
                     ad.FillSchema(dsDatos, SchemaType.Source, lin)
                     Dim t = dsDatos.Tables(lin)
+                    Dim esq = Esquema(TablaBD(g))
                     For Each dc As DataColumn In t.Columns
                         dc.ReadOnly = False
                         dc.AllowDBNull = True
                         If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
+                        ' A new line starts with the database's defaults.
+                        If esq.Columns.Contains(dc.ColumnName) AndAlso esq.Columns(dc.ColumnName).DataType Is dc.DataType Then dc.DefaultValue = esq.Columns(dc.ColumnName).DefaultValue
                     Next
                     Dim crel = Etiqueta(g.Tag, "CREL"), crec = Etiqueta(g.Tag, "CREC")
                     ' A new line's check boxes start False, also in columns the screen retypes to Boolean afterwards.
@@ -191,6 +199,16 @@ Namespace cablin
                     dc.ReadOnly = False
                     If dc.AutoIncrement Then dc.AutoIncrementSeed = -1 : dc.AutoIncrementStep = -1
                 Next
+                ' The columns' defaults in the database (a literal: quoted text or a number).
+                Dim cmd As New MySqlCommand("SELECT COLUMN_NAME, COLUMN_DEFAULT FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t", bdConexion)
+                cmd.Parameters.AddWithValue("@t", Nombre)
+                Using rd = cmd.ExecuteReader()
+                    Do While rd.Read()
+                        Dim v = Convert.ToString(rd(1)), n As Decimal
+                        Dim literal As Object = If(v.StartsWith("'"), v.Substring(1, v.Length - 2).Replace("''", "'"), If(Decimal.TryParse(v, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, n), CObj(n), Nothing))
+                        If literal IsNot Nothing AndAlso t.Columns.Contains(rd.GetString(0)) Then t.Columns(rd.GetString(0)).DefaultValue = Convert.ChangeType(literal, t.Columns(rd.GetString(0)).DataType, Globalization.CultureInfo.InvariantCulture)
+                    Loop
+                End Using
                 Esquemas(Nombre) = t
             End If
             Return Esquemas(Nombre)
@@ -265,6 +283,15 @@ Namespace cablin
                 ElseIf Not EsClave(c) Then
                     PonValorControl(c, DBNull.Value)
                 End If
+            Next
+        End Sub
+
+        ''' <summary>A value the screen's code puts into the header row shows in its control, as in a bound control.</summary>
+        Private Sub Cabecera_ColumnChanged(sender As Object, e As DataColumnChangeEventArgs)
+            If e.Row IsNot drCabeceraActual OrElse e.Row.RowState = DataRowState.Detached Then Return
+            For Each c In Controles.Where(Function(x) ColumnaDe(x) Is e.Column AndAlso Not Iguales(ValorControl(x), e.Row(e.Column)))
+                PonValorControl(c, e.Row(e.Column))
+                Aceptado(c) = ValorControl(c)
             Next
         End Sub
 
@@ -415,7 +442,7 @@ Namespace cablin
             If nuevo Then
                 drCabeceraActual = dtCabecera.NewRow
                 For Each dc As DataColumn In dtCabecera.Columns
-                    If dc.AutoIncrement OrElse String.Equals(dc.ColumnName, CampoAutonumerico, StringComparison.OrdinalIgnoreCase) Then Continue For
+                    If dc.AutoIncrement OrElse String.Equals(dc.ColumnName, CampoAutonumerico, StringComparison.OrdinalIgnoreCase) OrElse Not IsDBNull(dc.DefaultValue) Then Continue For
                     drCabeceraActual(dc) = ValorParaFila("", dc)
                 Next
                 For Each c In Controles.Where(Function(x) Etiqueta(x.Tag, "VIN").ToUpper = "HOY")

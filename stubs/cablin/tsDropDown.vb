@@ -24,9 +24,13 @@ Namespace cablin
             End Set
         End Property
 
+        ''' <summary>The key opens the list; its character doesn't stay in the field.</summary>
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
-            If AbrirAlPresionarTecla AndAlso Not Char.IsControl(e.KeyChar) Then OpenDropDown()
+            If AbrirAlPresionarTecla AndAlso Not Char.IsControl(e.KeyChar) Then
+                e.Handled = True
+                OpenDropDown()
+            End If
         End Sub
     End Class
 
