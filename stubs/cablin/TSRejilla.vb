@@ -153,8 +153,8 @@ Namespace cablin
         ''' <summary>A check box the user has just changed: AntesEditarColumna sees its new value; a refusal puts the old one back.</summary>
         Private Sub PreguntaCasilla()
             Dim celda = TryCast(CurrentCell, DataGridViewCheckBoxCell)
-            If celda Is Nothing OrElse ColumnaDe(celda.ColumnIndex) Is Nothing OrElse Not IsCurrentCellInEditMode OrElse Equals(celda.EditedFormattedValue, celda.FormattedValue) Then Return
-            Dim c = ColumnaDe(celda.ColumnIndex)
+            Dim c = If(celda Is Nothing, Nothing, ColumnaDe(celda.ColumnIndex))
+            If c Is Nothing OrElse Not IsCurrentCellInEditMode OrElse Equals(celda.EditedFormattedValue, celda.FormattedValue) Then Return
             Dim cancelar As Boolean
             c.Propuesto = celda.EditedFormattedValue
             c.EnPropuesta = True

@@ -204,9 +204,9 @@ Namespace cablin
                 cmd.Parameters.AddWithValue("@t", Nombre)
                 Using rd = cmd.ExecuteReader()
                     Do While rd.Read()
-                        Dim v = Convert.ToString(rd(1)), n As Decimal
+                        Dim dc = t.Columns(rd.GetString(0)), v = Convert.ToString(rd(1)), n As Decimal
                         Dim literal As Object = If(v.StartsWith("'"), v.Substring(1, v.Length - 2).Replace("''", "'"), If(Decimal.TryParse(v, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, n), CObj(n), Nothing))
-                        If literal IsNot Nothing AndAlso t.Columns.Contains(rd.GetString(0)) Then t.Columns(rd.GetString(0)).DefaultValue = Convert.ChangeType(literal, t.Columns(rd.GetString(0)).DataType, Globalization.CultureInfo.InvariantCulture)
+                        If literal IsNot Nothing AndAlso dc IsNot Nothing Then dc.DefaultValue = Convert.ChangeType(literal, dc.DataType, Globalization.CultureInfo.InvariantCulture)
                     Loop
                 End Using
                 Esquemas(Nombre) = t
