@@ -137,7 +137,6 @@ Partial Public Class ProcesosClienteTaltatecSocios
                 DRE.NombreUltimoAcreedor = ""
                 DRE.PropositoAdeudo = "MSVC"
                 DRE.TipoAdeudo = Bancos.TiposAdeudosEnum.RCUR
-                DRE.TipoIdentificacionDeudor = ""
                 DRE.TipoIdentificacionUltimoAcreedor = ""
                 DRE.TITitularDomiciliacion = ""
                 DA.DatosRecibo.Add(DRE)
