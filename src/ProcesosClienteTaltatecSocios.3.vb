@@ -72,8 +72,8 @@ Partial Public Class ProcesosClienteTaltatecSocios
                                                           ByVal Detalle As String, _
                                                           ByVal Fichero As String, _
                                                           ByVal idUsuario As Integer)
-        ' A missing enumeration code makes First throw, and the empty Catch then drops every
-        ' error, so the caller never learns that nothing was stored.
+        ' A missing enumeration code makes First throw, and the Catch then passes every
+        ' error on to the caller.
         Try
             Dim cndSAS As asajasociosEntities = Utilidades.Conectar(BD)
             Dim idTipoFichero As Integer = (From en In cndSAS.enumeraciones Where en.Codigo = CodigoTipoFichero).First.idenumeracion
@@ -99,6 +99,7 @@ Partial Public Class ProcesosClienteTaltatecSocios
             cndSAS.AddTohistoricoentidades(his)
             cndSAS.SaveChanges()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -154,7 +155,7 @@ Partial Public Class ProcesosClienteTaltatecSocios
             Nombre = "'" & NombreCompleto.Split(Chr(32))(0).Trim & " " & NombreCompleto.Split(Chr(32))(1).Trim & "'"
             ' Nombre.Length counts both added quotes, so Length - 1 is the two-word name plus the
             ' following space. For "José Luis Pérez Gil" this gives 'José Luis' and 'Pérez Gil'.
-            Apellidos = "'" & NombreCompleto.Substring(Nombre.Length - 1).Trim & "'"
+            Apellidos = "'" & NombreCompleto.Substring(Math.Min(Nombre.Length - 1, NombreCompleto.Length)).Trim & "'"
         Else
             Nombres = NombreCompleto.Contains(" ")
             If Nombres Then
@@ -171,15 +172,16 @@ Partial Public Class ProcesosClienteTaltatecSocios
 
     Public Shared Sub RecalculaIBAN(dcn As Datos.DatosConexionCliente)
         ' Only the first configured database is used.
-        Dim cn As New MySql.Data.MySqlClient.MySqlConnection(GeneraConnectionStringMySQL(dcn.BasesDatos(0).Servidor, dcn.BasesDatos(0).DataBase, dcn.BasesDatos(0).Usuario, dcn.BasesDatos(0).Password, dcn.BasesDatos(0).Puerto, 60))
-        cn.Open()
-        Dim tblPadres As DataTable = clFuncionesGenericas.LeeRegistrosSQLMySQL(cn, "select * from entidades where length(codigobanco)>0", True, "DATASET", "TABLA")
-        For Each reg In tblPadres.Rows
-            ' Only the first four characters are kept, which are the country code and the two
-            ' check digits (as in "ES91").
-            Dim IBAN As String = Bancos.Genericas.CalcularIBAN("ES", reg("CodigoBanco"), reg("CodigoOficinaBanco"), reg("DigitoControlCuenta"), reg("CuentaBancaria")).Substring(0, 4)
-            clFuncionesGenericas.EjecutaSqlMySQL(cn, "update entidades set PrefijoIBAN='" & IBAN & "' where codigoentidad='" & Replace(Replace(reg("CodigoEntidad").ToString, "\", "\\"), "'", "''") & "'")
-        Next
+        Using cn As New MySql.Data.MySqlClient.MySqlConnection(GeneraConnectionStringMySQL(dcn.BasesDatos(0).Servidor, dcn.BasesDatos(0).DataBase, dcn.BasesDatos(0).Usuario, dcn.BasesDatos(0).Password, dcn.BasesDatos(0).Puerto, 60))
+            cn.Open()
+            Dim tblPadres As DataTable = clFuncionesGenericas.LeeRegistrosSQLMySQL(cn, "select * from entidades where length(codigobanco)>0", True, "DATASET", "TABLA")
+            For Each reg In tblPadres.Rows
+                ' Only the first four characters are kept, which are the country code and the two
+                ' check digits (as in "ES91").
+                Dim IBAN As String = Bancos.Genericas.CalcularIBAN("ES", reg("CodigoBanco"), reg("CodigoOficinaBanco"), reg("DigitoControlCuenta"), reg("CuentaBancaria")).Substring(0, 4)
+                clFuncionesGenericas.EjecutaSqlMySQL(cn, "update entidades set PrefijoIBAN='" & IBAN & "' where codigoentidad='" & Replace(Replace(reg("CodigoEntidad").ToString, "\", "\\"), "'", "''") & "'")
+            Next
+        End Using
     End Sub
 
 End Class
