@@ -273,9 +273,9 @@ Partial Public Class ProcesosClienteTaltatecSocios
                 If Year(Fecha_Alta) = FechaEfecto.Year Then 'Los vamos cobrando prorrateados según su alta
                     ' Already-billed money is subtracted once and the rest is spread evenly. For
                     ' members who joined this year the spread runs from the effective month to
-                    ' December (13 - month); otherwise it runs over the months after the last
-                    ' billed month.
-                    Proporcional = (ImporteCuota - ImpRecPrev) / (13 - FechaEfecto.Month)
+                    ' December (13 - month), or over the months this run bills when those are more;
+                    ' otherwise it runs over the months after the last billed month.
+                    Proporcional = (ImporteCuota - ImpRecPrev) / Math.Max(13 - FechaEfecto.Month, FechaEfecto.Month - (FechaEfecto.Month - 1) Mod MesesCuota + MesesCuota - 1 - mesfinal)
                 Else 'Pagan el año del tirón
                     Proporcional = (ImporteCuota - ImpRecPrev) / (12 - mesfinal)
                 End If

@@ -194,25 +194,30 @@ Public Class Recibos
 
     <Fact>
     Public Sub GeneraRecibos_FraccionaPorPlazosFincasYDiferencias()
-        Dim ds As New DataSet With {.EnforceConstraints = False}
-        Using cn = Conexion()
-            Dim ad As New MySqlDataAdapter("select * from recibos", cn)
-            ad.FillSchema(ds, SchemaType.Mapped, "recibos")
-            For Each c In {"Advertencia", "Generar"}
-                ds.Tables("recibos").Columns.Add(c, GetType(Boolean))
-            Next
-            For Each c In {"NumeroSocio", "FormaPago"}
-                ds.Tables("recibos").Columns.Add(c, GetType(String))
-            Next
-            ds.Tables("recibos").Columns.Add("FechaAlta", GetType(Date))
-            d.Ejecuta(Sub() ProcesosClienteTaltatecSocios.ProcesosClienteTaltatecSocios.GeneraRecibos(a, cn, ds, 2026, #5/10/2026#, "", 1))
-        End Using
-        Dim Propuestos = ds.Tables("recibos").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("CodigoEntidad"), r("MesInicial") & "-" & r("MesFinal"), CDec(r("Importe")).ToString("0.00"), r("Advertencia"), r("Concepto")))
+        Dim Propuestos = Function(FechaEfecto As Date)
+                             Dim ds As New DataSet With {.EnforceConstraints = False}
+                             Using cn = Conexion()
+                                 Dim ad As New MySqlDataAdapter("select * from recibos", cn)
+                                 ad.FillSchema(ds, SchemaType.Mapped, "recibos")
+                                 For Each c In {"Advertencia", "Generar"}
+                                     ds.Tables("recibos").Columns.Add(c, GetType(Boolean))
+                                 Next
+                                 For Each c In {"NumeroSocio", "FormaPago"}
+                                     ds.Tables("recibos").Columns.Add(c, GetType(String))
+                                 Next
+                                 ds.Tables("recibos").Columns.Add("FechaAlta", GetType(Date))
+                                 d.Ejecuta(Sub() ProcesosClienteTaltatecSocios.ProcesosClienteTaltatecSocios.GeneraRecibos(a, cn, ds, 2026, FechaEfecto, "", 1))
+                             End Using
+                             Return ds.Tables("recibos").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("CodigoEntidad"), r("MesInicial") & "-" & r("MesFinal"), CDec(r("Importe")).ToString("0.00"), r("Advertencia"), r("Concepto"))).OrderBy(Function(x) x)
+                         End Function
         Assert.Equal({"E-000001|1-12|12.00|True|DIFERENCIA POR AUMENTO DE Has. CUOTA 2026 10 Has Frutal, 2 Has Dehesa",
                       "E-000004|4-6|30.00|False|CUOTA 2026 2º Trimestre ",
                       "E-000005|1-12|60.00|False|CUOTA 2026 4 Has Dehesa Finca: HUERTA BAJA",
                       "E-000005|1-12|90.00|False|CUOTA 2026 20 Has Frutal Finca: CORTIJO ALTO",
-                      "E-000006|1-6|45.00|True|CUOTA 2026 1º Semestre "}, Propuestos.OrderBy(Function(x) x))
+                      "E-000006|1-6|45.00|True|CUOTA 2026 1º Semestre "}, Propuestos(#5/10/2026#))
+        ' Billed for the first time in December, the member who joined this year pays the yearly fee once.
+        Assert.Equal({"E-000006|1-6|30.00|False|CUOTA 2026 1º Semestre ", "E-000006|7-12|30.00|False|CUOTA 2026 2º Semestre "},
+                     Propuestos(#12/10/2026#).Where(Function(x) x.StartsWith("E-000006")))
         Assert.Empty(d.Vistos)
     End Sub
 
