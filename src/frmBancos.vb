@@ -31,6 +31,9 @@ Public Class frmBancos
             e.Cancel = (MsgBox("¿Está seguro de salir de la aplicación?", MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, "¡Atención!") = MsgBoxResult.No)
         End If
     End Sub
+    Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
     Private Sub frmRecibos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         AgregaBarraGenerica(Me, tlbBarraGenerica)
