@@ -143,7 +143,7 @@ Public Class frmComunicacionesDeRecibos
         Try
             Filtro = ""
             For Each column As String In Campos
-                Filtro += " OR " & column & " like '%" & Replace(Busqueda, "'", "''") & "%'"
+                Filtro += " OR " & column & " like '%" & Replace(System.Text.RegularExpressions.Regex.Replace(Busqueda, "[\[\]\*%]", "[$0]"), "'", "''") & "%'"
             Next
             Return " (" & Filtro.Substring(4) & ")"
         Catch ex As Exception
@@ -208,6 +208,8 @@ Public Class frmComunicacionesDeRecibos
                         tlbBarraGenerica.tlbAlmacenar.Enabled = True
                         tlbBarraGenerica.tlbExportarAExcel.Enabled = True
                         tlbBarraGenerica.TlbCrearPdf.Enabled = True
+                        btDesmarcarCE.Enabled = True
+                        btMarcarCE.Enabled = True
                         tbBusqueda.Enabled = True
                     End If
                 Case "TLBEXPORTARAEXCEL"
@@ -264,7 +266,7 @@ Public Class frmComunicacionesDeRecibos
 
     Private Sub btMarcarCE_Click(sender As System.Object, e As System.EventArgs) Handles btMarcarCE.Click
         For Each fila As Object In ds.Tables("recibos").Rows
-            If fila("email1") <> "" Or fila("email2") <> "" Then fila("ComPorEmail") = True
+            If fila("email1").ToString <> "" Or fila("email2").ToString <> "" Then fila("ComPorEmail") = True
         Next
     End Sub
 

@@ -188,6 +188,10 @@ Public Class Comunicaciones
         d.Ejecuta(Sub() a.PulsaBoton("tlbSeleccionarRecibos"))
         Assert.Equal({"CU25-000007|True|False", "CU25-000008|False|True", "CU26-000001|True|False", "CU26-000002|False|True"},
                      Filas(f.TDRejilla).Select(Function(r) String.Join("|", r("CodigoRecibo"), r("ComPorEmail"), r("ComPorCorreoOrdinario"))))
+        ' A % in the search box is only a character.
+        f.tbBusqueda.Text = "A%B"
+        Assert.Equal(0, CType(f.TDRejilla.DataSource, DataView).Count)
+        f.tbBusqueda.Text = ""
         Marca(a, f.TDRejilla, "CodigoRecibo", "CU25-000007", "ComPorEmail")
         Dim Desde = Now.AddSeconds(-1)
         d.Ejecuta(Sub() a.PulsaBoton("tlbExportarAExcel"))
