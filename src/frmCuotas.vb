@@ -38,6 +38,11 @@ Partial Class frmCuotas
         ' the typed text to its id here, doubling single quotes so the text cannot break the
         ' filter.
         Dim drSerie As DataRow = cablin.clFuncionesGenericas.Lee_Registro(bdTaltatecSocios, "enumeraciones", "descripcion='" & Replace(CStr(clCab.colControles("N-E:Serie").text), "'", "''") & "'", "", 0, False, True, Nothing)
+        If drSerie Is Nothing Then
+            MsgBox("La serie indicada no existe.", MsgBoxStyle.OkOnly, "Error")
+            Cancelar = True
+            Exit Sub
+        End If
         clCab.drCabeceraActual("idSerie") = drSerie("idenumeracion")
     End Sub
 
