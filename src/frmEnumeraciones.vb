@@ -39,6 +39,10 @@ Public Class frmEnumeraciones
         End If
     End Sub
 
+    Private Sub frmEnumeraciones_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub frmEnumeraciones_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         cablin.clFuncionesGenericas.AgregaBarraGenerica(Me, tlbBarraGenerica)
