@@ -190,7 +190,7 @@ Public Class frmEnvioRecibosABanco
 
     Private Sub frmEnvioRecibosABanco_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' With nothing to send, the form closes as soon as it is shown.
-        If ds.Tables("recibos").Rows.Count = 0 Then
+        If ds.Tables.Contains("recibos") AndAlso ds.Tables("recibos").Rows.Count = 0 Then
             MsgBox("No hay recibos que enviar al banco", MsgBoxStyle.Information, "Atención")
             Me.Close()
         End If
