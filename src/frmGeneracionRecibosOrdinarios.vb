@@ -191,7 +191,7 @@ Public Class frmGeneracionRecibosOrdinarios
             For Each Campo In Campos
                 ' Doubling the single quotes keeps a search such as O'Neil a valid literal inside
                 ' the DataView RowFilter expression.
-                Filtro = Filtro & " OR " & Campo & " like '%" & Replace(Busqueda, "'", "''") & "%'"
+                Filtro = Filtro & " OR " & Campo & " like '%" & Replace(System.Text.RegularExpressions.Regex.Replace(Busqueda, "[\[\]\*%]", "[$0]"), "'", "''") & "%'"
             Next
             ' Substring(4) drops the leading " OR " of the first term. Example: Campos {"A","B"}
             ' with Busqueda "x" gives " (A like '%x%' OR B like '%x%')". Campos must hold at least
@@ -256,6 +256,10 @@ Public Class frmGeneracionRecibosOrdinarios
         If CodigoEntidad <> "" Then
             clCab_DespuesFPulsado("5")
         End If
+    End Sub
+
+    Private Sub frmGeneracionRecibosOrdinarios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        bdTaltatecSocios.Dispose()
     End Sub
 
     Private Sub btMarcar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btMarcar.Click
