@@ -229,7 +229,7 @@ Public Class frmPasarAlCobro
     Private Sub frmEnvioRecibosABanco_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' With nothing to process the form closes as soon as it appears.
-        If ds.Tables("recibos").Rows.Count = 0 Then
+        If ds.Tables.Contains("recibos") AndAlso ds.Tables("recibos").Rows.Count = 0 Then
             MsgBox("No hay recibos que pasar al cobro", MsgBoxStyle.Information, "Atención")
             Me.Close()
         End If
