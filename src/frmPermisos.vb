@@ -25,6 +25,10 @@ Public Class frmPermisos
         End If
     End Sub
 
+    Private Sub frm_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private WithEvents tlbBarraGenerica As ucBarraGenerica = New ucBarraGenerica()
 
     Private Sub frmPermisos_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
