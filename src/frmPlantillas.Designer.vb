@@ -96,7 +96,7 @@ Partial Class frmPlantillas
         '
         Me.tsddTipoParametro.AbrirAlPresionarTecla = True
         Me.tsddTipoParametro.ColumnaEnlazada = "Tipo"
-        Me.tsddTipoParametro.DropDownFormClassName = "ProcesosClienteTaltatecSocios.frmVDDSocios"
+        Me.tsddTipoParametro.DropDownFormClassName = "ProcesosClienteTaltatecSocios.frmVDDEnumeraciones"
         Me.tsddTipoParametro.Location = New System.Drawing.Point(479, 12)
         Me.tsddTipoParametro.MostrarValorEspecial = False
         Me.tsddTipoParametro.Name = "tsddTipoParametro"
