@@ -30,6 +30,9 @@ Public Class frmPlantillas
         End If
 
     End Sub
+    Private Sub frmPlantillas_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
     Private Sub frmPlantillas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cablin.clFuncionesGenericas.AgregaBarraGenerica(Me, tlbBarraGenerica)
 
@@ -151,7 +154,7 @@ Public Class frmPlantillas
 
             ' A type is needed first because its enumeration row supplies the file filter and the
             ' extension.
-            If clCab.drCabeceraActual("idTipo") = 0 Then
+            If clCab.drCabeceraActual("idTipo") Is DBNull.Value OrElse clCab.drCabeceraActual("idTipo") = 0 Then
                 MsgBox("Antes debe introducir el tipo de plantilla")
             Else
 
