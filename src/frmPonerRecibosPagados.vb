@@ -119,7 +119,7 @@ Public Class frmPonerRecibosPagados
             For Each Campo In Campos
                 ' Each field adds " OR field like '%text%'" with single quotes doubled. For
                 ' {"A","B"} and o'k this gives " (A like '%o''k%' OR B like '%o''k%')".
-                FiltroRetorno = FiltroRetorno + " OR " + Campo + " like '%" + Replace(Busqueda, "'", "''") + "%'"
+                FiltroRetorno = FiltroRetorno + " OR " + Campo + " like '%" + Replace(System.Text.RegularExpressions.Regex.Replace(Busqueda, "[\[\]\*%]", "[$0]"), "'", "''") + "%'"
             Next
             ' Substring(4) drops the leading " OR ", so Campos needs at least one field or this
             ' throws.
@@ -177,6 +177,9 @@ Public Class frmPonerRecibosPagados
     End Sub
     Private Sub frmEnvioRecibosABanco_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
+    End Sub
+    Private Sub frmPonerRecibosPagados_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        bdTaltatecSocios.Dispose()
     End Sub
     Private Sub btDesmarcar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDesmarcar.Click
         ' No table exists until a search has run.
