@@ -71,13 +71,13 @@ Partial Public Class frmSocios
 
 
             Dim lForma As Integer = Lee_Registro(bdTaltatecSocios, "enumeraciones", "codigo='FORPAG.DOMICILIACION'")("idenumeracion")
-            If clCab.drCabeceraActual("idformapago") = lForma Then
+            If clCab.drCabeceraActual("idformapago") IsNot DBNull.Value AndAlso clCab.drCabeceraActual("idformapago") = lForma Then
                 '/// Si es domiciliado: o pone todos los datos o ninguno, no pueden estar a medias
-                If clCab.drCabeceraActual("DigitoControlCuenta") = "" _
-                Or clCab.drCabeceraActual("CodigoBanco") = "" _
-                Or clCab.drCabeceraActual("CodigoOficinaBanco") = "" _
-                Or clCab.drCabeceraActual("CuentaBancaria") = "" _
-                Or clCab.drCabeceraActual("PrefijoIBAN") = "" Then
+                If clCab.drCabeceraActual("DigitoControlCuenta").ToString = "" _
+                Or clCab.drCabeceraActual("CodigoBanco").ToString = "" _
+                Or clCab.drCabeceraActual("CodigoOficinaBanco").ToString = "" _
+                Or clCab.drCabeceraActual("CuentaBancaria").ToString = "" _
+                Or clCab.drCabeceraActual("PrefijoIBAN").ToString = "" Then
                     '/// Falta algún dato bancario
                     If MsgBox("Los datos bancarios son obligatorios para esta forma de pago ¿Desea continuar almacenando?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Atención") = MsgBoxResult.No Then
                         Cancelar = True : Exit Sub
@@ -133,8 +133,8 @@ Partial Public Class frmSocios
                     ' comparison below must run here, before the header is written.
                     Dim drEntidad As DataRow = Lee_Registro(bdTaltatecSocios, "entidades", "CodigoEntidad='" & MySqlHelper.EscapeString(clCab.drCabeceraActual("CodigoEntidad").ToString) & "'")
 
-                    '/// Si es NO SOCIO se comprueba que el número de socio no ha sido asignado a otra
-                    If drTipo("Codigo") = "TIPSOC.NOSOCIO" Then
+                    '/// Si es SOCIO se comprueba que el número de socio no ha sido asignado a otra
+                    If drTipo("Codigo") <> "TIPSOC.NOSOCIO" Then
                         Dim sEntidad As String = clCab.drCabeceraActual("NumeroSocio").ToString
                         If drEntidad("NumeroSocio").ToString <> sEntidad Then
                             Dim drNumeroSocio As DataRow = Lee_Registro(bdTaltatecSocios, "entidades", "NumeroSocio='" & MySqlHelper.EscapeString(sEntidad) & "'")
