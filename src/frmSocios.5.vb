@@ -69,7 +69,8 @@ Partial Public Class frmSocios
                     If tlbBarraGenerica.tlbCambiarSocio.Visible Then tlbBarraGenerica.tlbCambiarSocio.Enabled = True
                     If tlbBarraGenerica.tlbODT.Visible Then tlbBarraGenerica.tlbODT.Enabled = True
                     ' Read here but only used for TipoSocio further down, after the null check.
-                    Dim drEnumeraciones As DataRow = clFuncionesGenericas.Lee_Registro(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & clCab.drCabeceraActual.Item("idtiposocio").ToString(), "", 0, False, True, Nothing)
+                    Dim drEnumeraciones As DataRow = Nothing
+                    If Not clCab.drCabeceraActual.Item("idTipoSocio") Is DBNull.Value Then drEnumeraciones = clFuncionesGenericas.Lee_Registro(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & clCab.drCabeceraActual.Item("idtiposocio").ToString(), "", 0, False, True, Nothing)
 
                     tlbBarraGenerica.tlbGenerarRecibos.Enabled = True
 
@@ -92,12 +93,14 @@ Partial Public Class frmSocios
                         ' Looks up the receipt's movement with the highest idmovimiento, then that
                         ' movement type's description. For example, with movements 10 and 12 the
                         ' type of 12 is shown. This costs two queries per receipt.
-                        dr("UltimoMovimiento") = clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "movimientosrecibos", "CodigoRecibo='" & MySqlHelper.EscapeString(dr("CodigoRecibo").ToString()) & "' ORDER BY idmovimiento DESC", "", 0, False, True, Nothing).Item("idTipoMovimiento"), "", 0, False, True, Nothing).Item("descripcion")
+                        Dim drUltimoMovimiento As DataRow = clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "movimientosrecibos", "CodigoRecibo='" & MySqlHelper.EscapeString(dr("CodigoRecibo").ToString()) & "' ORDER BY idmovimiento DESC", "", 0, False, True, Nothing)
+                        If drUltimoMovimiento IsNot Nothing Then dr("UltimoMovimiento") = clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & drUltimoMovimiento.Item("idTipoMovimiento"), "", 0, False, True, Nothing).Item("descripcion")
                     Next
 
                     For Each dr In clCab.dsDatos.Tables("recibospendientes").Rows
                         dr("Detalles") = "Más Detalles"
-                        dr("UltimoMovimiento") = clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "movimientosrecibos", "CodigoRecibo='" & MySqlHelper.EscapeString(dr("CodigoRecibo").ToString()) & "' ORDER BY idmovimiento DESC", "", 0, False, True, Nothing).Item("idTipoMovimiento"), "", 0, False, True, Nothing).Item("descripcion")
+                        Dim drUltimoMovimiento As DataRow = clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "movimientosrecibos", "CodigoRecibo='" & MySqlHelper.EscapeString(dr("CodigoRecibo").ToString()) & "' ORDER BY idmovimiento DESC", "", 0, False, True, Nothing)
+                        If drUltimoMovimiento IsNot Nothing Then dr("UltimoMovimiento") = clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & drUltimoMovimiento.Item("idTipoMovimiento"), "", 0, False, True, Nothing).Item("descripcion")
                     Next
 
                     ' An attachment counts as assigned when the stored bytes are at least 5 long,
@@ -169,9 +172,10 @@ Partial Public Class frmSocios
                         ' bNomostrarAlerta suppresses exactly one alert and is reset in both
                         ' branches, so the next load alerts again.
                         If Not bNomostrarAlerta Then
-                            Dim drCausaBaja As DataRow = clFuncionesGenericas.Lee_Registro(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & clCab.drCabeceraActual.Item("idCausaBaja"), "", 0, False, True, Nothing)
+                            Dim drCausaBaja As DataRow = Nothing
+                            If Not clCab.drCabeceraActual.Item("idCausaBaja") Is DBNull.Value Then drCausaBaja = clFuncionesGenericas.Lee_Registro(bdTaltatecSocios, "enumeraciones", "idenumeracion=" & clCab.drCabeceraActual.Item("idCausaBaja"), "", 0, False, True, Nothing)
                             Dim fMensaje As New frmAlerta
-                            fMensaje.Mensaje.Text = "El Socio está dado de baja por " & drCausaBaja.Item("descripcion")
+                            fMensaje.Mensaje.Text = "El Socio está dado de baja" & If(drCausaBaja Is Nothing, "", " por " & drCausaBaja.Item("descripcion").ToString())
                             fMensaje.ShowDialog()
                         Else
                             bNomostrarAlerta = False
