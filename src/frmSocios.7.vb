@@ -262,7 +262,7 @@ Partial Public Class frmSocios
 
     Private Sub frmSocios_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         ' Focus is set on Shown rather than Load, because the controls are visible at this point.
-        clCab.colControles("NumeroSocio").focus()
+        If clCab IsNot Nothing Then clCab.colControles("NumeroSocio").focus()
     End Sub
 
 
