@@ -1779,7 +1779,7 @@ Partial Class frmSocios
         '
         Me.TsDropDown6.AbrirAlPresionarTecla = True
         Me.TsDropDown6.ColumnaEnlazada = Nothing
-        Me.TsDropDown6.DropDownFormClassName = "ProcesosClienteTaltatecSocios.frmVDDTipoDI"
+        Me.TsDropDown6.DropDownFormClassName = "ProcesosClienteTaltatecSocios.frmVDDEnumeraciones"
         Me.TsDropDown6.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TsDropDown6.ForeColor = System.Drawing.Color.Red
         Me.TsDropDown6.Location = New System.Drawing.Point(478, 21)
