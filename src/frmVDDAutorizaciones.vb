@@ -86,7 +86,7 @@ Public Class frmVDDAutorizaciones
             End Select
             CloseDropDown()
         Catch ex As Exception
-            Throw New Exception(ex.Message, ex)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Atención")
         End Try
     End Sub
     Private Sub TDRejilla_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TDRejilla.DoubleClick
