@@ -38,6 +38,10 @@ Public Class ucBAJA
         End Try
     End Sub
 
+    Private Sub ucBAJA_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub cbFiltrarCausa_CheckedChanged(sender As Object, e As EventArgs) Handles cbFiltrarCausa.CheckedChanged
         If cbFiltrarCausa.Checked Then
             tsddCausa.Enabled = True
