@@ -95,4 +95,8 @@ Public Class ucDOMICILIOS
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error en ucDOMICILIOS_Load")
         End Try
     End Sub
+
+    Private Sub ucDOMICILIOS_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
 End Class
