@@ -39,5 +39,9 @@ Public Class ucFormaRecepcion
         End Try
     End Sub
 
+    Private Sub ucFormaRecepcion_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
 
 End Class
