@@ -43,9 +43,9 @@ Public Class ucRecibos
             'VENTANA DE AYUDA TipoAM
             Call clCab.AnadeVentanas("N-E:TipoAM", New frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "descripcion", "Grupo='MOVREC'", "descripcion", False, tsddTipoAMovimiento)
             'VENTANA DE AYUDA SubTipoAM
-            Call clCab.AnadeVentanas("N-E:SubTipoUM", New frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "descripcion", "Grupo='MOVREC'", "descripcion", False, tsddSubTipoAMovimiento)
+            Call clCab.AnadeVentanas("N-E:SubTipoAM", New frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "descripcion", "Grupo='MOVREC'", "descripcion", False, tsddSubTipoAMovimiento)
             'VENTANA DE AYUDA SubTipoUM
-            Call clCab.AnadeVentanas("N-E:SuptipoAM", New frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "descripcion", "Grupo='MOVREC'", "descripcion", False, tsddSubTipoUMovimiento)
+            Call clCab.AnadeVentanas("N-E:SubTipoUM", New frmVDDEnumeraciones, bdTaltatecSocios, "*", "enumeraciones", "descripcion", "Grupo='MOVREC'", "descripcion", False, tsddSubTipoUMovimiento)
 
             clCab.Estado = "Introduzca Datos"
 
