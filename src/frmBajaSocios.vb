@@ -117,7 +117,7 @@ Public Class frmBajaSocios
         Try
             Dim strsql As String = ""
             For Each c As String In Campos
-                strsql &= " OR " & c & " like '%" & Replace(Busqueda, "'", "''") & "%'"
+                strsql &= " OR " & c & " like '%" & Replace(System.Text.RegularExpressions.Regex.Replace(Busqueda, "[\[\]\*%]", "[$0]"), "'", "''") & "%'"
             Next
             Return " (" & strsql.Substring(4) & ")"
         Catch ex As Exception

@@ -168,7 +168,7 @@ Public Class frmDevolucionRecibos
             Dim miCadena As String = ""
             For Each campo In Campos
                 ' Single quotes are doubled so the text stays inside the RowFilter string literal.
-                miCadena &= " OR " & campo & " like '%" & Busqueda.Replace("'", "''") & "%'"
+                miCadena &= " OR " & campo & " like '%" & System.Text.RegularExpressions.Regex.Replace(Busqueda, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
             Next
 
             ' Substring(4) drops the leading " OR ". For example, fields {"A","B"} with "x" give "

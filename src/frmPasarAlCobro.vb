@@ -173,7 +173,7 @@ Public Class frmPasarAlCobro
             Dim s As String = ""
             Dim miCampo As String
             For Each miCampo In Campos
-                s = s & " OR " & miCampo & " like '%" & Replace(Busqueda, "'", "''") & "%'"
+                s = s & " OR " & miCampo & " like '%" & Replace(System.Text.RegularExpressions.Regex.Replace(Busqueda, "[\[\]\*%]", "[$0]"), "'", "''") & "%'"
             Next
             Return " (" & s.Substring(4) & ")"
 

@@ -139,7 +139,7 @@ Public Class frmPonerCobrosDirectosPendientes
         Try
             Dim Filtro As String = ""
             For Each c As String In Campos
-                Filtro = Filtro & " OR " & c & " like '%" & Busqueda.Replace("'", "''") & "%'"
+                Filtro = Filtro & " OR " & c & " like '%" & System.Text.RegularExpressions.Regex.Replace(Busqueda, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
             Next
             ' Substring(4) drops the leading " OR ". Fields {"A","B"} and "x" give " (A like '%x%'
             ' OR B like '%x%')". An empty field list makes Substring throw.
