@@ -190,7 +190,7 @@ Public Class frmPonerCobrosDirectosPendientes
 
     Private Sub frmEnvioRecibosABanco_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
         ' An empty result closes the form as soon as it has been shown.
-        If ds.Tables("recibos").Rows.Count = 0 Then
+        If ds.Tables.Contains("recibos") AndAlso ds.Tables("recibos").Rows.Count = 0 Then
             MsgBox("No hay recibos que marcar como pendientes de pago", MsgBoxStyle.Information, "Atención")
             Me.Close()
         End If
