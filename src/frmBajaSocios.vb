@@ -50,6 +50,10 @@ Public Class frmBajaSocios
         End Try
     End Sub
 
+    Private Sub frmBajaSocios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_DespuesFPulsado(ByVal Tecla As String) Handles clCab.DespuesFPulsado
         Try
             Select Case Tecla

@@ -63,6 +63,10 @@ Public Class frmComunicacionesDeRecibos
 
     End Sub
 
+    Private Sub frmComunicacionesDeRecibos_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_DespuesFPulsado(ByVal Tecla As String) Handles clCab.DespuesFPulsado
         Dim GenerandoCartas As Boolean
         Try

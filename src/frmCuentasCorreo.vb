@@ -38,6 +38,10 @@ Public Class frmCuentasCorreo
         RedibujaBarraGenerica(tlbBarraGenerica.tbGenerico)
     End Sub
 
+    Private Sub frmCuentasCorreo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_AntesValidarControl(ByVal Sender As Object, ByRef Cancelar As Boolean) Handles clCab.AntesValidarControl
         Dim Dr As DataRow
         Select Case Ttag(Sender.tag, "NBD").ToString.ToUpper

@@ -33,6 +33,10 @@ Partial Class frmCuotas
         RedibujaBarraGenerica(tlbBarraGenerica.tbGenerico)
     End Sub
 
+    Private Sub frmCuotas_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_AntesDeAlmacenarCabecera(ByRef Cancelar As Boolean, ByVal Simulacion As Boolean) Handles clCab.AntesDeAlmacenarCabecera
         ' The Serie control holds the description, while the header row stores idSerie; resolve
         ' the typed text to its id here, doubling single quotes so the text cannot break the

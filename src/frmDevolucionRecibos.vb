@@ -83,6 +83,10 @@ Public Class frmDevolucionRecibos
 
     End Sub
 
+    Private Sub frmDevolucionRecibos_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_DespuesFPulsado(Tecla As String) Handles clCab.DespuesFPulsado
         Select Case Tecla
             Case "1"

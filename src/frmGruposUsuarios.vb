@@ -44,6 +44,10 @@ Public Class frmGruposUsuarios
 
     End Sub
 
+    Private Sub frmGruposUsuarios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_EstadoCambiado() Handles clCab.EstadoCambiado
         Try
             Select Case clCab.Estado

@@ -61,6 +61,10 @@ Public Class frmMunicipios
 
     End Sub
 
+    Private Sub frmMunicipios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_AntesValidarControl(ByVal Sender As Object, ByRef Cancelar As Boolean) Handles clCab.AntesValidarControl
         Dim drComarca As DataRow = Nothing
         Dim drProvincia As DataRow = Nothing

@@ -37,6 +37,10 @@ Public Class frmOrganosDirectivos
         RedibujaBarraGenerica(tlbBarraGenerica.tbGenerico)
     End Sub
 
+    Private Sub frmOrganosDirectivos_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_AntesDeAlmacenarLineas(ByRef Tabla As System.Data.DataTable, ByVal Simulacion As Boolean) Handles clCab.AntesDeAlmacenarLineas
         If Tabla.TableName.ToUpper = "MIEMBROSORGANOS" Then
             Dim Fila As DataRow

@@ -106,6 +106,10 @@ Public Class frmPasarAlCobro
         End Try
     End Sub
 
+    Private Sub frmPasarAlCobro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_AntesValidarControl(ByVal Sender As Object, ByRef Cancelar As Boolean) Handles clCab.AntesValidarControl
 
     End Sub

@@ -83,6 +83,10 @@ Public Class frmPonerCobrosDirectosPendientes
         End Try
     End Sub
 
+    Private Sub frmPonerCobrosDirectosPendientes_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub clCab_AntesValidarControl(ByVal Sender As Object, ByRef Cancelar As Boolean) Handles clCab.AntesValidarControl
     End Sub
 

@@ -34,6 +34,10 @@ Public Class frmRecibos
         RedibujaBarraGenerica(tlbBarraGenerica.tbGenerico)
     End Sub
 
+    Private Sub frmRecibos_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     ''' <summary>Con la ficha cargada se muestran la forma de pago y el último movimiento económico.</summary>
     Private Sub clCab_EstadoCambiado() Handles clCab.EstadoCambiado
         Try

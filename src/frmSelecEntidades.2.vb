@@ -185,6 +185,11 @@ Partial Public Class frmSelecEntidades
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Sub frmSelecEntidades_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     ''' <summary>
     ''' The whole field tables are saved, not just the checked rows. Unchecked rows and descriptions
     ''' go into the header too. Only Seleccionar is read back when the search is reopened.

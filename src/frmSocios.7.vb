@@ -102,6 +102,10 @@ Partial Public Class frmSocios
         End Try
     End Sub
 
+    Private Sub frmSocios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub btVerDetalleRep_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Does nothing when the member has no representative code.
         If clCab.drCabeceraActual("CodigoEntidadRepresentante").ToString <> "" Then

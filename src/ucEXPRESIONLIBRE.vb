@@ -34,5 +34,9 @@ Public Class ucEXPRESIONLIBRE
         End Try
     End Sub
 
+    Private Sub ucEXPRESIONLIBRE_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
 
 End Class

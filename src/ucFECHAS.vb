@@ -32,5 +32,9 @@ Public Class ucFECHAS
         End Try
     End Sub
 
+    Private Sub ucFECHAS_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
 
 End Class

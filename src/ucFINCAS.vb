@@ -117,6 +117,10 @@ Public Class ucFINCAS
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error en ucFINCAS_Load")
         End Try
     End Sub
+
+    Private Sub ucFINCAS_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
 #End Region
 
 #Region "Checked Changed"

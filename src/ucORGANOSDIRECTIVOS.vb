@@ -117,4 +117,8 @@ Public Class ucORGANOSDIRECTIVOS
         End Try
     End Sub
 
+    Private Sub ucORGANOSDIRECTIVOS_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
 End Class

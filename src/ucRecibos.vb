@@ -54,6 +54,10 @@ Public Class ucRecibos
         End Try
     End Sub
 
+    Private Sub ucRecibos_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     Private Sub cbFiltrarFechaEmision_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbFiltrarFechaEmision.CheckedChanged
         gbFechaEmision.Enabled = cbFiltrarFechaEmision.Checked
         ' The dates are cleared only when the filter is switched off. EmptyAsNull is set, so the

@@ -46,6 +46,10 @@ Public Class ucSELECCION
         End Try
     End Sub
 
+    Private Sub ucSELECCION_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        bdTaltatecSocios.Dispose()
+    End Sub
+
     
 
 
