@@ -34,7 +34,7 @@ Public Class frmBancos
     Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         bdTaltatecSocios.Dispose()
     End Sub
-    Private Sub frmRecibos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmBancos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         AgregaBarraGenerica(Me, tlbBarraGenerica)
 

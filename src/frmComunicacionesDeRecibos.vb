@@ -240,7 +240,7 @@ Public Class frmComunicacionesDeRecibos
         End Try
     End Sub
 
-    Private Sub frmEnvioRecibosABanco_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmComunicacionesDeRecibos_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
     End Sub
 

@@ -19,7 +19,7 @@ Partial Class frmCuotas
         End If
     End Sub
 
-    Private Sub frmRecibos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCuotas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cablin.clFuncionesGenericas.AgregaBarraGenerica(Me, tlbBarraGenerica)
 
         Me.bdTaltatecSocios = New MySql.Data.MySqlClient.MySqlConnection(tsl5.bbdd.GeneraConnectionStringMySQL(dcn.BasesDatos(0).Servidor, dcn.BasesDatos(0).DataBase, dcn.BasesDatos(0).Usuario, dcn.BasesDatos(0).Password, dcn.BasesDatos(0).Puerto, 60))

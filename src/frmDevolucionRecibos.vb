@@ -26,7 +26,7 @@ Public Class frmDevolucionRecibos
 
     Private NombreFichero As String 'Nombre del fichero SEPA
 
-    Private Sub frmEnvioABanco_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDevolucionRecibos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             cablin.clFuncionesGenericas.AgregaBarraGenerica(Me, tlbBarraGenerica)
             bdTaltatecSocios = New MySqlConnection(GeneraConnectionStringMySQL(dcn.BasesDatos(0).Servidor _

@@ -20,14 +20,14 @@ Public Class frmGruposUsuarios
     Dim sNuevoConcepto As String
     Dim dNuevoImporte As Double
 
-    Private Sub frmGruposEntidades_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmGruposUsuarios_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If clCab.Estado <> "S/I" Then
             ' Answering No sets Cancel, which keeps the form open. Any other answer lets it close.
             e.Cancel = (MsgBox("¿Está seguro de salir de la aplicación?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "¡Atención!") = MsgBoxResult.No)
         End If
     End Sub
 
-    Private Sub frmRecibos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGruposUsuarios_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         cablin.clFuncionesGenericas.AgregaBarraGenerica(Me, Me.tlbBarraGenerica)
 

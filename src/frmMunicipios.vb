@@ -38,7 +38,7 @@ Public Class frmMunicipios
     End Sub
 
 
-    Private Sub frmRecibos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMunicipios_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         clFuncionesGenericas.AgregaBarraGenerica(Me, tlbBarraGenerica)

@@ -18,7 +18,7 @@ Public Class frmOrganosDirectivos
     Public dsc As DatosSesionCliente
     Public OtrosParametros As String
 
-    Private Sub frmGruposEntidades_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmOrganosDirectivos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing asks for confirmation in every state except "S/I", and answering No cancels it.
         If clCab.Estado <> "S/I" Then
             e.Cancel = MsgBox("¿Está seguro de salir de la aplicación?", CType(MsgBoxStyle.Exclamation + _
@@ -26,7 +26,7 @@ Public Class frmOrganosDirectivos
         End If
     End Sub
 
-    Private Sub frmGruposEntidades_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOrganosDirectivos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AgregaBarraGenerica(Me, tlbBarraGenerica)
         ' The connection must be open before clCab is built on it.
         bdTaltatecSocios = New MySqlConnection(tsl5.bbdd.GeneraConnectionStringMySQL(dcn.BasesDatos(0).Servidor, dcn.BasesDatos(0).DataBase, dcn.BasesDatos(0).Usuario, dcn.BasesDatos(0).Password, dcn.BasesDatos(0).Puerto, 60))

@@ -35,7 +35,7 @@ Public Class frmPasarAlCobro
     Dim adrecibos As MySql.Data.MySqlClient.MySqlDataAdapter
     Dim cbrecibos As MySql.Data.MySqlClient.MySqlCommandBuilder
 
-    Private Sub frmEnvioABanco_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPasarAlCobro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             cablin.clFuncionesGenericas.AgregaBarraGenerica(Me, Me.tlbBarraGenerica)
 
@@ -230,7 +230,7 @@ Public Class frmPasarAlCobro
         End Try
     End Sub
 
-    Private Sub frmEnvioRecibosABanco_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmPasarAlCobro_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' With nothing to process the form closes as soon as it appears.
         If ds.Tables.Contains("recibos") AndAlso ds.Tables("recibos").Rows.Count = 0 Then

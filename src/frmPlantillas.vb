@@ -22,7 +22,7 @@ Public Class frmPlantillas
     Public OtrosParametros As String
 
 
-    Private Sub frmGruposEntidades_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPlantillas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Asks for confirmation only when a record is loaded; in "S/I" the form closes without
         ' asking, and answering No cancels the close.
         If clCab.Estado <> "S/I" Then

@@ -18,7 +18,7 @@ Public Class frmPonerCobrosDirectosPendientes
     Dim cbrecibos As MySql.Data.MySqlClient.MySqlCommandBuilder
     Public Dias As Integer = 0
 
-    Private Sub frmEnvioABanco_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPonerCobrosDirectosPendientes_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             cablin.clFuncionesGenericas.AgregaBarraGenerica(CType(Me, Form), CType(tlbBarraGenerica, Object))
             bdTaltatecSocios = New MySql.Data.MySqlClient.MySqlConnection(tsl5.bbdd.GeneraConnectionStringMySQL(dcn.BasesDatos(0).Servidor, dcn.BasesDatos(0).DataBase, dcn.BasesDatos(0).Usuario, dcn.BasesDatos(0).Password, dcn.BasesDatos(0).Puerto, 60))
@@ -192,7 +192,7 @@ Public Class frmPonerCobrosDirectosPendientes
         End Try
     End Sub
 
-    Private Sub frmEnvioRecibosABanco_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmPonerCobrosDirectosPendientes_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
         ' An empty result closes the form as soon as it has been shown.
         If ds.Tables.Contains("recibos") AndAlso ds.Tables("recibos").Rows.Count = 0 Then
             MsgBox("No hay recibos que marcar como pendientes de pago", MsgBoxStyle.Information, "Atención")

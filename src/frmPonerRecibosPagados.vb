@@ -22,7 +22,7 @@ Public Class frmPonerRecibosPagados
     Dim dv As DataView
     Dim adrecibos As MySqlDataAdapter
     Dim cbrecibos As MySqlCommandBuilder
-    Private Sub frmEnvioABanco_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPonerRecibosPagados_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Barra de herramientas
         Try
             AgregaBarraGenerica(Me, tlbBarraGenerica)
@@ -175,7 +175,7 @@ Public Class frmPonerRecibosPagados
         End Try
 
     End Sub
-    Private Sub frmEnvioRecibosABanco_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmPonerRecibosPagados_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
     End Sub
     Private Sub frmPonerRecibosPagados_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed

@@ -14,7 +14,7 @@ Partial Public Class frmSelecEntidades
     ''' The exit prompt is skipped only in the "S/I" state; any other state asks first, and
     ''' answering No cancels the close.
     ''' </summary>
-    Private Sub frmEnumeraciones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmSelecEntidades_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If clCab.Estado <> "S/I" Then
             e.Cancel = MsgBox("¿Está seguro de salir de la aplicación?", vbCritical + vbYesNo + vbQuestion, "¡Atención!") = MsgBoxResult.No
         End If

@@ -37,7 +37,7 @@ Partial Public Class frmUsuarios
 
 #Region " Gestión del cerrar "
 
-    Private Sub frmEnumeraciones_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmUsuarios_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If clCab.Estado <> "S/I" Then
             e.Cancel = (MsgBox("¿Está seguro de salir de la aplicación?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo, "¡Atención!") = MsgBoxResult.No)
         End If

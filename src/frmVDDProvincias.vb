@@ -45,7 +45,7 @@ Public Class frmVDDProvincias
     ''' <summary>
     ''' Resets the search each time the drop-down opens.
     ''' </summary>
-    Private Sub frmVDDPoblaciones_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmVDDProvincias_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         tbBusqueda.Text = ""
     End Sub
 End Class

@@ -2,7 +2,7 @@ Public Class frmVenFormasPago
     Friend clven As cablin.clVentana
 
 
-    Private Sub frmVenUsuarios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmVenFormasPago_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 

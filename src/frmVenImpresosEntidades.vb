@@ -17,7 +17,7 @@ Public Class frmVenImpresosEntidades
     ''' <summary>
     ''' Enter and Escape both only close; generation happens only from the button or a double-click.
     ''' </summary>
-    Private Sub frmVenRecibos_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmVenImpresosEntidades_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Select Case e.KeyChar
             Case Chr(27)
                 Me.Close()

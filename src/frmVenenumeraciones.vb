@@ -2,7 +2,7 @@ Public Class frmVenenumeraciones
 
     Friend clven As cablin.clVentana
 
-    Private Sub frmVenUsuarios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmVenenumeraciones_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
 
     Private Sub TDRejilla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TDRejilla.KeyPress

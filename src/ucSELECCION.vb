@@ -17,7 +17,7 @@ Public Class ucSELECCION
 
 
  
-    Private Sub ucTIPOSINFORMACION_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ucSELECCION_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             'Recupero el formulario padre
             Dim ofrm As frmVDDValoresBusqueda
