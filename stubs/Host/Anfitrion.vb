@@ -74,7 +74,7 @@ Public Class Anfitrion
         MainMenuStrip = Menu
     End Sub
 
-    ' As the plug-in opens its own child forms (frmSocios.7.vb): fields, tab, MdiParent, Show.
+    ' As the plug-in opens its own child forms (frmSocios.Carga.vb): fields, tab, MdiParent, Show.
     Private Sub AbreFormulario(ByVal Tipo As Type)
         Dim f As Object = Activator.CreateInstance(Tipo)
         f.dcfg = dcfg
