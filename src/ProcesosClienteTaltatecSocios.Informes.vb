@@ -44,14 +44,14 @@ Partial Public Class ProcesosClienteTaltatecSocios
                 ' negatives, digit grouping. PadLeft(12) right-aligns every figure in one column;
                 ' for example 1234 becomes "1.234" with spaces in front to make 12 characters
                 ' (group separator depends on culture).
-                Dim Mensaje As String = "Nº Socios (Dados de alta)..: " & CType(FormatNumber(Registro.Item("NumeroSocios"), 0, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf
-                Mensaje = Mensaje & "     Extensivo Regadío.....: " & CType(FormatNumber(Registro.Item("TotalExtensivoRegadio"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf
-                Mensaje = Mensaje & "     Extensivo Secano......: " & CType(FormatNumber(Registro.Item("TotalExtensivoSecano"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf
-                Mensaje = Mensaje & "     Olivar Regadío........: " & CType(FormatNumber(Registro.Item("TotalOlivarRegadio"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf
-                Mensaje = Mensaje & "     Olivar Secano.........: " & CType(FormatNumber(Registro.Item("TotalOlivarSecano"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf
-                Mensaje = Mensaje & "     Dehesa................: " & CType(FormatNumber(Registro.Item("TotalDehesa"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf
-                Mensaje = Mensaje & "     Frutal................: " & CType(FormatNumber(Registro.Item("TotalFrutal"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf
-                Mensaje = Mensaje & "     Total.................: " & CType(FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(12, " ") & vbCrLf & vbCrLf
+                Dim Mensaje As String = "Nº Socios (Dados de alta)..: " & FormatNumber(Registro.Item("NumeroSocios"), 0, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf
+                Mensaje = Mensaje & "     Extensivo Regadío.....: " & FormatNumber(Registro.Item("TotalExtensivoRegadio"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf
+                Mensaje = Mensaje & "     Extensivo Secano......: " & FormatNumber(Registro.Item("TotalExtensivoSecano"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf
+                Mensaje = Mensaje & "     Olivar Regadío........: " & FormatNumber(Registro.Item("TotalOlivarRegadio"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf
+                Mensaje = Mensaje & "     Olivar Secano.........: " & FormatNumber(Registro.Item("TotalOlivarSecano"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf
+                Mensaje = Mensaje & "     Dehesa................: " & FormatNumber(Registro.Item("TotalDehesa"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf
+                Mensaje = Mensaje & "     Frutal................: " & FormatNumber(Registro.Item("TotalFrutal"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf
+                Mensaje = Mensaje & "     Total.................: " & FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(12, " ") & vbCrLf & vbCrLf
 
                 Mensaje &= "     ESTADÍSTICAS DE RECIBOS" & vbCrLf
                 ' The row labels are padded to a fixed width, and each figure is PadLeft(20). This
@@ -68,39 +68,39 @@ Partial Public Class ProcesosClienteTaltatecSocios
                 ' Over zero receipts COUNT gives 0 but SUM gives NULL. Total is set to 0 so the
                 ' line prints 0,00 like the other rows.
                 If Registro.Item("Total") Is DBNull.Value Then Registro.Item("Total") = 0
-                Mensaje = Mensaje & "     RECIBOS IMPAGADOS                                " & CType(FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True), String).ToString.PadLeft(20, " ") & CType(FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(20, " ") & vbCrLf
+                Mensaje = Mensaje & "     RECIBOS IMPAGADOS                                " & FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & vbCrLf
 
                 ' Only direct-debit receipts whose last economic movement is still the bank
                 ' return. A returned receipt that has since moved on is not counted here.
                 Registro = cablin.clFuncionesGenericas.LeeRegistroSQLMySQL(Cnn, "select count(codigorecibo) as numerorecibos, sum(importe) as total from recibos where recibos.fechapago is null and recibos.fechaanulacion is null and recibos.idUltimoMovimientoEconomico=" & idMovimientoRecibo & " and recibos.idFormaPago=" & idFormaPagoDomiciliacion, True)
                 If Registro.Item("Total") Is DBNull.Value Then Registro.Item("Total") = 0
-                Mensaje = Mensaje & "     RECIBOS DEVUELTOS DE BANCO                       " & CType(FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True), String).ToString.PadLeft(20, " ") & CType(FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(20, " ") & vbCrLf
+                Mensaje = Mensaje & "     RECIBOS DEVUELTOS DE BANCO                       " & FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & vbCrLf
 
                 ' Cash receipts pending collection: the last movement is CDPP, or it is DEVBAN on
                 ' a FORPAG.CD receipt. DEVBAN receipts paid by direct debit go to the bank-returns
                 ' line instead.
                 Registro = cablin.clFuncionesGenericas.LeeRegistroSQLMySQL(Cnn, "select count(codigorecibo) as numerorecibos, sum(importe) as total from recibos where recibos.fechapago is null and recibos.fechaanulacion is null and (recibos.idUltimoMovimientoEconomico=" & idMovimientoCargoDevoluciones & " or (recibos.idUltimoMovimientoEconomico=" & idMovimientoRecibo & " and recibos.idFormaPago=" & idFormaPagoCargo & "))", True)
                 If Registro.Item("Total") Is DBNull.Value Then Registro.Item("Total") = 0
-                Mensaje = Mensaje & "     RECIBOS CONTADO PENDIENTES DE COBRO              " & CType(FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True), String).ToString.PadLeft(20, " ") & CType(FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(20, " ") & vbCrLf
+                Mensaje = Mensaje & "     RECIBOS CONTADO PENDIENTES DE COBRO              " & FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & vbCrLf
 
                 ' The INNER JOIN plus "not fechabaja is null" limits this line to former members.
                 ' Receipts whose entity is missing are left out.
                 Registro = cablin.clFuncionesGenericas.LeeRegistroSQLMySQL(Cnn, "select count(codigorecibo) as numerorecibos, sum(importe) as total from recibos inner join entidades on entidades.CodigoEntidad=recibos.codigoentidad where not entidades.fechabaja is null and recibos.fechapago is null and recibos.fechaanulacion is null and (recibos.idUltimoMovimientoEconomico=" & idMovimientoRecibo & " or recibos.idUltimoMovimientoEconomico=" & idMovimientoCargoDevoluciones & ")", True)
                 If Registro.Item("Total") Is DBNull.Value Then Registro.Item("Total") = 0
-                Mensaje = Mensaje & "     RECIBOS PENDIENTES DE SOCIOS DE BAJA             " & CType(FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True), String).ToString.PadLeft(20, " ") & CType(FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(20, " ") & vbCrLf
+                Mensaje = Mensaje & "     RECIBOS PENDIENTES DE SOCIOS DE BAJA             " & FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & vbCrLf
 
                 ' A receipt qualifies if it has been returned by the bank at some point (any
                 ' DEVBAN movement in its history) and its last movement is now PASCOB or EC.
                 ' DISTINCT collapses the several history rows per receipt, as in the unpaid query.
                 Registro = cablin.clFuncionesGenericas.LeeRegistroSQLMySQL(Cnn, "select count(codigorecibo) as numerorecibos, sum(importe) as total from (SELECT distinct recibosultimomovimiento.CodigoRecibo, recibosultimomovimiento.importe FROM recibosultimomovimiento inner join movimientosrecibos on movimientosrecibos.codigorecibo=recibosultimomovimiento.codigorecibo where recibosultimomovimiento.FechaPago is null and recibosultimomovimiento.FechaAnulacion is null and movimientosrecibos.idTipoMovimiento=" & idMovimientoRecibo & " and (recibosultimomovimiento.idultimotipomovimiento=" & idMovimientoReconocimientoPasoCobro & " or recibosultimomovimiento.idUltimoTipoMovimiento=" & idOperacionEconomicaCargo & ")) as consulta", True)
                 If Registro.Item("Total") Is DBNull.Value Then Registro.Item("Total") = 0
-                Mensaje = Mensaje & "     RECIBOS DEVUELTOS ENVIADOS DE NUEVO AL COBRO     " & CType(FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True), String).ToString.PadLeft(20, " ") & CType(FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(20, " ") & vbCrLf
+                Mensaje = Mensaje & "     RECIBOS DEVUELTOS ENVIADOS DE NUEVO AL COBRO     " & FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & vbCrLf
 
                 ' Receipts whose last economic movement is EC, meaning sent to the bank and not
                 ' yet paid or cancelled.
                 Registro = cablin.clFuncionesGenericas.LeeRegistroSQLMySQL(Cnn, "select count(codigorecibo) as numerorecibos, sum(importe) as total from recibos where recibos.fechapago is null and recibos.fechaanulacion is null and recibos.idUltimoMovimientoEconomico=" & idOperacionEconomicaCargo, True)
                 If Registro.Item("Total") Is DBNull.Value Then Registro.Item("Total") = 0
-                Mensaje = Mensaje & "     RECIBOS ENVIADOS AL BANCO                        " & CType(FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True), String).ToString.PadLeft(20, " ") & CType(FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True), String).PadLeft(20, " ") & vbCrLf
+                Mensaje = Mensaje & "     RECIBOS ENVIADOS AL BANCO                        " & FormatNumber(Registro.Item("numerorecibos"), 0, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & FormatNumber(Registro.Item("Total"), 2, TriState.UseDefault, TriState.False, TriState.True).PadLeft(20, " ") & vbCrLf
 
                 Dim Mensajes As frmMensajes = New frmMensajes
                 frmMensajes.sMensaje1 = Mensaje

@@ -20,7 +20,7 @@ Public Class frmPonerCobrosDirectosPendientes
 
     Private Sub frmPonerCobrosDirectosPendientes_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
-            cablin.clFuncionesGenericas.AgregaBarraGenerica(CType(Me, Form), CType(tlbBarraGenerica, Object))
+            cablin.clFuncionesGenericas.AgregaBarraGenerica(Me, tlbBarraGenerica)
             bdTaltatecSocios = New MySql.Data.MySqlClient.MySqlConnection(tsl5.bbdd.GeneraConnectionStringMySQL(dcn.BasesDatos(0).Servidor, dcn.BasesDatos(0).DataBase, dcn.BasesDatos(0).Usuario, dcn.BasesDatos(0).Password, dcn.BasesDatos(0).Puerto, 60))
             bdTaltatecSocios.Open()
             Dim drenum As DataRow = cablin.clFuncionesGenericas.LeeRegistroMySQL(bdTaltatecSocios, "enumeraciones", "Codigo='MOVREC.CDPP'", "", 0, False, True, Nothing)
