@@ -123,7 +123,10 @@ Partial Public Class frmSelecEntidades
                 'Eliminar los recibos de fincas eliminadas (ya que se han compactado con sus fincas correspondientes)
                 For i = dsEntidades.Tables("recibos").Rows.Count - 1 To 0 Step -1
                     rw = dsEntidades.Tables("recibos").Rows(i)
-                    If dsEntidades.Tables("entidades").Select("CodigoEntidad='" & rw("CodigoEntidad") & "'").Length = 0 Then
+                    If ds.Tables("entidades").Select("Seleccionar=True and CodigoEntidad='" & rw("CodigoEntidad") & "'").Length = 0 Then
+                        For Each drm In dsEntidades.Tables("MovimientosRecibos").Select("CodigoRecibo='" & rw("CodigoRecibo") & "'")
+                            dsEntidades.Tables("MovimientosRecibos").Rows.Remove(drm)
+                        Next
                         dsEntidades.Tables("recibos").Rows.Remove(rw)
                     End If
                 Next
@@ -183,7 +186,7 @@ Partial Public Class frmSelecEntidades
                 'Eliminar las fincas de entidades eliminadas (ya que se han compactado con sus recibos correspondientes)
                 For i = dsEntidades.Tables("fincas").Rows.Count - 1 To 0 Step -1
                     rw = dsEntidades.Tables("Fincas").Rows(i)
-                    If dsEntidades.Tables("entidades").Select("CodigoEntidad='" & rw("CodigoEntidad") & "'").Length = 0 Then
+                    If ds.Tables("entidades").Select("Seleccionar=True and CodigoEntidad='" & rw("CodigoEntidad") & "'").Length = 0 Then
                         dsEntidades.Tables("fincas").Rows.Remove(rw)
                     End If
                 Next

@@ -156,15 +156,27 @@ Public Class Comunicaciones
         d.Ejecuta(Sub() Pulsa(f.btGenerarInforme))
         Assert.Matches("(?s)Ficha de E-000001.*Hectáreas: 12.*Ficha de E-000002.*Hectáreas: 5.*pendientes: 2 \(80 euros\)", Documento("odt", Desde))
 
-        ' Unticked, E-000002 gets no SMS and is left out of the workbook.
+        ' Unticked, E-000002 gets no SMS and is left out of the workbook, with its receipts, their movements and its farm,
+        ' also when the entity's code is not among the fields exported.
         Marca(a, f.tdEntidades, "CodigoEntidad", "E-000002", "Seleccionar")
         d.Ejecuta(Sub() Pulsa(f.btEnviarSMS))
         Assert.Equal("E-000001|600111222|600000000|ASAMBLEA EL LUNES", Valor("select group_concat(concat(CodigoEntidad, '|', Destinatario, '|', Remitente, '|', Asunto)) from mensajesamoviles"))
+        Muestra(f.tsrejCamposEntidades)
+        Marca(a, f.tsrejCamposEntidades, "CodigoCampo", "CodigoEntidad", "Seleccionar")
+        Muestra(f.tsrejCamposRecibos)
+        For Each Campo In {"Importe", "Movimientos"}
+            Marca(a, f.tsrejCamposRecibos, "CodigoCampo", Campo, "Seleccionar")
+        Next
+        Muestra(f.tsrejCamposFincas)
+        Marca(a, f.tsrejCamposFincas, "CodigoCampo", "NombreFinca", "Seleccionar")
         Desde = Now.AddSeconds(-1)
         d.Ejecuta(Sub() Pulsa(f.btExportar))
         Using Libro As New ClosedXML.Excel.XLWorkbook(FicheroTemporal("xlsx", Desde))
             Dim Hoja = Libro.Worksheet("entidades")
-            Assert.Equal({"CodigoEntidad", "RazonSocial", "E-000001", "GARCIA LOPEZ JUAN"}, Hoja.CellsUsed.Select(Function(c) c.GetString))
+            Assert.Equal({"RazonSocial", "GARCIA LOPEZ JUAN"}, Hoja.CellsUsed.Select(Function(c) c.GetString))
+            Assert.Equal({"Importe", "48"}, Libro.Worksheet("recibos").CellsUsed.Select(Function(c) c.GetString))
+            Assert.Equal({"CU26-000001"}, Libro.Worksheet("MovimientosRecibos").Column(2).CellsUsed.Skip(1).Select(Function(c) c.GetString).Distinct)
+            Assert.Equal({"NombreFinca", "EL OLIVAR"}, Libro.Worksheet("fincas").CellsUsed.Select(Function(c) c.GetString))
         End Using
     End Sub
 
